@@ -5,7 +5,9 @@ Imports Microsoft.Win32.RegistryKey
 
 Module modABPM
 
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Function timeGetTime() As Long
+        Return Environment.TickCount And &HFFFFFFFFL
+    End Function
 
     'Changes 20-10-200701   -------------------------------------------
     '##Change LanguageSetup Region begin
@@ -300,7 +302,7 @@ ChkBccEr:
         ' These parameters hide the module fields of the same name, so the results go only to the
         ' caller's variables.
         RegKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Control Panel\International", False)
-        sGet = RegKey.GetValue("Locale")
+        sGet = RegKey?.GetValue("Locale")
         If sGet = "00000411" Then
             sLang = JA
             sArea = JP
