@@ -143,6 +143,23 @@ Public Class clsPrintOut
     ''' because PrintSummaryPart tests for it by equality.
     ''' </summary>
     Private Const NGDATA As Integer = -99999
+    ''' <summary>
+    ''' Columns of the hourly average table. A heading is centred at 55 + table offset + COLnn
+    ''' (+ COLnn_HH), and its values end 15 units to the right of that. Table offsets are 0 and 350,
+    ''' so every column of the left table stays left of the right one. The _HH offsets leave room
+    ''' for the wide "HH:00 - HH:59" text of the first column.
+    ''' </summary>
+    Private Const COL01 As Integer = 45
+    Private Const COL02 As Integer = 70
+    Private Const COL03 As Integer = 120
+    Private Const COL04 As Integer = 170
+    Private Const COL05 As Integer = 220
+    Private Const COL06 As Integer = 270
+    Private Const COL02_HH As Integer = 50
+    Private Const COL03_HH As Integer = 50
+    Private Const COL04_HH As Integer = 50
+    Private Const COL05_HH As Integer = 50
+    Private Const COL06_HH As Integer = 50
 
     '*****************************************************
     '   Valiables

@@ -14,13 +14,6 @@ Imports FarPoint.Win.Spread.Model
 Partial Public Class frmDspPatient
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents tabPatient As System.Windows.Forms.TabControl
-    Friend WithEvents vasHistory As FarPoint.Win.Spread.FpSpread
-    Friend WithEvents vasMeas As FarPoint.Win.Spread.FpSpread
-
-    Private tDataMeasOne() As clsMeasMain.tMeasMain
-    Private nSaveRow As Integer
-
     Private Structure TypSelectSet
         Dim sMach As String
         Dim sID As String

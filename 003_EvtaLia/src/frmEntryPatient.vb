@@ -30,6 +30,8 @@ Partial Public Class frmEntryPatient
     ''' Starts False on each new instance of the form.
     ''' </summary>
     Dim bFirst As Boolean
+    ' 最終ページで「次へ」が2回目か（Trueで登録可）
+    Dim bAdd As Boolean
 #End Region
 #End Region
 

@@ -843,6 +843,44 @@ ExitPath:
 
     End Sub
 
+    '=====================================================================================
+    '   機能： 終了メニューの大きさ（アイコン 16×16 + 文字列）
+    '=====================================================================================
+    Private Sub mnuItem15_MeasureItem(ByVal sender As Object, ByVal e As System.Windows.Forms.MeasureItemEventArgs)
+
+        Dim sz As SizeF = e.Graphics.MeasureString(mnuItem15.Text, SystemInformation.MenuFont)
+
+        e.ItemWidth = 16 + 8 + CInt(sz.Width)
+        e.ItemHeight = Math.Max(16, CInt(sz.Height)) + 4
+
+    End Sub
+
+    '=====================================================================================
+    '   機能： 終了メニューの描画（icoExit と文字列）
+    '=====================================================================================
+    Private Sub mnuItem15_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
+
+        Dim sf As New StringFormat
+        Dim br As Brush
+
+        sf.HotkeyPrefix = System.Drawing.Text.HotkeyPrefix.Show
+        sf.LineAlignment = StringAlignment.Center
+
+        If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
+            br = SystemBrushes.HighlightText
+        ElseIf mnuItem15.Enabled = False Then
+            br = SystemBrushes.GrayText
+        Else
+            br = SystemBrushes.MenuText
+        End If
+
+        e.DrawBackground()
+        e.Graphics.DrawIcon(icoExit, New Rectangle(e.Bounds.Left + 2, e.Bounds.Top + (e.Bounds.Height - 16) \ 2, 16, 16))
+        e.Graphics.DrawString(mnuItem15.Text, SystemInformation.MenuFont, br, _
+                              New RectangleF(e.Bounds.Left + 24, e.Bounds.Top, e.Bounds.Width - 24, e.Bounds.Height), sf)
+
+    End Sub
+
     ''' <summary>
     ''' Returns True when the MDI area holds no child other than formExcept, including when it has
     ''' no children at all. Any other child makes it return False at once. With Nothing as

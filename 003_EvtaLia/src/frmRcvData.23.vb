@@ -33,7 +33,7 @@ Partial Public Class frmRcvData
         ' For example "en-US", or just "ja" when no area is set. The timestamps below are parsed
         ' with this culture.
         ci = New System.Globalization.CultureInfo(sLang & _
-                IIf(sArea <> "", "-" & sArea, ""), True)
+                CStr(IIf(sArea <> "", "-" & sArea, "")), True)
 
         bRet = False
 

@@ -13,14 +13,98 @@ Module modMain
     Public Const WM_SYSCOMMAND = &H112
     Public Const SC_CLOSE = &HF060
 
-    Public Declare Function Sleep Lib "kernel32.dll" (ByVal lngMilliseconds As Integer) As Integer
+    Public Function Sleep(ByVal lngMilliseconds As Integer) As Integer
+        System.Threading.Thread.Sleep(lngMilliseconds)
+        Return 0
+    End Function
 
     ' SHGetSpecialFolderPath
-    Private Declare Function SHGetSpecialFolderPath Lib "shell32.dll" Alias "SHGetSpecialFolderPathA" (ByVal hwndOwner As IntPtr, ByVal lpszpath As System.Text.StringBuilder, ByVal nfolder As Integer, ByVal fcreate As Integer) As Integer
+    ' CSIDL の値は Environment.SpecialFolder の値と同じ。取得できれば 1、できなければ 0
+    Private Function SHGetSpecialFolderPath(ByVal hwndOwner As IntPtr, ByVal lpszpath As System.Text.StringBuilder, ByVal nfolder As Integer, ByVal fcreate As Integer) As Integer
+        Dim sPath As String
+        Try
+            sPath = Environment.GetFolderPath(CType(nfolder, Environment.SpecialFolder), _
+                        IIf(fcreate <> 0, Environment.SpecialFolderOption.Create, Environment.SpecialFolderOption.None))
+        Catch ex As Exception
+            Return 0
+        End Try
+        lpszpath.Length = 0
+        lpszpath.Append(sPath)
+        Return IIf(sPath = "", 0, 1)
+    End Function
 
-    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal iniFilename As String) As Integer
+    ' iniファイルの読込（GetPrivateProfileString と同じ規則）
+    ' セクション名・キー名は大文字小文字を区別せず、値の前後の空白と囲みの引用符を除く。
+    ' キーが無ければ lpDefault。lpReturnedString には値を Chr(0) で nSize 文字まで埋めて返し、戻り値は値の文字数
+    Private Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByRef lpReturnedString As String, ByVal nSize As Integer, ByVal iniFilename As String) As Integer
+        Dim sValue As String = RTrim(lpDefault)
+        Dim sSection As String = ""
+        Dim sLine As String
 
-    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+        If System.IO.File.Exists(iniFilename) Then
+            For Each sLine In System.IO.File.ReadAllLines(iniFilename, System.Text.Encoding.Default)
+                sLine = sLine.Trim()
+                If sLine.StartsWith("[") And sLine.IndexOf("]") > 0 Then
+                    sSection = sLine.Substring(1, sLine.IndexOf("]") - 1).Trim()
+                ElseIf String.Compare(sSection, lpAppName, True) = 0 And sLine.IndexOf("=") > 0 Then
+                    If String.Compare(sLine.Substring(0, sLine.IndexOf("=")).Trim(), lpKeyName, True) = 0 Then
+                        sValue = sLine.Substring(sLine.IndexOf("=") + 1).Trim()
+                        If sValue.Length >= 2 AndAlso (sValue.StartsWith("""") And sValue.EndsWith("""") Or sValue.StartsWith("'") And sValue.EndsWith("'")) Then
+                            sValue = sValue.Substring(1, sValue.Length - 2)
+                        End If
+                        Exit For
+                    End If
+                End If
+            Next
+        End If
+
+        If sValue.Length > nSize - 1 Then sValue = sValue.Substring(0, Math.Max(nSize - 1, 0))
+        lpReturnedString = sValue & New String(Chr(0), Math.Max(nSize - sValue.Length, 1))
+        Return sValue.Length
+    End Function
+
+    ' iniファイルへの書込（WritePrivateProfileString と同じ規則）
+    ' 同じキーがあれば書き換え、無ければセクションの最後（セクションも無ければファイルの最後）に追加する。成功で 1、失敗で 0
+    Private Function WritePrivateProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+        Dim sLines As New List(Of String)
+        Dim sSection As String = ""
+        Dim sLine As String
+        Dim nInsert As Integer = -1
+        Dim i As Integer
+
+        Try
+            If System.IO.File.Exists(lpFileName) Then
+                sLines.AddRange(System.IO.File.ReadAllLines(lpFileName, System.Text.Encoding.Default))
+            End If
+
+            For i = 0 To sLines.Count - 1
+                sLine = sLines(i).Trim()
+                If sLine.StartsWith("[") And sLine.IndexOf("]") > 0 Then
+                    sSection = sLine.Substring(1, sLine.IndexOf("]") - 1).Trim()
+                    If nInsert < 0 And String.Compare(sSection, lpApplicationName, True) = 0 Then nInsert = i + 1
+                ElseIf String.Compare(sSection, lpApplicationName, True) = 0 Then
+                    If sLine.IndexOf("=") > 0 AndAlso String.Compare(sLine.Substring(0, sLine.IndexOf("=")).Trim(), lpKeyName, True) = 0 Then
+                        sLines(i) = lpKeyName & "=" & lpString
+                        nInsert = -2
+                        Exit For
+                    End If
+                    If sLine <> "" Then nInsert = i + 1
+                End If
+            Next
+
+            If nInsert = -1 Then
+                sLines.Add("[" & lpApplicationName & "]")
+                nInsert = sLines.Count
+            End If
+            If nInsert >= 0 Then sLines.Insert(nInsert, lpKeyName & "=" & lpString)
+
+            System.IO.File.WriteAllLines(lpFileName, sLines.ToArray(), System.Text.Encoding.Default)
+        Catch ex As Exception
+            Return 0
+        End Try
+
+        Return 1
+    End Function
 
 #End Region
 
@@ -58,6 +142,29 @@ Module modMain
     ' パスワード
     '===============================================================================
     Public Const gsPassword As String = "<DB_PASSWORD>"
+
+    ' エラー表示のメッセージボックス
+    Public Const MSG_ICO_ERR As MsgBoxStyle = MsgBoxStyle.Critical
+
+    '===============================================================================
+    ' 権限（LoginUser.Authority）
+    '===============================================================================
+    Public Enum PropertyAuthority
+        Manager = 20
+        Administrator = 30
+    End Enum
+
+    Public Enum eAuthority
+        Doctor = 20
+    End Enum
+
+    '===============================================================================
+    ' 解析区間（MeasMain.AnalyzeMode　0:全体のみ　1:部分区間あり）
+    '===============================================================================
+    Public Enum E_AnalyzeMode
+        GRAPH = 0
+        AREA = 1
+    End Enum
 
 #End Region
 
