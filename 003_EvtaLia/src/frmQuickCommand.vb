@@ -123,23 +123,23 @@ Public Class frmQuickCommand
     Private Function SetImageOne(ByVal lnPnl As Long) As Boolean
         Try
             If lnPnl = 0 Then
-                picPanel1.Image = Image.FromFile(Application.StartupPath & "\JPG\MainMenuOFF01.JPG")
-                picPanel2.Image = Image.FromFile(Application.StartupPath & "\JPG\MainMenuOFF02.JPG")
-                picPanel3.Image = Image.FromFile(Application.StartupPath & "\JPG\MainMenuOFF03.JPG")
-                picPanel4.Image = Image.FromFile(Application.StartupPath & "\JPG\MainMenuOFF04.JPG")
+                picPanel1.Image = Image.FromFile(Application.StartupPath & "/JPG/MainMenuOFF01.JPG")
+                picPanel2.Image = Image.FromFile(Application.StartupPath & "/JPG/MainMenuOFF02.JPG")
+                picPanel3.Image = Image.FromFile(Application.StartupPath & "/JPG/MainMenuOFF03.JPG")
+                picPanel4.Image = Image.FromFile(Application.StartupPath & "/JPG/MainMenuOFF04.JPG")
                 Return True
             End If
-            picPanel1.Image = Image.FromFile(IIf(lnPnl = 1, Application.StartupPath & "\JPG\MainMenuON01.JPG", Application.StartupPath & "\JPG\MainMenuOFF01.JPG"))
-            picPanel2.Image = Image.FromFile(IIf(lnPnl = 2, Application.StartupPath & "\JPG\MainMenuON02.JPG", Application.StartupPath & "\JPG\MainMenuOFF02.JPG"))
+            picPanel1.Image = Image.FromFile(IIf(lnPnl = 1, Application.StartupPath & "/JPG/MainMenuON01.JPG", Application.StartupPath & "/JPG/MainMenuOFF01.JPG"))
+            picPanel2.Image = Image.FromFile(IIf(lnPnl = 2, Application.StartupPath & "/JPG/MainMenuON02.JPG", Application.StartupPath & "/JPG/MainMenuOFF02.JPG"))
             If lnPnl = 3 Then
-                picPanel3.Image = Image.FromFile(IIf(lnPnl = 3, Application.StartupPath & "\JPG\MainMenuON03.JPG", Application.StartupPath & "\JPG\MainMenuOFF03.JPG"))
+                picPanel3.Image = Image.FromFile(IIf(lnPnl = 3, Application.StartupPath & "/JPG/MainMenuON03.JPG", Application.StartupPath & "/JPG/MainMenuOFF03.JPG"))
             ElseIf lnPnl = 31 Then
-                picPanel3.Image = Image.FromFile(IIf(lnPnl = 31, Application.StartupPath & "\JPG\MainMenuON031.JPG", Application.StartupPath & "\JPG\MainMenuOFF03.JPG"))
+                picPanel3.Image = Image.FromFile(IIf(lnPnl = 31, Application.StartupPath & "/JPG/MainMenuON031.JPG", Application.StartupPath & "/JPG/MainMenuOFF03.JPG"))
             End If
             If lnPnl = 4 Then
-                picPanel4.Image = Image.FromFile(IIf(lnPnl = 4, Application.StartupPath & "\JPG\MainMenuON04.JPG", Application.StartupPath & "\JPG\MainMenuOFF04.JPG"))
+                picPanel4.Image = Image.FromFile(IIf(lnPnl = 4, Application.StartupPath & "/JPG/MainMenuON04.JPG", Application.StartupPath & "/JPG/MainMenuOFF04.JPG"))
             ElseIf lnPnl = 41 Then
-                picPanel4.Image = Image.FromFile(IIf(lnPnl = 41, Application.StartupPath & "\JPG\MainMenuON041.JPG", Application.StartupPath & "\JPG\MainMenuOFF04.JPG"))
+                picPanel4.Image = Image.FromFile(IIf(lnPnl = 41, Application.StartupPath & "/JPG/MainMenuON041.JPG", Application.StartupPath & "/JPG/MainMenuOFF04.JPG"))
             End If
         Catch ex As Exception
             ' A missing or unreadable JPG is logged and returns False. Panels assigned before the

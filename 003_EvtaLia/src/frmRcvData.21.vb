@@ -372,7 +372,7 @@ Partial Public Class frmRcvData
 
     Private Sub btnRcvRetry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRcvRetry.Click
         Try
-            picImage.Image = Image.FromFile(Application.StartupPath & "\jpg\DataRcv.JPG")
+            picImage.Image = Image.FromFile(Application.StartupPath & "/jpg/DataRcv.JPG")
 
             lblStatus.Text = rm.GetString("L2035")
             ' Lets the status label repaint before the connection starts.
@@ -623,14 +623,14 @@ Partial Public Class frmRcvData
             ' measurement mode; every other model leaves it on.
             Select Case sAutoMach
                 Case "TM-2431", "TM-2430"
-                    picImage.Image = Image.FromFile(Application.StartupPath & "\jpg\RcvTM.JPG")
+                    picImage.Image = Image.FromFile(Application.StartupPath & "/jpg/RcvTM.JPG")
                     cmbMeasMode.Enabled = True
                 Case "UA-767PC"
-                    picImage.Image = Image.FromFile(Application.StartupPath & "\jpg\RcvUA.JPG")
+                    picImage.Image = Image.FromFile(Application.StartupPath & "/jpg/RcvUA.JPG")
                     cmbMeasMode.Enabled = True
 
                 Case "UB-511USB"
-                    picImage.Image = Image.FromFile(Application.StartupPath & "\jpg\RcvUB.JPG")
+                    picImage.Image = Image.FromFile(Application.StartupPath & "/jpg/RcvUB.JPG")
                     cmbMeasMode.Enabled = False
                 Case Else
                     picImage.Image = Nothing

@@ -216,7 +216,7 @@ PROC_EXIT:
             If lnPageNo = 1 Then
                 ' A missing image file throws. The catch below logs it and the tab does not
                 ' change, though lnPageNo has already moved on.
-                Me.picImage.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\jpg\DataRcv.JPG")
+                Me.picImage.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "/jpg/DataRcv.JPG")
             ElseIf lnPageNo = 3 And Me.chkAllData.Checked = True Then
 
                 ' データの一部のみ選択の場合は，選択(反転)データの存在チェック
@@ -431,7 +431,7 @@ PROC_EXIT:
                         Me.btnRcvCancel.Enabled = True
                         Me.btnRcvRetry.Enabled = False
                     End If
-                    Me.picImage.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\jpg\DataRcv.JPG")
+                    Me.picImage.Image = System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "/jpg/DataRcv.JPG")
                     Me.lblStatus.Text = rm.GetString("L2035")
                 Case 2  '測定データーを送信してください。
                     Me.btnPrev.Enabled = True

@@ -177,7 +177,7 @@ Partial Public Class frmSndData
     End Sub
     Private Sub btnSndRetry_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSndRetry.Click
         Try
-            picImage.Image = Image.FromFile(Application.StartupPath + "\jpg\DataSnd.JPG")
+            picImage.Image = Image.FromFile(Application.StartupPath + "/jpg/DataSnd.JPG")
             picImage2.Image = picImage.Image
             lblStatus.Text = rm.GetString("L2035")
             btnPrev.Enabled = False
@@ -315,11 +315,11 @@ Partial Public Class frmSndData
 
                 Select Case sAutoMach
                     Case "TM-2431", "TM-2430"
-                        picImage.Image = Image.FromFile(Application.StartupPath + "\jpg\SndTM.JPG")
+                        picImage.Image = Image.FromFile(Application.StartupPath + "/jpg/SndTM.JPG")
                     Case "UA-767PC"
-                        picImage.Image = Image.FromFile(Application.StartupPath + "\jpg\SndUA.JPG")
+                        picImage.Image = Image.FromFile(Application.StartupPath + "/jpg/SndUA.JPG")
                     Case "UB-511USB"
-                        picImage.Image = Image.FromFile(Application.StartupPath + "\jpg\SndUB.JPG")
+                        picImage.Image = Image.FromFile(Application.StartupPath + "/jpg/SndUB.JPG")
 
                     Case Else
                         picImage.Image = Nothing
@@ -670,7 +670,7 @@ Err_Renamed:
             ' Page 2 reads the recorder (bActMode True) so its model and schedule can be loaded.
             If lnPageNo = 2 Then  'P2
                 bActMode = True
-                picImage.Image = Image.FromFile(Application.StartupPath + "\jpg\DataSnd.JPG")
+                picImage.Image = Image.FromFile(Application.StartupPath + "/jpg/DataSnd.JPG")
                 picImage2.Image = picImage.Image
 
                 lblStatus.Text = rm.GetString("L2035")

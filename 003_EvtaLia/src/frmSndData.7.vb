@@ -99,7 +99,7 @@ Partial Public Class frmSndData
                     End If
 
                     'ページ切替時に遷移したページのイメージをセット
-                    picImage.Image = Image.FromFile(Application.StartupPath & "\jpg\DataSnd.JPG")
+                    picImage.Image = Image.FromFile(Application.StartupPath & "/jpg/DataSnd.JPG")
                     lblStatus.Text = rm.GetString("L2035")
 
                 Case 3

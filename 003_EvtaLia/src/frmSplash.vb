@@ -22,9 +22,9 @@ Partial Public Class frmSplash
 
             ' Only "ja" selects the Japanese image; any other language gets the English one.
             If sLang = "ja" Then
-                sFile = System.Windows.Forms.Application.StartupPath & "\jpg\SplashJpLite.JPG"
+                sFile = System.Windows.Forms.Application.StartupPath & "/jpg/SplashJpLite.JPG"
             Else
-                sFile = System.Windows.Forms.Application.StartupPath & "\jpg\SplashEnLite.JPG"
+                sFile = System.Windows.Forms.Application.StartupPath & "/jpg/SplashEnLite.JPG"
             End If
 
             ' Dir returns an empty string for a missing file, which leaves the designer's built-in

@@ -5,9 +5,9 @@ Public Class frmVersion
         ' Any value but "ja" gets English.
         Select Case modMain.sLang
             Case "ja"    '// 日本語
-                Me.picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\jpg\SplashJpLite.JPG")
+                Me.picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/jpg/SplashJpLite.JPG")
             Case Else    '// その它の国
-                Me.picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\jpg\SplashEnLite.JPG")
+                Me.picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/jpg/SplashEnLite.JPG")
         End Select
 
         tmrFirst.Enabled = True
