@@ -1,0 +1,128 @@
+' Runs the program as a user starts it (modMain.Main on its own STA thread, shipped database and resources from the
+' output folder) and lets a test act inside its message loop, answering message boxes as a user would.
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module AppRun
+
+    Public ReadOnly DataDir As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/TORTAZO/EvtaLia"
+
+    ' Message boxes seen so far in this run (body text), and the answers still to give, in order.
+    Public Shown As New List(Of String)
+    Private ReadOnly answers As New Queue(Of String)
+
+    ''' <summary>Removes the copied database and ini so that Main copies the shipped ones, as on a first start.</summary>
+    Public Sub FreshInstall()
+        IO.File.Delete(DataDir & "/database/DrPro3Access2003.mdb")
+        IO.File.Delete(DataDir & "/EvtaLia.ini")
+    End Sub
+
+    ''' <summary>A fresh install whose first-run setup chose single-user mode, written as frmSetModeAccount writes it.</summary>
+    Public Sub SingleUserInstall()
+        FreshInstall()
+        IO.Directory.CreateDirectory(DataDir & "/database")
+        IO.File.Copy(AppDomain.CurrentDomain.BaseDirectory & "/database/DrPro3Access2003.mdb", DataDir & "/database/DrPro3Access2003.mdb")
+        Dim db As New ControlDB.clsControlDB(IO.Path.GetTempPath())
+        Dim sErr As String = ""
+        db.SetMDBFile(DataDir & "/database/DrPro3Access2003.mdb")
+        db.OpenDB(EvtaLia.modMain.gsPassword, sErr)
+        db.UserMode.InsertRecord(True, sErr)
+        db.CloseDB()
+    End Sub
+
+    ''' <summary>The next message box is answered with the button of this text (OK, Cancel, Yes, No).</summary>
+    Public Sub Answer(ParamArray buttons() As String)
+        For Each b As String In buttons
+            answers.Enqueue(b)
+        Next
+    End Sub
+
+    ''' <summary>Pumps the message loop for a while, as a user waits.</summary>
+    Public Sub Wait(ms As Integer)
+        Dim t As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < t
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Pumps until the condition holds (or fails the test after the timeout).</summary>
+    Public Sub WaitFor(cond As Func(Of Boolean), Optional ms As Integer = 20000)
+        Dim t As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do Until cond()
+            If DateTime.Now > t Then Throw New TimeoutException("condition not met in " & ms & " ms")
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program with modMain.Main; once ready() holds (by default: the main window with its quick-command
+    ''' panel is up) runs body inside the message loop, then leaves through File > Exit. Failures come back here.
+    ''' </summary>
+    Public Sub Run(body As Action, Optional ready As Func(Of Boolean) = Nothing)
+        If ready Is Nothing Then ready = Function() EvtaLia.modMain.fmQuickCommand IsNot Nothing AndAlso EvtaLia.modMain.fmQuickCommand.Visible
+        Dim failure As Exception = Nothing
+        Dim th As New Thread(
+            Sub()
+                Dim started As Boolean = False
+                Dim tBody As New Windows.Forms.Timer With {.Interval = 200}
+                Dim tBox As New Windows.Forms.Timer With {.Interval = 100}
+                AddHandler tBox.Tick, Sub() AnswerBoxes()
+                AddHandler tBody.Tick,
+                    Sub()
+                        If started OrElse Not ready() Then Exit Sub
+                        started = True
+                        tBody.Stop()
+                        Try
+                            body()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        answers.Clear()
+                        Answer("OK")
+                        EvtaLia.modMain.fmMain.mnuItem15.PerformClick()
+                    End Sub
+                tBox.Start()
+                tBody.Start()
+                Try
+                    EvtaLia.modMain.Main()
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = ex
+                Finally
+                    tBody.Dispose()
+                    tBox.Dispose()
+                    EvtaLia.modMain._Mutex.ReleaseMutex()
+                End Try
+            End Sub)
+        Shown.Clear()
+        answers.Clear()
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        If Not th.Join(180000) Then Throw New TimeoutException("the program did not end")
+        If failure IsNot Nothing Then Throw New Exception("in the program: " & failure.ToString(), failure)
+    End Sub
+
+    Private Sub AnswerBoxes()
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            If Not f.GetType().FullName.EndsWith("MessageBoxForm") OrElse f.Tag IsNot Nothing Then Continue For
+            f.Tag = "seen"
+            Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+            Dim sAnswer As String = If(answers.Count > 0, answers.Dequeue(), "OK")
+            For Each c As Control In New ArrayList(f.Controls)
+                If TypeOf c Is Button AndAlso c.Text = sAnswer Then
+                    CType(c, Button).PerformClick()
+                    Exit For
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>The message text the program shows for a key, in the running language.</summary>
+    Public Function Msg(sKey As String) As String
+        Return EvtaLia.modMain.rm.GetString(sKey)
+    End Function
+
+End Module
