@@ -17,6 +17,9 @@ Public Class clsTabPageManager
         _tabControl.SuspendLayout()
         ' Rebuilding from the full snapshot keeps visible tabs in constructor order; index means
         ' the original position, not the current TabPages position.
+        ' Mono's TabControl throws when the page holding the form's active control is removed, so the tab control takes it first.
+        Dim fm As Form = _tabControl.FindForm()
+        If fm IsNot Nothing AndAlso _tabControl.Contains(fm.ActiveControl) Then fm.ActiveControl = _tabControl
         _tabControl.TabPages.Clear()
 
         For i As Integer = 0 To Me._tabPageInfos.Length - 1
