@@ -261,6 +261,8 @@ Module modMain
     Private Const CSIDL_COMMON_DOCUMENTS As Integer = &H2E
 
     Public _Mutex As Threading.Mutex = New Threading.Mutex(False, "EvtaLia")
+    ' Mono keeps a named mutex to its own process; a lock on a file in the data folder is seen by a second process too
+    Private _Lock As IO.FileStream
 
 #End Region
 
@@ -1735,6 +1737,12 @@ Module modMain
     ' 　戻り値：True  → OK、False  → NG
     '**********************************************************************
     Friend Function PrevInstance() As Boolean
+        _Lock = New IO.FileStream(_LocalLogPath & "\EvtaLia.lock", IO.FileMode.OpenOrCreate, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+        Try
+            _Lock.Lock(0, 1)
+        Catch ex As IO.IOException
+            Return True
+        End Try
         Return Not _Mutex.WaitOne(0, False)
     End Function
 

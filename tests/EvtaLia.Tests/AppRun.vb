@@ -13,6 +13,22 @@ Public Module AppRun
     Public Shown As New List(Of String)
     Private ReadOnly answers As New Queue(Of String)
 
+    ' Every run starts the program on this one STA thread: Mono posts the quit message of a message loop without a main
+    ' form to the thread that made the first window, so a program started on a later thread would never end.
+    Private ReadOnly programs As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly uiThread As Thread = StartUiThread()
+
+    Private Function StartUiThread() As Thread
+        Dim th As New Thread(Sub()
+                                 For Each program As Action In programs.GetConsumingEnumerable()
+                                     program()
+                                 Next
+                             End Sub) With {.IsBackground = True}
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        Return th
+    End Function
+
     ''' <summary>Removes the copied database and ini so that Main copies the shipped ones, as on a first start.</summary>
     Public Sub FreshInstall()
         IO.File.Delete(DataDir & "/database/DrPro3Access2003.mdb")
@@ -65,7 +81,7 @@ Public Module AppRun
     Public Sub Run(body As Action, Optional ready As Func(Of Boolean) = Nothing)
         If ready Is Nothing Then ready = Function() EvtaLia.modMain.fmQuickCommand IsNot Nothing AndAlso EvtaLia.modMain.fmQuickCommand.Visible
         Dim failure As Exception = Nothing
-        Dim th As New Thread(
+        Dim program As New Action(
             Sub()
                 Dim started As Boolean = False
                 Dim tBody As New Windows.Forms.Timer With {.Interval = 200}
@@ -99,9 +115,12 @@ Public Module AppRun
             End Sub)
         Shown.Clear()
         answers.Clear()
-        th.SetApartmentState(ApartmentState.STA)
-        th.Start()
-        If Not th.Join(180000) Then Throw New TimeoutException("the program did not end")
+        Dim ended As New ManualResetEvent(False)
+        programs.Add(Sub()
+                         program()
+                         ended.Set()
+                     End Sub)
+        If Not ended.WaitOne(180000) Then Throw New TimeoutException("the program did not end")
         If failure IsNot Nothing Then Throw New Exception("in the program: " & failure.ToString(), failure)
     End Sub
 
