@@ -12,8 +12,9 @@ Public Class SettingsTests
     End Sub
 
     Shared Sub New()
-        ' The machine registry of this test run (Mono keeps it in files): Help > Manual looks the reader up there.
-        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.Combine(IO.Path.GetTempPath(), "EvtaLia.Tests.registry"))
+        ' The machine registry of this test run (Mono keeps it in files), beside the program's data: Help > Manual looks
+        ' the reader up there.
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", IO.Path.GetDirectoryName(DataDir) & "/registry")
     End Sub
 
     ''' <summary>A first start whose setup chose multi-user mode with these accounts ("name", authority, ...).</summary>
