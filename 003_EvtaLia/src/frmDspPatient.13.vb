@@ -23,7 +23,7 @@ Partial Public Class frmDspPatient
     End Structure
 
 
-    Private Sub vasMeas_Change(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ChangeEventArgs)
+    Private Sub vasMeas_Change(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ChangeEventArgs) Handles vasMeas.Change
 
         Dim lCntData As Long
         Dim sComData As String
@@ -106,7 +106,7 @@ Partial Public Class frmDspPatient
 
     End Sub
 
-    Private Sub vasMeas_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub vasMeas_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles vasMeas.ButtonClicked
 
         Dim lCntData As Long
         Dim sComData As String

@@ -139,6 +139,28 @@ Public Module AppRun
         Next
     End Sub
 
+    ''' <summary>Presses a toolbar button: its ToolBar raises ButtonClick, as a click on the button does.</summary>
+    Public Sub Press(b As ToolBarButton)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.Parent, {New ToolBarButtonClickEventArgs(b)})
+    End Sub
+
+    ''' <summary>Left-clicks a grid cell through the grid stand-in's own mouse handling (scrolled into view first).</summary>
+    Public Sub ClickCell(grid As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
+        Dim f As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread)
+        t.GetMethod("ScrollIntoView", f).Invoke(grid, New Object() {row, col})
+        Dim rc As Rectangle = CType(t.GetMethod("CellRect", f).Invoke(grid, New Object() {row, col}), Rectangle)
+        t.GetMethod("OnMouseDown", f).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, rc.Y + 2, 0)})
+    End Sub
+
+    ''' <summary>Clicks a tree node as a user does: MouseDown, Click and MouseUp at the node.</summary>
+    Public Sub ClickNode(n As TreeNode, Optional button As MouseButtons = MouseButtons.Left)
+        Dim a As New MouseEventArgs(button, 1, n.Bounds.X + 2, n.Bounds.Y + 2, 0)
+        For Each m As String In {"OnMouseDown", "OnClick", "OnMouseUp"}
+            GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(n.TreeView, New Object() {a})
+        Next
+    End Sub
+
     ''' <summary>The message text the program shows for a key, in the running language.</summary>
     Public Function Msg(sKey As String) As String
         Return EvtaLia.modMain.rm.GetString(sKey)

@@ -1,0 +1,237 @@
+Imports EvtaLia.modMain
+
+''' <summary>The patient jobs as a user runs them from the main window, and the rules they rest on.</summary>
+Public Class PatientTests
+
+    Private Shared Function Patients(sWhere As String) As ControlDB.clsPatient.tPatient()
+        Dim t() As ControlDB.clsPatient.tPatient = Nothing
+        Dim n As Long
+        objDB.Patient.GetData(sWhere, t, n)
+        Return If(t, New ControlDB.clsPatient.tPatient() {})
+    End Function
+
+    ''' <summary>A patient put in as frmEntryPatientSimple does (Patient.InsertRecord); returns its ID.</summary>
+    Private Shared Function AddPatient(sKarte As String, nFolder As Long, Optional nSex As Integer = 1) As Long
+        Dim t As New ControlDB.clsPatient.tPatient With {.KarteNO = sKarte, .FolderID = nFolder, .LastName = "L" & sKarte, .FirstName = "F", .Sex = nSex, .Birthday = FIXDATE, .Exclude = True}
+        objDB.Patient.InsertRecord(t)
+        Return Patients("WHERE KarteNo = '" & sKarte & "'")(0).ID
+    End Function
+
+    ''' <summary>A recording put in as frmRcvData.SaveMeasData does (MeasMain.InsertRecord, MeasSub.PutData); returns its ID.</summary>
+    Private Shared Function AddRecording(nPatient As Long, dtStart As DateTime, ParamArray nSys() As Integer) As Long
+        Dim m As New ControlDB.clsMeasMain.tMeasMain With {.PatientID = nPatient, .MeasDateTime = dtStart, .MeasMach = "TM-2430", .DataSelected = True, .StartAll = dtStart, .PeriodAll = 24, .StartPart = dtStart, .PeriodPart = 1}
+        Dim sErr As String = ""
+        objDB.MeasMain.InsertRecord(m, sErr)
+        Dim tm() As ControlDB.clsMeasMain.tMeasMain = Nothing
+        Dim n As Long
+        objDB.MeasMain.GetData("WHERE PatientID = " & nPatient & " ORDER BY ID DESC", tm, n)
+        Dim ts(nSys.Length - 1) As ControlDB.clsMeasSub.tMeasSub
+        For i As Integer = 0 To nSys.Length - 1
+            ts(i) = New ControlDB.clsMeasSub.tMeasSub With {.MeasureID = tm(0).ID, .MeasDateTime = dtStart.AddMinutes(30 * i), .KorO = 2, .KSys = nSys(i), .KDia = 80, .KPul = 70, .KError = "0", .DataID = "", .Comment = ""}
+        Next
+        objDB.MeasSub.PutData(ts, sErr)
+        Return tm(0).ID
+    End Function
+
+    Private Shared Function Recording(nID As Long) As ControlDB.clsMeasMain.tMeasMain
+        Dim t() As ControlDB.clsMeasMain.tMeasMain = Nothing
+        Dim n As Long
+        objDB.MeasMain.GetData("WHERE ID = " & nID, t, n)
+        Return t(0)
+    End Function
+
+    ''' <summary>The tree node whose tag ends with ":id" of the given kind (Folder or Person).</summary>
+    Private Shared Function Node(nodes As TreeNodeCollection, sKind As String, nID As Long) As TreeNode
+        For Each n As TreeNode In nodes
+            If CStr(n.Tag).StartsWith(sKind) AndAlso CStr(n.Tag).EndsWith(":" & nID) Then Return n
+            Dim found As TreeNode = Node(n.Nodes, sKind, nID)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Leaves a field: the field loses the focus, as when the user moves on.</summary>
+    Private Shared Sub LeaveField(c As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact> Public Sub WizardRegistersAPatientIntoTheChosenFolderAndDropsItsTempRow()
+        SingleUserInstall()
+        Run(Sub()
+                fmMain.mnuItem21.PerformClick()
+                Dim f = fmEntryPatient
+                Assert.Single(Patients("WHERE KarteNo = 'TEMP'"))
+                ClickNode(f.trvGroup.Nodes(0).Nodes(0))
+                f.txtKarte.Text = "K100"
+                f.txtName2.Text = "Smith"
+                f.txtName1.Text = "Ann"
+                f.btnNext.PerformClick()
+                f.btnNext.PerformClick()
+                f.btnPrev.PerformClick()
+                f.btnNext.PerformClick()
+                f.btnNext.PerformClick()
+                Assert.True(f.btnEntry.Enabled)
+                Answer("OK")
+                f.btnEntry.PerformClick()
+                Dim p = Patients("WHERE KarteNo = 'K100'")
+                Assert.Equal({"Smith", "2", "0"}, {p(0).LastName, CStr(p(0).FolderID), CStr(p(0).Sex)})
+                f.btnExit.PerformClick()
+                Assert.Empty(Patients("WHERE KarteNo = 'TEMP'"))
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub PatientWindowBrowsesAFolderOpensAPatientAndSavesEditedFields()
+        SingleUserInstall()
+        Run(Sub()
+                Dim nP As Long = AddPatient("K200", 1)
+                Dim nR As Long = AddRecording(nP, #1/10/2026 8:00:00 AM#, 120, 130)
+                AddPatient("K201", 1)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0))
+                Assert.Equal(2, f.vasPatient.ActiveSheet.RowCount)
+                ClickNode(Node(f.trvGroup.Nodes, "Person", nP))
+                Assert.True(f.vasHistory.Visible)
+                Assert.Equal(CStr(nR), f.vasHistory.ActiveSheet.GetText(0, 6))
+                f.txtLastName.Text = "Jones"
+                LeaveField(f.txtLastName)
+                Assert.Equal("Jones", Patients("WHERE ID = " & nP)(0).LastName)
+                Assert.Equal("F Jones", Node(f.trvGroup.Nodes, "Person", nP).Text)
+                f.txtKarte.Text = "K201"
+                LeaveField(f.txtKarte)
+                Assert.Contains(Msg("M1010") & vbCr & Msg("M1085"), Shown)
+                Assert.Single(Patients("WHERE KarteNo = 'K201'"))
+                ClickCell(f.vasHistory, 0, 0)
+                f.cmbWpHH.SelectedIndex = f.cmbWpHH.FindString("07")
+                LeaveField(f.cmbWpHH)
+                f.txtRecorderID.Text = "R9"
+                LeaveField(f.txtRecorderID)
+                Dim r = Recording(nR)
+                Assert.Equal({"07:", "R9"}, {Left(r.RiseTime, 3), r.RecorderID})
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub RecordingsAreSelectedTickedClearedSortedAndTheirReadingsEdited()
+        SingleUserInstall()
+        Run(Sub()
+                Dim nP As Long = AddPatient("K300", 1)
+                Dim nA As Long = AddRecording(nP, #1/10/2026 8:00:00 AM#, 120, 130)
+                Dim nB As Long = AddRecording(nP, #1/12/2026 8:00:00 AM#, 140)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(Node(f.trvGroup.Nodes, "Person", nP))
+                Assert.Equal(CStr(nB), f.vasHistory.ActiveSheet.GetText(0, 6))
+                ClickCell(f.vasHistory, 1, 0)
+                Assert.Equal({True, False}, {Recording(nA).LastSelected, Recording(nB).LastSelected})
+                Assert.Equal(2, f.vasMeas.ActiveSheet.RowCount)
+                ClickCell(f.vasHistory, 0, 4)
+                WaitFor(Function() Not Recording(nB).DataSelected)
+                Assert.Equal({False, True}, {Recording(nA).LastSelected, Recording(nB).LastSelected})
+                Press(f.tlbBtnGraph14)
+                Assert.False(Recording(nA).DataSelected)
+                Press(f.tlbBtnGraph11)
+                Assert.Equal(CStr(nA), f.vasHistory.ActiveSheet.GetText(0, 6))
+                Press(f.tlbBtnGraph12)
+                Assert.Equal(CStr(nB), f.vasHistory.ActiveSheet.GetText(0, 6))
+                Press(f.tlbBtnGsel2)
+                Press(f.tlbBtnGsel1)
+                ClickCell(f.vasMeas, 0, 10)
+                ClickCell(f.vasMeas, 0, 10)
+                f.vasMeas.EditingControl.Text = "cuff loose"
+                ClickCell(f.vasMeas, 0, 0)
+                Dim t() As ControlDB.clsMeasSub.tMeasSub = Nothing
+                objDB.MeasSub.GetData("WHERE MeasureID = " & nB, t, 0)
+                Assert.Equal("cuff loose", t(0).Comment)
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub QuickRegistrationPutsAPatientIntoTheSelectedFolderAndRefreshesTheTree()
+        SingleUserInstall()
+        Run(Sub()
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0).Nodes(0))
+                Press(f.tlbBtnPerson1)
+                Dim q = fmEntryPatientSimple
+                q.txtKarte.Text = "K400"
+                q.txtLastName.Text = "Brown"
+                q.txtFirstName.Text = "Bo"
+                q.cmbSex.SelectedIndex = 2
+                Answer("OK")
+                q.btnEntry.PerformClick()
+                Dim p = Patients("WHERE KarteNo = 'K400'")
+                Assert.Equal({"2", "2", "True"}, {CStr(p(0).FolderID), CStr(p(0).Sex), CStr(p(0).Exclude)})
+                Assert.Equal("Bo Brown", Node(f.trvGroup.Nodes, "PersonF", p(0).ID).Text)
+                Assert.Equal("", q.txtKarte.Text)
+            End Sub)
+    End Sub
+
+    ''' <summary>Types a name into the tree's label editor and presses Enter.</summary>
+    Private Shared Sub TypeLabel(tree As TreeView, sText As String)
+        tree.Controls.OfType(Of TextBox)().First().Text = sText
+        tree.SelectedNode.EndEdit(False)
+    End Sub
+
+    ''' <summary>Drops a dragged tree node onto another node of the same tree.</summary>
+    Private Shared Sub DragNode(n As TreeNode, onto As TreeNode)
+        Dim p As Point = onto.TreeView.PointToScreen(New Point(onto.Bounds.X + 2, onto.Bounds.Y + 2))
+        Dim a As New DragEventArgs(New DataObject(n), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(n.TreeView, New Object() {a})
+    End Sub
+
+    Private Shared Function Folders(sWhere As String) As ControlDB.clsFolder.tFolder()
+        Dim t() As ControlDB.clsFolder.tFolder = Nothing
+        objDB.Folder.GetData(sWhere, t)
+        Return If(t, New ControlDB.clsFolder.tFolder() {})
+    End Function
+
+    <Fact> Public Sub FoldersAreAddedRenamedFilledByDragAndDropAndDeleted()
+        SingleUserInstall()
+        Run(Sub()
+                Dim nP As Long = AddPatient("K500", 1)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0))
+                Press(f.tlbBtnTree1)
+                TypeLabel(f.trvGroup, "Ward A")
+                Dim nF As Long = Folders("WHERE Name = 'Ward A' AND ParentID = 1")(0).ID
+                Dim fn As TreeNode = Node(f.trvGroup.Nodes, "Folder", nF)
+                ClickNode(fn)
+                Press(f.tlbBtnTree3)
+                TypeLabel(f.trvGroup, "Ward B")
+                Assert.Equal("Ward B", Folders("WHERE ID = " & nF)(0).Name)
+                DragNode(Node(f.trvGroup.Nodes, "Person", nP), fn)
+                Assert.Equal(nF, Patients("WHERE ID = " & nP)(0).FolderID)
+                DragNode(fn, f.trvGroup.Nodes(0).Nodes(0))
+                Assert.Equal(2L, Folders("WHERE ID = " & nF)(0).ParentID)
+                ClickNode(Node(f.trvGroup.Nodes, "Folder", nF))
+                Answer("OK")
+                Press(f.tlbBtnTree2)
+                Assert.Empty(Folders("WHERE ID = " & nF))
+                Assert.Null(Node(f.trvGroup.Nodes, "Folder", nF))
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub APatientIsDeletedFromTheListAndTheExcludedFolderIsEmptiedFromTheFileMenu()
+        SingleUserInstall()
+        Run(Sub()
+                AddPatient("K600", 1)
+                AddPatient("K601", 1)
+                AddPatient("K602", 2)
+                AddPatient("K603", 2)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0))
+                ClickCell(f.vasPatient, 1, 0)
+                Answer("OK")
+                Press(f.tlbBtnPerson2)
+                Assert.Equal(Msg("M1036"), Shown.Last())
+                Assert.Equal({"K600"}, Patients("WHERE FolderID = 1").Select(Function(p) p.KarteNO))
+                fmMain.MenuItem14.PerformClick()
+                Assert.Empty(Patients("WHERE FolderID = 2"))
+                Assert.Equal(0, f.trvGroup.Nodes(0).Nodes(0).Nodes.Count)
+                Assert.Single(Patients("WHERE FolderID = 1"))
+            End Sub)
+    End Sub
+
+End Class
