@@ -98,6 +98,11 @@ Public Module AppRun
                             failure = ex
                         End Try
                         answers.Clear()
+                        ' The open windows are closed first, as closing the main window does on Windows (not under Mono),
+                        ' so that their Closed handlers clear the program's globals before the next run.
+                        For Each c As Form In EvtaLia.modMain.fmMain.MdiChildren
+                            c.Close()
+                        Next
                         Answer("OK")
                         EvtaLia.modMain.fmMain.mnuItem15.PerformClick()
                     End Sub
