@@ -1013,12 +1013,12 @@ End Function
             sTemp = Split(tnd.Tag, ":")
             If Not sTemp Is Nothing Then
                 ' Folders with children are searched depth-first and the first match anywhere
-                ' below wins. Every other node is compared on its id part.
+                ' below wins. Patient nodes are compared on their id part.
                 If sTemp(0) = "Folder" And tnd.GetNodeCount(True) <> 0 Then
                     If SearchNode(tnd, sID, TreeNodeRet) Then
                         Return True
                     End If
-                ElseIf sTemp(1) = sID Then
+                ElseIf sTemp(0) <> "Folder" And sTemp(1) = sID Then
                     TreeNodeRet = tnd
                     Return True
                 End If

@@ -234,4 +234,110 @@ Public Class PatientTests
             End Sub)
     End Sub
 
+    <Fact> Public Sub SearchFindsRecordingsByNameAndDateAndARowOpensThatPatient()
+        SingleUserInstall()
+        Run(Sub()
+                AddRecording(AddPatient("K700", 1), #1/10/2026 8:00:00 AM#, 120)
+                Dim nP As Long = AddPatient("K701", 1)
+                Dim nR As Long = AddRecording(nP, #1/20/2026 9:30:00 AM#, 130)
+                AddRecording(nP, #1/22/2026 9:30:00 AM#, 130)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0))
+                Press(f.tlbBtnTree5)
+                Dim s = fmSearchAndExport
+                Assert.Equal(3, s.vasDisp2.ActiveSheet.RowCount)
+                s.txtNameLast.Text = "LK701"
+                s.rdbDate2.Checked = True
+                s.dtpStart.Value = #1/15/2026#
+                s.dtpEnd.Value = #1/20/2026#
+                s.btnSearch.PerformClick()
+                Assert.Equal(1, s.vasDisp2.ActiveSheet.RowCount)
+                ClickCell(s.vasDisp2, 0, 0)
+                Assert.Equal("PersonM:" & nP, CStr(f.trvGroup.SelectedNode.Tag))
+                Assert.Equal("K701", f.txtKarte.Text)
+                Assert.Equal(CStr(nR), f.vasHistory.ActiveSheet.GetText(f.vasHistory.ActiveSheet.ActiveRowIndex, 6))
+            End Sub)
+    End Sub
+
+    ' ---- The rules the jobs rest on ----
+
+    <Fact> Public Sub RegistrationRefusesMissingRequiredFieldsAndATakenChartNumber()
+        SingleUserInstall()
+        Run(Sub()
+                AddPatient("K800", 1)
+                fmMain.mnuItem21.PerformClick()
+                Dim w = fmEntryPatient
+                w.txtKarte.Text = "K800"
+                w.txtName1.Text = "Ann"
+                w.btnNext.PerformClick()
+                w.btnNext.PerformClick()
+                w.btnNext.PerformClick()
+                Answer("OK")
+                w.btnEntry.PerformClick()
+                Assert.Equal(Msg("M1063"), Shown.Last())
+                w.txtName2.Text = "Smith"
+                Answer("OK")
+                w.btnEntry.PerformClick()
+                Assert.Equal(Msg("M1010") & vbCr & Msg("M1085"), Shown.Last())
+                Assert.Single(Patients("WHERE KarteNo = 'K800'"))
+                w.btnExit.PerformClick()
+                fmMain.mnuItem22.PerformClick()
+                Press(fmDspPatient.tlbBtnPerson1)
+                Dim q = fmEntryPatientSimple
+                q.txtKarte.Text = "K800"
+                q.txtLastName.Text = "Smith"
+                Answer("OK")
+                q.btnEntry.PerformClick()
+                Assert.Equal(Msg("M1063"), Shown.Last())
+                q.txtFirstName.Text = "Ann"
+                Answer("OK")
+                q.btnEntry.PerformClick()
+                Assert.Equal(Msg("M1010"), Shown.Last())
+                Assert.Single(Patients("WHERE KarteNo = 'K800'"))
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub DeletionsAskFirstAndTheRootFolderIsKept()
+        SingleUserInstall()
+        Run(Sub()
+                AddPatient("K900", 2)
+                fmMain.mnuItem22.PerformClick()
+                Dim f = fmDspPatient
+                ClickNode(f.trvGroup.Nodes(0))
+                Press(f.tlbBtnTree2)
+                Assert.Equal(Msg("M1023"), Shown.Last())
+                ClickNode(f.trvGroup.Nodes(0).Nodes(0))
+                Answer("Cancel")
+                Press(f.tlbBtnTree2)
+                Assert.Equal(Msg("M1040") & vbCr & Msg("M1041"), Shown.Last())
+                Assert.Single(Folders("WHERE ID = 2"))
+                ClickCell(f.vasPatient, 0, 0)
+                Answer("Cancel")
+                Press(f.tlbBtnPerson2)
+                Assert.Equal(Msg("M1036"), Shown.Last())
+                Assert.Single(Patients("WHERE KarteNo = 'K900'"))
+                Assert.Equal(2, Folders("").Length)
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub SearchRefusesAnEndDateBeforeTheStartDate()
+        SingleUserInstall()
+        Run(Sub()
+                AddRecording(AddPatient("K950", 1), #1/10/2026 8:00:00 AM#, 120)
+                fmMain.mnuItem22.PerformClick()
+                Press(fmDspPatient.tlbBtnTree5)
+                Dim s = fmSearchAndExport
+                s.rdbDate2.Checked = True
+                s.dtpStart.Value = #1/11/2026#
+                s.dtpEnd.Value = #1/10/2026#
+                s.btnSearch.PerformClick()
+                Assert.Equal(Msg("M1088"), Shown.Last())
+                Assert.Equal(1, s.vasDisp2.ActiveSheet.RowCount)
+                s.dtpEnd.Value = #1/11/2026#
+                s.btnSearch.PerformClick()
+                Assert.Equal(0, s.vasDisp2.ActiveSheet.RowCount)
+            End Sub)
+    End Sub
+
 End Class
