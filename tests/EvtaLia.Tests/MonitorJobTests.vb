@@ -48,7 +48,7 @@ Public Class MonitorJobTests
         GetType(Control).GetMethod("OnMouseDown", f).Invoke(vas, {New MouseEventArgs(MouseButtons.Left, 1, x, r.Top + 4, 0)})
     End Sub
 
-    ''' <summary>Opens the receive wizard from the main menu and receives from the monitor (page 0 to 1).</summary>
+    ''' <summary>Opens the receive wizard from the main menu and receives from the monitor (pages 0 and 1).</summary>
     Private Sub Receive(Optional ByVal nClear As Integer = 0, Optional ByVal nAdjust As Integer = 0)
         EvtaLia.modMain.fmMain.mnuItem23.PerformClick()
         Rcv.cmbDataClear.SelectedIndex = nClear
@@ -57,18 +57,22 @@ Public Class MonitorJobTests
         WaitFor(Function() Rcv.btnNext.Enabled)
     End Sub
 
-    ''' <summary>From the readings page: registers a new patient on the patient page and goes on to the save page.</summary>
+    ''' <summary>From the readings page: registers a new patient on the patient page and goes on to the save page
+    ''' (a page not shown is out of the tab control). The buttons in a page take the focus as a click gives it.</summary>
     Private Sub ToNewPatient(ByVal sKarte As String)
         Rcv.btnNext.PerformClick()
+        Assert.NotNull(Rcv.TabPage4.Parent)
+        Rcv.btnNewEntryPhase.Select()
         Rcv.btnNewEntryPhase.PerformClick()
         Rcv.txtKarte.Text = sKarte
         Rcv.txtNameLast.Text = "Tanaka"
         Rcv.txtNameFirst.Text = "Ken"
         Answer("OK")
+        Rcv.btnNewEntry.Select()
         Rcv.btnNewEntry.PerformClick()
         Assert.Equal(sKarte, Rcv.lblKarte.Text)
         Rcv.btnNext.PerformClick()
-        Assert.True(Rcv.btnDataSave.Visible)
+        Assert.NotNull(Rcv.TabPage6.Parent)
     End Sub
 
     Private Shared Function Recordings(ByVal sKarte As String) As ControlDB.clsMeasSub.tMeasSub()
@@ -89,6 +93,7 @@ Public Class MonitorJobTests
              "reading=2024-03-05 14:07 128 82 71 0 0", "reading=2024-03-05 14:37 140 90 75 0 0", "reading=2024-03-05 15:07 0 0 0 3 16")
         Run(Sub()
                 Receive(1, 1)
+                Rcv.btnNext.PerformClick()
                 Assert.Equal("03-05-2024 14:37", Rcv.vasRcvData.ActiveSheet.GetText(1, 0))
                 Assert.Equal("---", Rcv.vasRcvData.ActiveSheet.GetText(2, 1))
                 ToNewPatient("K1")
@@ -133,6 +138,132 @@ Public Class MonitorJobTests
                 Assert.Equal({"00000000 0700 1600 FFFF FFFF FFFF FFFF 00"}, Memory("alarm"))
                 Assert.InRange(CInt(Memory("clock")(0)), -60, 0)
                 Assert.Empty(Memory("reading"))
+                Snd.btnClose.PerformClick()
+            End Sub)
+    End Sub
+
+    ' Job 3: a recording received from a UB-511USB (saved on the second try) shows in the patient data window.
+    <Fact> Public Sub ReceivedRecordingShowsInThePatientWindow()
+        Plug("UB-511USB", 0, "reading=2024-03-07 08:00 118 76 66 0 0", "reading=2024-03-07 08:30 121 79 64 0 0")
+        Run(Sub()
+                Receive()
+                Rcv.btnNext.PerformClick()
+                ToNewPatient("K3")
+                Answer("Cancel")
+                Rcv.btnDataSave.PerformClick()
+                Assert.Empty(Recordings("K3"))
+                Assert.True(Rcv.btnDataSave.Enabled)
+                Rcv.btnDataSave.PerformClick()
+                Assert.Equal(2, Recordings("K3").Length)
+                Assert.Equal({"reading=2024-03-07 08:00 118 76 66 0 0", "reading=2024-03-07 08:30 121 79 64 0 0"},
+                             Memory("reading").Select(Function(x) "reading=" & x))
+                Dim sID As String = Rcv.lblID.Text
+                Rcv.btnClose.PerformClick()
+
+                EvtaLia.modMain.fmMain.mnuItem22.PerformClick()
+                Dim fm As EvtaLia.frmDspPatient = EvtaLia.modMain.fmDspPatient
+                Dim nodes As New List(Of TreeNode)
+                Dim walk As Action(Of TreeNodeCollection) = Sub(c)
+                                                                For Each n As TreeNode In c
+                                                                    nodes.Add(n)
+                                                                    walk(n.Nodes)
+                                                                Next
+                                                            End Sub
+                walk(fm.trvGroup.Nodes)
+                fm.trvGroup.SelectedNode = nodes.Find(Function(n) CStr(n.Tag).StartsWith("Person") AndAlso CStr(n.Tag).EndsWith(":" & sID))
+                Assert.Equal("UB-511USB", fm.vasHistory.ActiveSheet.GetText(0, 1))
+                ClickCell(fm.vasHistory, 0, 0)
+                Assert.Equal(2, fm.vasMeas.ActiveSheet.RowCount)
+            End Sub)
+    End Sub
+
+    ' The clock rule on receive: 14 minutes off passes, 15 warns (M1110), none when the clock is to be set.
+    <Fact> Public Sub ReceiveWarnsWhenTheMonitorClockIs15MinutesOffUnlessItIsToBeSet()
+        Plug("UA-767PC", 14 * 60, "reading=2024-03-05 07:00 128 82 71 0 0")
+        Run(Sub()
+                Receive()
+                Assert.Empty(Shown)
+                Plug("UA-767PC", -15 * 60, "reading=2024-03-05 07:00 128 82 71 0 0")
+                Rcv.btnRcvRetry.PerformClick()
+                WaitFor(Function() Rcv.btnNext.Enabled)
+                Assert.Equal({Msg("M1110")}, Shown)
+                Rcv.btnPrev.PerformClick()
+                Rcv.cmbAdjustTime.SelectedIndex = 1
+                Plug("UA-767PC", 3600, "reading=2024-03-05 07:00 128 82 71 0 0")
+                Rcv.btnNext.PerformClick()
+                WaitFor(Function() Rcv.btnNext.Enabled)
+                Assert.Equal(1, Shown.Count)
+                Rcv.btnClose.PerformClick()
+            End Sub)
+    End Sub
+
+    ' Saving only the selected readings: none selected stays (M1089); closing unsaved asks (M1078, M1093) until saved.
+    <Fact> Public Sub SavesOnlyTheSelectedReadingsAndAsksBeforeClosingUnsaved()
+        Plug("TM-2431", 0, "reading=2024-03-05 14:07 128 82 71 0 0", "reading=2024-03-05 14:37 140 90 75 0 0", "reading=2024-03-05 15:07 135 88 70 0 0")
+        Run(Sub()
+                Receive()
+                Rcv.btnNext.PerformClick()
+                Rcv.chkAllData.Checked = True
+                Rcv.btnNext.PerformClick()
+                Assert.Equal({Msg("M1089")}, Shown)
+                Assert.NotNull(Rcv.TabPage3.Parent)
+                ClickCell(Rcv.vasRcvData, 1, -1)
+                ToNewPatient("K2")
+                Answer("Cancel")
+                Rcv.btnClose.PerformClick()
+                Assert.Equal(Msg("M1078") & Msg("M1093"), Shown.Last())
+                Assert.Same(Rcv, EvtaLia.modMain.fmRcvData)
+                Answer("OK")
+                Rcv.btnDataSave.PerformClick()
+                Assert.Equal({#3/5/2024 2:37:00 PM#}, Recordings("K2").Select(Function(t) t.MeasDateTime))
+                Dim n As Integer = Shown.Count
+                Rcv.btnClose.PerformClick()
+                Assert.Null(EvtaLia.modMain.fmRcvData)
+                Assert.Equal(n, Shown.Count)
+            End Sub)
+    End Sub
+
+    ' No monitor: the wizard waits for one and can be stopped; one that does not answer ends in M1100; Retry then receives.
+    <Fact> Public Sub WithoutAnAnsweringMonitorTheWizardOffersRetry()
+        Run(Sub()
+                EvtaLia.modMain.fmMain.mnuItem23.PerformClick()
+                Rcv.btnNext.PerformClick()
+                Wait(2000)
+                Assert.Equal(Msg("L2035"), Rcv.lblStatus.Text)
+                Assert.False(Rcv.btnNext.Enabled)
+                Rcv.btnRcvCancel.PerformClick()
+                Assert.Equal(Msg("L2009"), Rcv.lblStatus.Text)
+                Plug("UA-767PC", 0, "fault=* silent 50")
+                Rcv.btnRcvRetry.PerformClick()
+                WaitFor(Function() Shown.Count > 0, 60000)
+                Assert.Equal({Msg("M1100")}, Shown)
+                Assert.True(Rcv.btnRcvRetry.Enabled)
+                Plug("UA-767PC", 0, "reading=2024-03-05 07:00 128 82 71 0 0")
+                Rcv.btnRcvRetry.PerformClick()
+                WaitFor(Function() Rcv.btnNext.Enabled)
+                Assert.Equal("128", Rcv.vasRcvData.ActiveSheet.GetText(0, 1))
+                Rcv.btnClose.PerformClick()
+            End Sub)
+    End Sub
+
+    ' Send refuses a monitor other than the one read (L2182) and leaves its memory as it was.
+    <Fact> Public Sub SendRefusesAnotherModelThanTheOneRead()
+        Plug("TM-2431", 0, "alarm=0101021E 070F 0000 0000 0000 0000 0000 00")
+        Run(Sub()
+                EvtaLia.modMain.fmMain.mnuItem24.PerformClick()
+                Snd.btnNext.PerformClick()
+                WaitFor(Function() Snd.btnNext.Enabled)
+                Assert.True(Snd.rdBtnMode2.Checked)
+                Snd.btnNext.PerformClick()
+                Snd.btnNext.PerformClick()
+                Snd.btnNext.PerformClick()
+                Snd.btnSave.PerformClick()
+                Plug("UB-511USB", 600, "alarm=00000000 0800 FFFF FFFF FFFF FFFF FFFF 00")
+                Dim sBefore As String = IO.File.ReadAllText(sFile)
+                Snd.btnNext.PerformClick()
+                WaitFor(Function() Snd.lblStatus2.Text = Msg("L2182"))
+                Wait(1500)
+                Assert.Equal(sBefore, IO.File.ReadAllText(sFile))
                 Snd.btnClose.PerformClick()
             End Sub)
     End Sub
