@@ -1390,19 +1390,19 @@ End Function
         ' and then members.
         ClearPatientInfo()
 
-        ' The list is not reloaded from the database. The patient row is removed at the active
-        ' row index read before the tree is rebuilt, as the rebuild may reselect a folder.
+        '再表示
+        Call SetTrvGroupFolder(trvGroup, imgLstTree)
+        Call SetTrvGroupMembar(trvGroup, imgLstTree)
+
+        ' The list is not reloaded from the database. The patient row is removed at the same
+        ' active row index that was read before the delete.
+        trvGroup.ExpandAll()
+
         'vasにオブジェクトを取得
         With vasPatient
             '選択されているものを削除する
             .ActiveSheet.RemoveRows(.ActiveSheet.ActiveRowIndex, 1)
         End With
-
-        '再表示
-        Call SetTrvGroupFolder(trvGroup, imgLstTree)
-        Call SetTrvGroupMembar(trvGroup, imgLstTree)
-
-        trvGroup.ExpandAll()
 
 
         '正常終了

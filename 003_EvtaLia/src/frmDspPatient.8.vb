@@ -846,8 +846,9 @@ Partial Public Class frmDspPatient
     Private Sub trvGroup_AfterCollapse(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvGroup.AfterCollapse
 
         ' These handlers act on tndTemp, the last clicked node, not on e.Node. Reselecting it
-        ' keeps expand and collapse from moving the selection.
-        If tndTemp Is Nothing Then
+        ' keeps expand and collapse from moving the selection. A node left from before the tree
+        ' was rebuilt is not reselected (Windows ignores it; Mono would select it).
+        If tndTemp Is Nothing OrElse tndTemp.TreeView Is Nothing Then
             Exit Sub
         End If
 
@@ -866,7 +867,7 @@ Partial Public Class frmDspPatient
 
     Private Sub trvGroup_AfterExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvGroup.AfterExpand
 
-        If tndTemp Is Nothing Then
+        If tndTemp Is Nothing OrElse tndTemp.TreeView Is Nothing Then
             Exit Sub
         End If
 

@@ -27,7 +27,7 @@ Public Class PatientTests
         objDB.MeasMain.GetData("WHERE PatientID = " & nPatient & " ORDER BY ID DESC", tm, n)
         Dim ts(nSys.Length - 1) As ControlDB.clsMeasSub.tMeasSub
         For i As Integer = 0 To nSys.Length - 1
-            ts(i) = New ControlDB.clsMeasSub.tMeasSub With {.MeasureID = tm(0).ID, .MeasDateTime = dtStart.AddMinutes(30 * i), .KorO = 2, .KSys = nSys(i), .KDia = 80, .KPul = 70, .KError = "0", .DataID = "", .Comment = ""}
+            ts(i) = New ControlDB.clsMeasSub.tMeasSub With {.MeasureID = tm(0).ID, .MeasDateTime = dtStart.AddMinutes(30 * i), .KorO = 2, .OPp = nSys(i) - 80, .ODia = 80, .OPul = 70, .OError = "0", .DataID = "", .Comment = ""}
         Next
         objDB.MeasSub.PutData(ts, sErr)
         Return tm(0).ID
@@ -215,9 +215,9 @@ Public Class PatientTests
     <Fact> Public Sub APatientIsDeletedFromTheListAndTheExcludedFolderIsEmptiedFromTheFileMenu()
         SingleUserInstall()
         Run(Sub()
-                AddPatient("K600", 1)
+                Dim nKept As Long = AddPatient("K600", 1)
                 AddPatient("K601", 1)
-                AddPatient("K602", 2)
+                Dim nGone As Long = AddPatient("K602", 2)
                 AddPatient("K603", 2)
                 fmMain.mnuItem22.PerformClick()
                 Dim f = fmDspPatient
@@ -227,10 +227,12 @@ Public Class PatientTests
                 Press(f.tlbBtnPerson2)
                 Assert.Equal(Msg("M1036"), Shown.Last())
                 Assert.Equal({"K600"}, Patients("WHERE FolderID = 1").Select(Function(p) p.KarteNO))
+                Assert.Null(Node(f.trvGroup.Nodes, "Person", nKept + 1))
+                ClickNode(Node(f.trvGroup.Nodes, "Person", nGone))
                 fmMain.MenuItem14.PerformClick()
                 Assert.Empty(Patients("WHERE FolderID = 2"))
-                Assert.Equal(0, f.trvGroup.Nodes(0).Nodes(0).Nodes.Count)
-                Assert.Single(Patients("WHERE FolderID = 1"))
+                Assert.Equal(0, Node(f.trvGroup.Nodes, "Folder", 2).Nodes.Count)
+                Assert.NotNull(Node(f.trvGroup.Nodes, "Person", nKept))
             End Sub)
     End Sub
 
