@@ -1,0 +1,348 @@
+' Trend graph, analysis section, print settings / preview and printing, through the forms' own handlers.
+Imports System.Reflection
+Imports ControlDB
+
+Public Class GraphPrintTests
+
+    ' A recording written as frmRcvData.SaveMeasData writes one: MeasMain row, MeasSub readings, then StartAll (the
+    ' first reading's hour) and PeriodAll. Readings every nStep minutes for nHours from dtStart;
+    ' systolic 130 awake, 110 asleep (rise..bed), diastolic 80/70, pulse 70/60.
+    Private Shared Function AddRecording(db As clsControlDB, lPatient As Long, sMach As String, sRise As String, sBed As String,
+                                         dtStart As Date, nHours As Integer, nStep As Integer) As Long
+        Dim sErr As String = ""
+        Dim tM(0) As clsMeasMain.tMeasMain, n As Long
+        tM(0).PatientID = lPatient : tM(0).MeasDateTime = dtStart : tM(0).MeasMach = sMach
+        tM(0).RiseTime = sRise : tM(0).BedTime = sBed : tM(0).DataSelected = False : tM(0).CreateUserName = "administrator"
+        Assert.True(db.MeasMain.InsertRecord(tM(0), sErr), sErr)
+        db.MeasMain.GetData("WHERE PatientID = " & lPatient & " ORDER BY ID DESC", tM, n, sErr)
+        Dim tS(nHours * 60 \ nStep - 1) As clsMeasSub.tMeasSub
+        Dim tRise As TimeSpan = TimeSpan.Parse(sRise), tBed As TimeSpan = TimeSpan.Parse(sBed)
+        For i As Integer = 0 To UBound(tS)
+            Dim dt As Date = dtStart.AddMinutes(i * nStep)
+            Dim bAwake As Boolean = dt.TimeOfDay >= tRise AndAlso dt.TimeOfDay < tBed
+            tS(i).MeasureID = tM(0).ID : tS(i).MeasDateTime = dt : tS(i).KorO = 2 : tS(i).Comment = "" : tS(i).DataID = ""
+            tS(i).ODia = If(bAwake, 80, 70) : tS(i).OPp = If(bAwake, 130, 110) - tS(i).ODia : tS(i).OPul = If(bAwake, 70, 60)
+            tS(i).OError = "0"
+        Next
+        Assert.True(db.MeasSub.PutData(tS, sErr), sErr)
+        tM(0).StartAll = dtStart.Date.AddHours(dtStart.Hour) : tM(0).StartPart = tM(0).StartAll
+        tM(0).PeriodAll = nHours : tM(0).PeriodPart = 1
+        Assert.True(db.MeasMain.UpdateRecord2(tM(0), CStr(tM(0).ID), "", "", sErr), sErr)
+        Return tM(0).ID
+    End Function
+
+    ' Single-user install with one patient and three recordings: two 24-h ambulatory ones with different wake/sleep
+    ' times and one home-device one over three days.
+    Friend Shared Function Install() As Long()
+        SingleUserInstall()
+        Dim db As New clsControlDB(IO.Path.GetTempPath())
+        Dim sErr As String = ""
+        db.SetMDBFile(DataDir & "/database/DrPro3Access2003.mdb")
+        db.OpenDB(EvtaLia.modMain.gsPassword, sErr)
+        Dim tP As New clsPatient.tPatient With {.KarteNO = "K1", .FolderID = 1, .LastName = "Test", .FirstName = "Taro", .Birthday = #1/1/1960#,
+            .Address = "", .Phone = "", .Email = "", .Height = "", .Weight = "", .Ssn = "", .Medicare = "", .Insurance = "", .Doctor = "",
+            .Medications = "", .Comments1 = "", .Comments2 = ""}
+        Assert.True(db.Patient.InsertRecord(tP, sErr), sErr)
+        Dim tR() As clsPatient.tPatient, n As Long
+        db.Patient.GetData("WHERE KarteNO = 'K1'", tR, n, sErr)
+        Dim ids() As Long = {tR(0).ID,
+            AddRecording(db, tR(0).ID, "TM-2430", "07:00", "23:00", #2026-12-01 10:00:00#, 24, 30),
+            AddRecording(db, tR(0).ID, "TM-2430", "06:00", "22:00", #2026-12-05 10:00:00#, 24, 30),
+            AddRecording(db, tR(0).ID, "UA-767PC", "07:00", "23:00", #2026-12-08 06:00:00#, 72, 360)}
+        db.CloseDB()
+        Return ids
+    End Function
+
+    Friend Shared Sub ClickTool(tlb As ToolBar, idx As Integer)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tlb, {New ToolBarButtonClickEventArgs(tlb.Buttons(idx))})
+    End Sub
+
+    ' Opens the patient window and selects the patient, as a click in its tree does.
+    Friend Shared Function OpenPatient(lPatient As Long) As EvtaLia.frmDspPatient
+        EvtaLia.modMain.fmMain.mnuItem22.PerformClick()
+        WaitFor(Function() EvtaLia.modMain.fmDspPatient IsNot Nothing AndAlso EvtaLia.modMain.fmDspPatient.Visible)
+        Dim f As EvtaLia.frmDspPatient = EvtaLia.modMain.fmDspPatient
+        Dim node As TreeNode = FindNode(f.trvGroup.Nodes, ":" & lPatient)
+        f.trvGroup.SelectedNode = node
+        Wait(300)
+        Return f
+    End Function
+
+    Private Shared Function FindNode(nodes As TreeNodeCollection, sTagEnd As String) As TreeNode
+        For Each nd As TreeNode In nodes
+            If CStr(nd.Tag).StartsWith("Person") AndAlso CStr(nd.Tag).EndsWith(sTagEnd) Then Return nd
+            Dim r As TreeNode = FindNode(nd.Nodes, sTagEnd)
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
+    ' Clicks a grid cell as the mouse does (check boxes toggle and raise ButtonClicked).
+    Friend Shared Sub ClickCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
+        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread), fl As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        t.GetMethod("ScrollIntoView", fl).Invoke(grid, {r, c})
+        Dim rc As Rectangle = CType(t.GetMethod("CellRect", fl).Invoke(grid, {r, c}), Rectangle)
+        t.GetMethod("OnMouseDown", fl).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2, 0)})
+        Wait(100)
+    End Sub
+
+    ' Types a text into a grid cell and leaves it with Enter, as a user edits a cell.
+    Friend Shared Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
+        ClickCell(grid, r, c)
+        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread), fl As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        t.GetMethod("BeginEdit", fl).Invoke(grid, {text})
+        t.GetMethod("EndEdit", fl).Invoke(grid, {True})
+        Wait(100)
+    End Sub
+
+    ' Runs act once cond holds, from the message loop (for modal dialogs that block the caller).
+    Friend Shared Sub Later(cond As Func(Of Boolean), act As Action)
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                If Not cond() Then Exit Sub
+                                tm.Stop()
+                                act()
+                            End Sub
+        tm.Start()
+    End Sub
+
+    Friend Shared Function Patient(lID As Long) As clsPatient.tPatient
+        Dim t() As clsPatient.tPatient, n As Long
+        EvtaLia.modMain.objDB.Patient.GetData("WHERE ID = " & lID, t, n)
+        Return t(0)
+    End Function
+
+    Friend Shared Function Readings(lMeasureID As Long) As clsMeasSub.tMeasSub()
+        Dim t() As clsMeasSub.tMeasSub, n As Long
+        EvtaLia.modMain.objDB.MeasSub.GetData("WHERE MeasureID = " & lMeasureID & " ORDER BY MeasDateTime", t, n)
+        Return t
+    End Function
+
+    Friend Shared Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().LastOrDefault()
+    End Function
+
+    ' Presses OK in the print dialog once it shows, as a user does; the printout lands as a PDF in ~/PDF.
+    Friend Shared Sub AnswerPrintDialog()
+        Later(Function() Open(Of Form)() IsNot Nothing AndAlso Open(Of Form)().GetType().FullName.EndsWith("CommonDialog+DialogForm"),
+              Sub() Open(Of Form)().AcceptButton.PerformClick())
+    End Sub
+
+    ' The text of the PDF files the printer wrote after t.
+    Friend Shared Function PrintedSince(t As Date) As String
+        Dim s As String = "", sDir As String = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/PDF"
+        If Not IO.Directory.Exists(sDir) Then Return s
+        For Each f As String In IO.Directory.GetFiles(sDir, "*.pdf")
+            If IO.File.GetLastWriteTime(f) < t Then Continue For
+            Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            s &= p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+        Next
+        Return s
+    End Function
+
+    ' Waits until the printer has written a PDF holding sText.
+    Friend Shared Sub WaitPrinted(t As Date, sText As String)
+        WaitFor(Function() PrintedSince(t).Contains(sText), 30000)
+    End Sub
+
+    <Fact> Public Sub TrendGraphAsksWakeSleepThenSavesAxesExclusionsAndGridEdits()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 1, 4)
+                ClickCell(f.vasHistory, 2, 4)
+                Dim bAsked As Boolean = False
+                Later(Function() Open(Of EvtaLia.frmSetRiseSleep)() IsNot Nothing,
+                      Sub()
+                          bAsked = True
+                          Open(Of EvtaLia.frmSetRiseSleep)().rdbSel2.Checked = True
+                          Open(Of EvtaLia.frmSetRiseSleep)().btnOK.PerformClick()
+                      End Sub)
+                ClickTool(f.tlbGraph, 4)
+                Dim g As EvtaLia.frmDspGraph = Open(Of EvtaLia.frmDspGraph)()
+                Assert.True(bAsked)
+                Assert.Equal(96, g.vasMeas2.ActiveSheet.RowCount)
+                Assert.Equal("130", g.vasMeas2.ActiveSheet.GetText(0, 1))
+                ' axis range and the exclusion toggle are saved to the patient; Standard puts back GraphStdVal's
+                g.cmbY1H.SelectedIndex = 0
+                Assert.Equal(1, Patient(ids(0)).BpHi)
+                g.chkException.Checked = Not g.chkException.Checked
+                Assert.Equal(Not g.chkException.Checked, Patient(ids(0)).Exclude)
+                g.btnReset.PerformClick()
+                Assert.Equal(2, Patient(ids(0)).BpHi)
+                ' hit bar: Next twice moves to the third reading, Prev back to the second
+                ClickTool(g.tlbMain, 12)
+                ClickTool(g.tlbMain, 12)
+                ClickTool(g.tlbMain, 11)
+                Assert.Equal(1, g.vasMeas2.ActiveSheet.ActiveRowIndex)
+                ' comment and exclude edits in the grid are saved to the reading
+                TypeCell(g.vasMeas2, 1, 10, "cuff loose")
+                ClickCell(g.vasMeas2, 2, 9)
+                WaitFor(Function() Readings(ids(1))(2).Exclude)
+                Assert.Equal("cuff loose", Readings(ids(1))(1).Comment)
+                Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub LongTrendForHomeMonitorSavesAxesAndExclusionAndPrints()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 0, 4)
+                ClickTool(f.tlbGraph, 4)
+                Dim g As EvtaLia.frmDspLongTrend = Open(Of EvtaLia.frmDspLongTrend)()
+                Assert.Null(Open(Of EvtaLia.frmDspGraph)())
+                Assert.Equal(12, g.vasMeas2.ActiveSheet.RowCount)
+                g.cmbY1H.SelectedIndex = 0
+                Assert.Equal(1, Patient(ids(0)).BpHi)
+                ClickCell(g.vasMeas2, 1, 9)
+                WaitFor(Function() Readings(ids(3))(1).Exclude)
+                Dim t As Date = Now
+                AnswerPrintDialog()
+                ClickTool(g.tlbMain, 1)
+                WaitPrinted(t, "Taro Test")
+                Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub GraphPrintsThroughThePrintDialog()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 2, 4)
+                ClickTool(f.tlbGraph, 4)
+                Dim t As Date = Now
+                AnswerPrintDialog()
+                ClickTool(Open(Of EvtaLia.frmDspGraph)().tlbMain, 1)
+                WaitPrinted(t, "12-01-2026 10:00 -> 12-02-2026 10:00")
+                Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub SectionChangeIsSavedAndRedrawsTheGraph()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 2, 4)
+                ClickTool(f.tlbGraph, 4)
+                Dim g As EvtaLia.frmDspGraph = Open(Of EvtaLia.frmDspGraph)()
+                ClickTool(g.tlbMain, 4)
+                Dim c As EvtaLia.frmChgSelSection = EvtaLia.modMain.fmChgSelSection
+                c.rdBtnArea2.Checked = True
+                c.hslBar1A.Value = 3
+                c.hslBar2A.Value = 12
+                c.hslBar1P.Value = 5
+                c.hslBar2P.Value = 4
+                Answer("Cancel")
+                c.btnSave.PerformClick()
+                Assert.Equal(0, Meas(ids(1)).AnalyzeMode)
+                Answer("OK")
+                c.btnSave.PerformClick()
+                Assert.Equal(Msg("M1047"), Shown.Last())
+                Dim m As clsMeasMain.tMeasMain = Meas(ids(1))
+                Assert.Equal({1L, 12L, 4L}, {m.AnalyzeMode, m.PeriodAll, m.PeriodPart})
+                Assert.Equal({#2026-12-01 12:00:00#, #2026-12-01 14:00:00#}, {m.StartAll, m.StartPart})
+                Assert.EndsWith(Msg("L2081") & ":" & Msg("L2080"), g.Text)
+                ' from the patient window the saved section comes back
+                c.btnClose.PerformClick()
+                ClickTool(f.tlbGraph, 1)
+                Assert.Equal({3, 12}, {EvtaLia.modMain.fmChgSelSection.hslBar1A.Value, EvtaLia.modMain.fmChgSelSection.hslBar2A.Value})
+            End Sub)
+    End Sub
+
+    <Fact> Public Sub PrintSettingsCheckRangesThenPreviewAndPrintReports()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 2, 4)
+                ClickTool(f.tlbGraph, 16)
+                Dim p As EvtaLia.frmSetPrint = EvtaLia.modMain.fmSetPrint
+                p.cmbLo3.SelectedIndex = 2
+                p.cmbHi3.SelectedIndex = 0
+                p.btnPrint.PerformClick()
+                Assert.Equal({Msg("M1057")}, Shown)
+                Assert.Null(EvtaLia.modMain.fmPreview)
+                p.cmbLo3.SelectedIndex = 0
+                p.cmbHi3.SelectedIndex = 2
+                p.chkOpt0.Checked = False
+                p.btnPrint.PerformClick()
+                Assert.Equal({2, False}, {StdVal().PrDPHi, StdVal().PrnMini})
+                Assert.Equal("1 / 7", EvtaLia.modMain.fmPreview.lblPage.Text)
+                EvtaLia.modMain.fmPreview.btnClose.PerformClick()
+                ClickTool(f.tlbGraph, 16)
+                EvtaLia.modMain.fmSetPrint.chkOpt0.Checked = True
+                EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
+                Assert.Equal("1 / 2", EvtaLia.modMain.fmPreview.lblPage.Text)
+                EvtaLia.modMain.fmPreview.btnClose.PerformClick()
+                ' print: the mini report (saved choice), then the full report
+                Dim t As Date = Now
+                ClickTool(f.tlbGraph, 17)
+                AnswerPrintDialog()
+                EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
+                WaitPrinted(t, "Awake period")
+                t = Now
+                ClickTool(f.tlbGraph, 17)
+                EvtaLia.modMain.fmSetPrint.chkOpt0.Checked = False
+                AnswerPrintDialog()
+                EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
+                WaitPrinted(t, "ABP Hourly Averages")
+                Assert.Single(Shown)
+            End Sub)
+    End Sub
+
+    ' The sums the printouts and the averages graph rest on, over recording 1 (12-01 10:00, 24 h, readings every
+    ' 30 min, 130/80 awake 07:00-23:00, 110/70 asleep) with the 10:00 and 00:00 readings excluded and a 4-h partial
+    ' section from 12:00: counts, means and the awake/asleep split (rise before bed, and a span across midnight).
+    <Fact> Public Sub ReportStatisticsSplitDayAndNightAndLeaveOutExcludedReadings()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim db As clsControlDB = EvtaLia.modMain.objDB
+                Dim tS() As clsMeasSub.tMeasSub = Readings(ids(1))
+                For Each i As Integer In {0, 28}
+                    tS(i).Exclude = True
+                    db.MeasSub.UpdateRecord(tS(i), CStr(tS(i).ID), CStr(ids(1)))
+                Next
+                Dim m As clsMeasMain.tMeasMain = Meas(ids(1))
+                m.AnalyzeMode = 1 : m.StartPart = #2026-12-01 12:00:00# : m.PeriodPart = 4
+                db.MeasMain.UpdateRecord2(m, CStr(m.ID))
+                ' {effective, excluded, mean SYS} for whole, partial, awake, asleep
+                Dim stats = Function(sRise As String, sBed As String)
+                                Dim pr As New EvtaLia.clsPrintOut, n As Integer
+                                Assert.NotNull(pr.MiniReport_PreView(n, CStr(ids(0)), sRise, sBed, {CStr(ids(1))}, "1", "2", "1", "2", "2",
+                                    "12-01-2026 10:00:00", "12-01-2026 12:00:00", 4, 24))
+                                Dim fl As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+                                Dim r As New List(Of Double)
+                                For Each c As Object In CType(GetType(EvtaLia.clsPrintOut).GetField("tCalcData", fl).GetValue(pr), Array)
+                                    Dim part As Object = CType(c.GetType().GetField("tCalcPart", fl).GetValue(c), Array).GetValue(0)
+                                    r.AddRange({CDbl(c.GetType().GetField("nQtyEffective", fl).GetValue(c)), CDbl(c.GetType().GetField("nQtyInvalid", fl).GetValue(c)),
+                                                Math.Round(CDbl(part.GetType().GetField("fAve", fl).GetValue(part)), 2)})
+                                Next
+                                Return r.ToArray()
+                            End Function
+                Assert.Equal({46, 2, 123.48, 8, 0, 130, 31, 1, 130, 15, 1, 110}, stats("07:00", "23:00"))
+                ' rise 20:00, bed 08:00: 08:00-19:59 is asleep
+                Assert.Equal({46, 2, 123.48, 8, 0, 130, 23, 1, 116.96, 23, 1, 130}, stats("20:00", "08:00"))
+                ' hourly averages: the excluded reading counts only when excluded readings are shown
+                Dim ave() As EvtaLia.clsGraphManager.GraphDrawAveData
+                EvtaLia.modMain.CalcAverages(Readings(ids(1)), m.StartAll, ave, StdVal(), False, 24)
+                Assert.Equal({24, 10, 1, 130, 0, 1, 110, 1, 2, 110}, {ave.Length, ave(0).iTime, ave(0).iNum, ave(0).iSYS, ave(14).iTime, ave(14).iNum, ave(14).iSYS, ave(15).iTime, ave(15).iNum, ave(15).iSYS})
+                EvtaLia.modMain.CalcAverages(Readings(ids(1)), m.StartAll, ave, StdVal(), True, 24)
+                Assert.Equal({2, 2}, {ave(0).iNum, ave(14).iNum})
+                Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    Friend Shared Function Meas(lID As Long) As clsMeasMain.tMeasMain
+        Dim t() As clsMeasMain.tMeasMain, n As Long
+        EvtaLia.modMain.objDB.MeasMain.GetData("WHERE ID = " & lID, t, n)
+        Return t(0)
+    End Function
+
+    Friend Shared Function StdVal() As clsGraphStdVal.tGraphStdVal
+        Dim t As clsGraphStdVal.tGraphStdVal, n As Long
+        EvtaLia.modMain.objDB.GraphStdVal.GetData(t, n)
+        Return t
+    End Function
+
+End Class
