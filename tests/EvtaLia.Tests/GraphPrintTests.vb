@@ -5,7 +5,7 @@ Imports ControlDB
 Public Class GraphPrintTests
 
     ' A recording written as frmRcvData.SaveMeasData writes one: MeasMain row, MeasSub readings, then StartAll (the
-    ' first reading's hour) and PeriodAll. Readings every nStep minutes for nHours from dtStart;
+    ' first reading's hour) and PeriodAll (hours to the last reading's next full hour). Readings every nStep minutes for nHours from dtStart;
     ' systolic 130 awake, 110 asleep (rise..bed), diastolic 80/70, pulse 70/60.
     Private Shared Function AddRecording(db As clsControlDB, lPatient As Long, sMach As String, sRise As String, sBed As String,
                                          dtStart As Date, nHours As Integer, nStep As Integer) As Long
@@ -26,7 +26,8 @@ Public Class GraphPrintTests
         Next
         Assert.True(db.MeasSub.PutData(tS, sErr), sErr)
         tM(0).StartAll = dtStart.Date.AddHours(dtStart.Hour) : tM(0).StartPart = tM(0).StartAll
-        tM(0).PeriodAll = nHours : tM(0).PeriodPart = 1
+        Dim dtLast As Date = tS(UBound(tS)).MeasDateTime
+        tM(0).PeriodAll = CLng(Math.Ceiling((dtLast - tM(0).StartAll).TotalHours)) + If(dtLast.Minute = 0, 1, 0) : tM(0).PeriodPart = 1
         Assert.True(db.MeasMain.UpdateRecord2(tM(0), CStr(tM(0).ID), "", "", sErr), sErr)
         Return tM(0).ID
     End Function
@@ -202,7 +203,12 @@ Public Class GraphPrintTests
                 AnswerPrintDialog()
                 ClickTool(g.tlbMain, 1)
                 WaitPrinted(t, "Taro Test")
-                Assert.Empty(Shown)
+                ' the section window from here redraws the long trend on save
+                ClickTool(g.tlbMain, 4)
+                EvtaLia.modMain.fmChgSelSection.rdBtnArea2.Checked = True
+                EvtaLia.modMain.fmChgSelSection.btnSave.PerformClick()
+                Assert.Equal(1, Meas(ids(3)).AnalyzeMode)
+                Assert.Equal({Msg("M1047")}, Shown)
             End Sub)
     End Sub
 
@@ -269,6 +275,8 @@ Public Class GraphPrintTests
                 p.btnPrint.PerformClick()
                 Assert.Equal({2, False}, {StdVal().PrDPHi, StdVal().PrnMini})
                 Assert.Equal("1 / 7", EvtaLia.modMain.fmPreview.lblPage.Text)
+                EvtaLia.modMain.fmPreview.btnNext.PerformClick()
+                Assert.Equal("2 / 7", EvtaLia.modMain.fmPreview.lblPage.Text)
                 EvtaLia.modMain.fmPreview.btnClose.PerformClick()
                 ClickTool(f.tlbGraph, 16)
                 EvtaLia.modMain.fmSetPrint.chkOpt0.Checked = True
