@@ -294,7 +294,11 @@ Partial Public Class frmRcvData
             Exit Sub
         End If
 
-        If MsgBox(rm.GetString("M1044"), MsgBoxStyle.Question + MsgBoxStyle.OkCancel, rm.GetString("C1")) = MsgBoxResult.Cancel Then Exit Sub
+        ' Cancelled: as when nothing was chosen, the full received set is put back for the next try.
+        If MsgBox(rm.GetString("M1044"), MsgBoxStyle.Question + MsgBoxStyle.OkCancel, rm.GetString("C1")) = MsgBoxResult.Cancel Then
+            If tBk IsNot Nothing Then tMeasData = tBk
+            Exit Sub
+        End If
 
         Me.Cursor = Cursors.WaitCursor
 

@@ -197,7 +197,8 @@ Public Class MonitorJobTests
             End Sub)
     End Sub
 
-    ' Saving only the selected readings: none selected stays (M1089); closing unsaved asks (M1078, M1093) until saved.
+    ' Saving only the selected readings: none selected stays (M1089); closing unsaved asks (M1078, M1093) until saved;
+    ' a cancelled save (M1044) leaves the readings to choose from again.
     <Fact> Public Sub SavesOnlyTheSelectedReadingsAndAsksBeforeClosingUnsaved()
         Plug("TM-2431", 0, "reading=2024-03-05 14:07 128 82 71 0 0", "reading=2024-03-05 14:37 140 90 75 0 0", "reading=2024-03-05 15:07 135 88 70 0 0")
         Run(Sub()
@@ -213,6 +214,8 @@ Public Class MonitorJobTests
                 Rcv.btnClose.PerformClick()
                 Assert.Equal(Msg("M1078") & Msg("M1093"), Shown.Last())
                 Assert.Same(Rcv, EvtaLia.modMain.fmRcvData)
+                Answer("Cancel")
+                Rcv.btnDataSave.PerformClick()
                 Answer("OK")
                 Rcv.btnDataSave.PerformClick()
                 Assert.Equal({#3/5/2024 2:37:00 PM#}, Recordings("K2").Select(Function(t) t.MeasDateTime))
