@@ -149,13 +149,18 @@ Public Module AppRun
         GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b.Parent, {New ToolBarButtonClickEventArgs(b)})
     End Sub
 
-    ''' <summary>Left-clicks a grid cell through the grid stand-in's own mouse handling (scrolled into view first).</summary>
+    ''' <summary>
+    ''' Left-clicks a grid cell at its centre (column -1: the row header) through the grid stand-in's own mouse handling,
+    ''' scrolled into view first (check boxes toggle and raise ButtonClicked), and lets the program handle it.
+    ''' </summary>
     Public Sub ClickCell(grid As FarPoint.Win.Spread.FpSpread, row As Integer, col As Integer)
         Dim f As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread)
-        t.GetMethod("ScrollIntoView", f).Invoke(grid, New Object() {row, col})
-        Dim rc As Rectangle = CType(t.GetMethod("CellRect", f).Invoke(grid, New Object() {row, col}), Rectangle)
-        t.GetMethod("OnMouseDown", f).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, rc.Y + 2, 0)})
+        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread), c As Integer = Math.Max(col, 0)
+        t.GetMethod("ScrollIntoView", f).Invoke(grid, New Object() {row, c})
+        Dim rc As Rectangle = CType(t.GetMethod("CellRect", f).Invoke(grid, New Object() {row, c}), Rectangle)
+        Dim x As Integer = If(col < 0, rc.X - 4, rc.X + rc.Width \ 2)
+        t.GetMethod("OnMouseDown", f).Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, rc.Y + rc.Height \ 2, 0)})
+        Wait(100)
     End Sub
 
     ''' <summary>Clicks a tree node as a user does: MouseDown, Click and MouseUp at the node.</summary>
@@ -165,6 +170,23 @@ Public Module AppRun
             GetType(Control).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(n.TreeView, New Object() {a})
         Next
     End Sub
+
+    ''' <summary>The tree node whose tag ends with ":id" of the given kind (Folder, Person, PersonF...), or Nothing.</summary>
+    Public Function Node(nodes As TreeNodeCollection, sKind As String, nID As Long) As TreeNode
+        For Each n As TreeNode In nodes
+            If CStr(n.Tag).StartsWith(sKind) AndAlso CStr(n.Tag).EndsWith(":" & nID) Then Return n
+            Dim found As TreeNode = Node(n.Nodes, sKind, nID)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A recording's MeasMain row as the program's database holds it now.</summary>
+    Public Function Recording(nID As Long) As ControlDB.clsMeasMain.tMeasMain
+        Dim t() As ControlDB.clsMeasMain.tMeasMain = Nothing
+        EvtaLia.modMain.objDB.MeasMain.GetData("WHERE ID = " & nID, t, 0)
+        Return t(0)
+    End Function
 
     ''' <summary>The message text the program shows for a key, in the running language.</summary>
     Public Function Msg(sKey As String) As String

@@ -54,38 +54,15 @@ Public Class GraphPrintTests
         Return ids
     End Function
 
-    Friend Shared Sub ClickTool(tlb As ToolBar, idx As Integer)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tlb, {New ToolBarButtonClickEventArgs(tlb.Buttons(idx))})
-    End Sub
-
     ' Opens the patient window and selects the patient, as a click in its tree does.
     Friend Shared Function OpenPatient(lPatient As Long) As EvtaLia.frmDspPatient
         EvtaLia.modMain.fmMain.mnuItem22.PerformClick()
         WaitFor(Function() EvtaLia.modMain.fmDspPatient IsNot Nothing AndAlso EvtaLia.modMain.fmDspPatient.Visible)
         Dim f As EvtaLia.frmDspPatient = EvtaLia.modMain.fmDspPatient
-        Dim node As TreeNode = FindNode(f.trvGroup.Nodes, ":" & lPatient)
-        f.trvGroup.SelectedNode = node
+        f.trvGroup.SelectedNode = Node(f.trvGroup.Nodes, "Person", lPatient)
         Wait(300)
         Return f
     End Function
-
-    Private Shared Function FindNode(nodes As TreeNodeCollection, sTagEnd As String) As TreeNode
-        For Each nd As TreeNode In nodes
-            If CStr(nd.Tag).StartsWith("Person") AndAlso CStr(nd.Tag).EndsWith(sTagEnd) Then Return nd
-            Dim r As TreeNode = FindNode(nd.Nodes, sTagEnd)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
-
-    ' Clicks a grid cell as the mouse does (check boxes toggle and raise ButtonClicked).
-    Friend Shared Sub ClickCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer)
-        Dim t As Type = GetType(FarPoint.Win.Spread.FpSpread), fl As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        t.GetMethod("ScrollIntoView", fl).Invoke(grid, {r, c})
-        Dim rc As Rectangle = CType(t.GetMethod("CellRect", fl).Invoke(grid, {r, c}), Rectangle)
-        t.GetMethod("OnMouseDown", fl).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2, 0)})
-        Wait(100)
-    End Sub
 
     ' Types a text into a grid cell and leaves it with Enter, as a user edits a cell.
     Friend Shared Sub TypeCell(grid As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer, text As String)
@@ -160,7 +137,7 @@ Public Class GraphPrintTests
                           Open(Of EvtaLia.frmSetRiseSleep)().rdbSel2.Checked = True
                           Open(Of EvtaLia.frmSetRiseSleep)().btnOK.PerformClick()
                       End Sub)
-                ClickTool(f.tlbGraph, 4)
+                Press(f.tlbGraph.Buttons(4))
                 Dim g As EvtaLia.frmDspGraph = Open(Of EvtaLia.frmDspGraph)()
                 Assert.True(bAsked)
                 Assert.Equal(96, g.vasMeas2.ActiveSheet.RowCount)
@@ -173,9 +150,9 @@ Public Class GraphPrintTests
                 g.btnReset.PerformClick()
                 Assert.Equal(2, Patient(ids(0)).BpHi)
                 ' hit bar: Next twice moves to the third reading, Prev back to the second
-                ClickTool(g.tlbMain, 12)
-                ClickTool(g.tlbMain, 12)
-                ClickTool(g.tlbMain, 11)
+                Press(g.tlbMain.Buttons(12))
+                Press(g.tlbMain.Buttons(12))
+                Press(g.tlbMain.Buttons(11))
                 Assert.Equal(1, g.vasMeas2.ActiveSheet.ActiveRowIndex)
                 ' comment and exclude edits in the grid are saved to the reading
                 TypeCell(g.vasMeas2, 1, 10, "cuff loose")
@@ -191,7 +168,7 @@ Public Class GraphPrintTests
         Run(Sub()
                 Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
                 ClickCell(f.vasHistory, 0, 4)
-                ClickTool(f.tlbGraph, 4)
+                Press(f.tlbGraph.Buttons(4))
                 Dim g As EvtaLia.frmDspLongTrend = Open(Of EvtaLia.frmDspLongTrend)()
                 Assert.Null(Open(Of EvtaLia.frmDspGraph)())
                 Assert.Equal(12, g.vasMeas2.ActiveSheet.RowCount)
@@ -201,13 +178,13 @@ Public Class GraphPrintTests
                 WaitFor(Function() Readings(ids(3))(1).Exclude)
                 Dim t As Date = Now
                 AnswerPrintDialog()
-                ClickTool(g.tlbMain, 1)
+                Press(g.tlbMain.Buttons(1))
                 WaitPrinted(t, "Taro Test")
                 ' the section window from here redraws the long trend on save
-                ClickTool(g.tlbMain, 4)
+                Press(g.tlbMain.Buttons(4))
                 EvtaLia.modMain.fmChgSelSection.rdBtnArea2.Checked = True
                 EvtaLia.modMain.fmChgSelSection.btnSave.PerformClick()
-                Assert.Equal(1, Meas(ids(3)).AnalyzeMode)
+                Assert.Equal(1, Recording(ids(3)).AnalyzeMode)
                 Assert.Equal({Msg("M1047")}, Shown)
             End Sub)
     End Sub
@@ -217,10 +194,10 @@ Public Class GraphPrintTests
         Run(Sub()
                 Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
                 ClickCell(f.vasHistory, 2, 4)
-                ClickTool(f.tlbGraph, 4)
+                Press(f.tlbGraph.Buttons(4))
                 Dim t As Date = Now
                 AnswerPrintDialog()
-                ClickTool(Open(Of EvtaLia.frmDspGraph)().tlbMain, 1)
+                Press(Open(Of EvtaLia.frmDspGraph)().tlbMain.Buttons(1))
                 WaitPrinted(t, "12-01-2026 10:00 -> 12-02-2026 10:00")
                 Assert.Empty(Shown)
             End Sub)
@@ -231,9 +208,9 @@ Public Class GraphPrintTests
         Run(Sub()
                 Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
                 ClickCell(f.vasHistory, 2, 4)
-                ClickTool(f.tlbGraph, 4)
+                Press(f.tlbGraph.Buttons(4))
                 Dim g As EvtaLia.frmDspGraph = Open(Of EvtaLia.frmDspGraph)()
-                ClickTool(g.tlbMain, 4)
+                Press(g.tlbMain.Buttons(4))
                 Dim c As EvtaLia.frmChgSelSection = EvtaLia.modMain.fmChgSelSection
                 c.rdBtnArea2.Checked = True
                 c.hslBar1A.Value = 3
@@ -242,17 +219,17 @@ Public Class GraphPrintTests
                 c.hslBar2P.Value = 4
                 Answer("Cancel")
                 c.btnSave.PerformClick()
-                Assert.Equal(0, Meas(ids(1)).AnalyzeMode)
+                Assert.Equal(0, Recording(ids(1)).AnalyzeMode)
                 Answer("OK")
                 c.btnSave.PerformClick()
                 Assert.Equal(Msg("M1047"), Shown.Last())
-                Dim m As clsMeasMain.tMeasMain = Meas(ids(1))
+                Dim m As clsMeasMain.tMeasMain = Recording(ids(1))
                 Assert.Equal({1L, 12L, 4L}, {m.AnalyzeMode, m.PeriodAll, m.PeriodPart})
                 Assert.Equal({#2026-12-01 12:00:00#, #2026-12-01 14:00:00#}, {m.StartAll, m.StartPart})
                 Assert.EndsWith(Msg("L2081") & ":" & Msg("L2080"), g.Text)
                 ' from the patient window the saved section comes back
                 c.btnClose.PerformClick()
-                ClickTool(f.tlbGraph, 1)
+                Press(f.tlbGraph.Buttons(1))
                 Assert.Equal({3, 12}, {EvtaLia.modMain.fmChgSelSection.hslBar1A.Value, EvtaLia.modMain.fmChgSelSection.hslBar2A.Value})
             End Sub)
     End Sub
@@ -262,7 +239,7 @@ Public Class GraphPrintTests
         Run(Sub()
                 Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
                 ClickCell(f.vasHistory, 2, 4)
-                ClickTool(f.tlbGraph, 16)
+                Press(f.tlbGraph.Buttons(16))
                 Dim p As EvtaLia.frmSetPrint = EvtaLia.modMain.fmSetPrint
                 p.cmbLo3.SelectedIndex = 2
                 p.cmbHi3.SelectedIndex = 0
@@ -278,19 +255,19 @@ Public Class GraphPrintTests
                 EvtaLia.modMain.fmPreview.btnNext.PerformClick()
                 Assert.Equal("2 / 7", EvtaLia.modMain.fmPreview.lblPage.Text)
                 EvtaLia.modMain.fmPreview.btnClose.PerformClick()
-                ClickTool(f.tlbGraph, 16)
+                Press(f.tlbGraph.Buttons(16))
                 EvtaLia.modMain.fmSetPrint.chkOpt0.Checked = True
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
                 Assert.Equal("1 / 2", EvtaLia.modMain.fmPreview.lblPage.Text)
                 EvtaLia.modMain.fmPreview.btnClose.PerformClick()
                 ' print: the mini report (saved choice), then the full report
                 Dim t As Date = Now
-                ClickTool(f.tlbGraph, 17)
+                Press(f.tlbGraph.Buttons(17))
                 AnswerPrintDialog()
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
                 WaitPrinted(t, "Awake period")
                 t = Now
-                ClickTool(f.tlbGraph, 17)
+                Press(f.tlbGraph.Buttons(17))
                 EvtaLia.modMain.fmSetPrint.chkOpt0.Checked = False
                 AnswerPrintDialog()
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
@@ -311,7 +288,7 @@ Public Class GraphPrintTests
                     tS(i).Exclude = True
                     db.MeasSub.UpdateRecord(tS(i), CStr(tS(i).ID), CStr(ids(1)))
                 Next
-                Dim m As clsMeasMain.tMeasMain = Meas(ids(1))
+                Dim m As clsMeasMain.tMeasMain = Recording(ids(1))
                 m.AnalyzeMode = 1 : m.StartPart = #2026-12-01 12:00:00# : m.PeriodPart = 4
                 db.MeasMain.UpdateRecord2(m, CStr(m.ID))
                 ' {effective, excluded, mean SYS} for whole, partial, awake, asleep
@@ -340,12 +317,6 @@ Public Class GraphPrintTests
                 Assert.Empty(Shown)
             End Sub)
     End Sub
-
-    Friend Shared Function Meas(lID As Long) As clsMeasMain.tMeasMain
-        Dim t() As clsMeasMain.tMeasMain, n As Long
-        EvtaLia.modMain.objDB.MeasMain.GetData("WHERE ID = " & lID, t, n)
-        Return t(0)
-    End Function
 
     Friend Shared Function StdVal() As clsGraphStdVal.tGraphStdVal
         Dim t As clsGraphStdVal.tGraphStdVal, n As Long

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The monitor jobs from the main window (receive recordings with frmRcvData, send settings with frmSndData) with the
 ''' emulated monitor of the D2XX stand-in, whose memory file ABPM_MONITOR names.
@@ -39,14 +37,6 @@ Public Class MonitorJobTests
             Return EvtaLia.modMain.fmSndData
         End Get
     End Property
-
-    ''' <summary>Clicks a grid cell (column -1: the row header) as the mouse does.</summary>
-    Private Shared Sub ClickCell(ByVal vas As FarPoint.Win.Spread.FpSpread, ByVal nRow As Integer, ByVal nCol As Integer)
-        Dim f As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim r As Rectangle = CType(GetType(FarPoint.Win.Spread.FpSpread).GetMethod("CellRect", f).Invoke(vas, {nRow, Math.Max(nCol, 0)}), Rectangle)
-        Dim x As Integer = If(nCol < 0, r.Left - 4, r.Left + 4)
-        GetType(Control).GetMethod("OnMouseDown", f).Invoke(vas, {New MouseEventArgs(MouseButtons.Left, 1, x, r.Top + 4, 0)})
-    End Sub
 
     ''' <summary>Opens the receive wizard from the main menu and receives from the monitor (pages 0 and 1).</summary>
     Private Sub Receive(Optional ByVal nClear As Integer = 0, Optional ByVal nAdjust As Integer = 0)
@@ -162,15 +152,7 @@ Public Class MonitorJobTests
 
                 EvtaLia.modMain.fmMain.mnuItem22.PerformClick()
                 Dim fm As EvtaLia.frmDspPatient = EvtaLia.modMain.fmDspPatient
-                Dim nodes As New List(Of TreeNode)
-                Dim walk As Action(Of TreeNodeCollection) = Sub(c)
-                                                                For Each n As TreeNode In c
-                                                                    nodes.Add(n)
-                                                                    walk(n.Nodes)
-                                                                Next
-                                                            End Sub
-                walk(fm.trvGroup.Nodes)
-                fm.trvGroup.SelectedNode = nodes.Find(Function(n) CStr(n.Tag).StartsWith("Person") AndAlso CStr(n.Tag).EndsWith(":" & sID))
+                fm.trvGroup.SelectedNode = Node(fm.trvGroup.Nodes, "Person", sID)
                 Assert.Equal("UB-511USB", fm.vasHistory.ActiveSheet.GetText(0, 1))
                 ClickCell(fm.vasHistory, 0, 0)
                 Assert.Equal(2, fm.vasMeas.ActiveSheet.RowCount)

@@ -33,23 +33,6 @@ Public Class PatientTests
         Return tm(0).ID
     End Function
 
-    Private Shared Function Recording(nID As Long) As ControlDB.clsMeasMain.tMeasMain
-        Dim t() As ControlDB.clsMeasMain.tMeasMain = Nothing
-        Dim n As Long
-        objDB.MeasMain.GetData("WHERE ID = " & nID, t, n)
-        Return t(0)
-    End Function
-
-    ''' <summary>The tree node whose tag ends with ":id" of the given kind (Folder or Person).</summary>
-    Private Shared Function Node(nodes As TreeNodeCollection, sKind As String, nID As Long) As TreeNode
-        For Each n As TreeNode In nodes
-            If CStr(n.Tag).StartsWith(sKind) AndAlso CStr(n.Tag).EndsWith(":" & nID) Then Return n
-            Dim found As TreeNode = Node(n.Nodes, sKind, nID)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>Leaves a field: the field loses the focus, as when the user moves on.</summary>
     Private Shared Sub LeaveField(c As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
