@@ -116,6 +116,11 @@ Public Module AppRun
                     tBody.Dispose()
                     tBox.Dispose()
                     EvtaLia.modMain._Mutex.ReleaseMutex()
+                    ' The program leaves its drawing objects to the finalizer: they are finalized here, while this thread
+                    ' waits, and not beside the next run's drawing or after libgdiplus has shut down at exit (Mono crashes
+                    ' in GdipDeleteStringFormat then).
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
                 End Try
             End Sub)
         Shown.Clear()
