@@ -416,7 +416,7 @@ Partial Public Class frmDspPatient
         Me.vasMeas_Sheet1.Columns.Get(9).Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.vasMeas_Sheet1.Columns.Get(9).ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.vasMeas_Sheet1.Columns.Get(9).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
-        Me.vasMeas_Sheet1.Columns.Get(9).Locked = True
+        Me.vasMeas_Sheet1.Columns.Get(9).Locked = False
         Me.vasMeas_Sheet1.Columns.Get(9).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
         Me.vasMeas_Sheet1.Columns.Get(9).Width = 80.0!
         Me.vasMeas_Sheet1.Columns.Get(10).CellType = TextCellType22

@@ -125,6 +125,9 @@ Public Class PatientTests
                 Dim t() As ControlDB.clsMeasSub.tMeasSub = Nothing
                 objDB.MeasSub.GetData("WHERE MeasureID = " & nB, t, 0)
                 Assert.Equal("cuff loose", t(0).Comment)
+                ClickCell(f.vasMeas, 0, 9)
+                objDB.MeasSub.GetData("WHERE MeasureID = " & nB, t, 0)
+                Assert.True(t(0).Exclude)
             End Sub)
     End Sub
 
