@@ -164,7 +164,7 @@ Partial Public Class frmSearchAndExport
         'データの選択を行う時
         If rdbDate2.Checked = True Then
             '開始・終了日の前後を逆にした場合
-            If dtpEnd.Value < dtpStart.Value Then
+            If dtpEnd.Value.Date < dtpStart.Value.Date Then
                 MsgBox(rm.GetString("M1088"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
                 dtpStart.Focus()
                 Exit Sub

@@ -325,6 +325,12 @@ Public Class PatientTests
                 s.dtpEnd.Value = #1/11/2026#
                 s.btnSearch.PerformClick()
                 Assert.Equal(0, s.vasDisp2.ActiveSheet.RowCount)
+                s.dtpStart.Value = #1/10/2026 6:00:00 PM#
+                s.dtpEnd.Value = #1/10/2026 7:00:00 AM#
+                Shown.Clear()
+                s.btnSearch.PerformClick()
+                Assert.Empty(Shown)
+                Assert.Equal(1, s.vasDisp2.ActiveSheet.RowCount)
             End Sub)
     End Sub
 
