@@ -193,7 +193,9 @@ Public Class PatientTests
                 ClickNode(Node(f.trvGroup.Nodes, "Folder", nF))
                 Answer("OK")
                 Press(f.tlbBtnTree2)
+                Assert.Equal(Msg("M1040") & vbCr & Msg("M1041"), Shown.Last())
                 Assert.Empty(Folders("WHERE ID = " & nF))
+                Assert.Empty(Patients("WHERE ID = " & nP))
                 Assert.Null(Node(f.trvGroup.Nodes, "Folder", nF))
             End Sub)
     End Sub

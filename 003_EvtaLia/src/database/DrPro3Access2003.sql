@@ -72,6 +72,12 @@ CREATE TABLE Patient (
     UpdateDateTime DATETIME DEFAULT (datetime('now','localtime'))
 );
 
+-- Deleting a folder deletes its patients (the patient window deletes only the Folder row).
+CREATE TRIGGER FolderDeletePatient AFTER DELETE ON Folder
+BEGIN
+    DELETE FROM Patient WHERE FolderID = OLD.ID;
+END;
+
 CREATE TABLE Hospital (
     ID INTEGER PRIMARY KEY AUTOINCREMENT,
     LastName TEXT COLLATE NOCASE,
