@@ -90,9 +90,11 @@ Public Class SettingsTests
                 f.btnInsert.PerformClick()
                 Assert.Equal({"admin:30", "nurse:20"}, Accounts())
                 Assert.Equal("nurse", f.vasAccount.ActiveSheet.GetText(1, 0))
+                Assert.Equal(f.rdBtn1.Text, f.vasAccount.ActiveSheet.GetText(1, 2))
                 f.rdBtn2.Checked = True
                 f.btnUpdate.PerformClick()
                 Assert.Equal({"admin:30", "nurse:10"}, Accounts())
+                Assert.Equal(f.rdBtn2.Text, f.vasAccount.ActiveSheet.GetText(1, 2))
                 f.btnDelete.PerformClick()
                 Assert.Equal({"admin:30"}, Accounts())
                 Assert.Equal("", f.vasAccount.ActiveSheet.GetText(1, 0))
