@@ -149,7 +149,17 @@ Namespace FarPoint.Win.Spread
         Public Property ColumnCount As Integer
         Public Property FrozenRowCount As Integer
         Public Property FrozenColumnCount As Integer
+        Private eMode As OperationMode
         Public Property OperationMode As OperationMode
+            Get
+                Return eMode
+            End Get
+            Set(value As OperationMode)
+                ' A read-only sheet holds no selection.
+                If value = OperationMode.[ReadOnly] Then SelectedRows.Clear()
+                eMode = value
+            End Set
+        End Property
         Public Property SelectionPolicy As Model.SelectionPolicy
         Public Property SelectionUnit As Model.SelectionUnit
         Public Property HorizontalGridLine As GridLine

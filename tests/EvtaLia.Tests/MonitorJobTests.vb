@@ -201,6 +201,14 @@ Public Class MonitorJobTests
                 Answer("OK")
                 Rcv.btnDataSave.PerformClick()
                 Assert.Equal({#3/5/2024 2:37:00 PM#}, Recordings("K2").Select(Function(t) t.MeasDateTime))
+                ' Receive Another: the new readings come with nothing selected.
+                Rcv.btnNextRcv.PerformClick()
+                Rcv.btnNext.PerformClick()
+                WaitFor(Function() Rcv.btnNext.Enabled)
+                Rcv.btnNext.PerformClick()
+                Rcv.chkAllData.Checked = True
+                Rcv.btnNext.PerformClick()
+                Assert.Equal(Msg("M1089"), Shown.Last())
                 Dim n As Integer = Shown.Count
                 Rcv.btnClose.PerformClick()
                 Assert.Null(EvtaLia.modMain.fmRcvData)
