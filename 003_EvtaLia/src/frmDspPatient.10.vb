@@ -744,9 +744,10 @@ Partial Public Class frmDspPatient
             txtKarte.Focus()
             Exit Sub
         End If
+        Dim sKarte As String = tDataP(0).KarteNO
         tDataP(0).KarteNO = txtKarte.Text.Trim
 
-        UpdatePatientData(tDataP(0), True, True)
+        If UpdatePatientData(tDataP(0), True, True) = False Then tDataP(0).KarteNO = sKarte
         Exit Sub
     End Sub
 

@@ -84,6 +84,8 @@ Public Class PatientTests
                 LeaveField(f.txtKarte)
                 Assert.Contains(Msg("M1010") & vbCr & Msg("M1085"), Shown)
                 Assert.Single(Patients("WHERE KarteNo = 'K201'"))
+                LeaveField(f.txtAddress)
+                Assert.Equal({"K200", "K201"}, {Patients("WHERE ID = " & nP)(0).KarteNO, f.txtKarte.Text})
                 ClickCell(f.vasHistory, 0, 0)
                 f.cmbWpHH.SelectedIndex = f.cmbWpHH.FindString("07")
                 LeaveField(f.cmbWpHH)
