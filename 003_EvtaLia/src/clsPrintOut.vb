@@ -1336,13 +1336,13 @@ Public Class clsPrintOut
                 ' Statistics are computed only when at least one entry in the window is valid.
                 ' Otherwise all averages and deviations stay 0.
                 If nLp - Hp_S <> 0 Then
-                    ave_sys = Total_SYS / (_GraphData.Length - Hp_S)
-                    ave_dia = Total_DIA / (_GraphData.Length - Hp_S)
-                    ave_map = Total_MAP / (_GraphData.Length - Hp_S)
-                    ave_pul = Total_PUL / (_GraphData.Length - Hp_S)
+                    ave_sys = Total_SYS / (nLp - Hp_S)
+                    ave_dia = Total_DIA / (nLp - Hp_S)
+                    ave_map = Total_MAP / (nLp - Hp_S)
+                    ave_pul = Total_PUL / (nLp - Hp_S)
                     'Variance &Stand dev
                     For nCnt = 0 To _GraphData.Length - 1
-                        If _GraphData(nCnt).bExclude = False Then
+                        If Not (StartDate > _GraphData(nCnt).dtMeasDate Or _GraphData(nCnt).dtMeasDate >= EndDate) And _GraphData(nCnt).bExclude = False Then
                             sd_sys = sd_sys + ((_GraphData(nCnt).iSYS - ave_sys) ^ 2)
                             sd_dia = sd_dia + ((_GraphData(nCnt).iDIA - ave_dia) ^ 2)
                             sd_map = sd_map + ((_GraphData(nCnt).iMAP - ave_map) ^ 2)
@@ -1350,15 +1350,15 @@ Public Class clsPrintOut
                         End If
                     Next
                     'Variance
-                    sd_sys = Math.Sqrt(sd_sys / (_GraphData.Length - Hp_S - 1))
-                    sd_dia = Math.Sqrt(sd_dia / (_GraphData.Length - Hp_S - 1))
-                    sd_map = Math.Sqrt(sd_map / (_GraphData.Length - Hp_S - 1))
-                    sd_pul = Math.Sqrt(sd_pul / (_GraphData.Length - Hp_S - 1))
+                    sd_sys = Math.Sqrt(sd_sys / (nLp - Hp_S - 1))
+                    sd_dia = Math.Sqrt(sd_dia / (nLp - Hp_S - 1))
+                    sd_map = Math.Sqrt(sd_map / (nLp - Hp_S - 1))
+                    sd_pul = Math.Sqrt(sd_pul / (nLp - Hp_S - 1))
 
-                    se_sys = sd_sys / Math.Sqrt(_GraphData.Length - Hp_S)
-                    se_dia = sd_dia / Math.Sqrt(_GraphData.Length - Hp_S)
-                    se_map = sd_map / Math.Sqrt(_GraphData.Length - Hp_S)
-                    se_pul = sd_pul / Math.Sqrt(_GraphData.Length - Hp_S)
+                    se_sys = sd_sys / Math.Sqrt(nLp - Hp_S)
+                    se_dia = sd_dia / Math.Sqrt(nLp - Hp_S)
+                    se_map = sd_map / Math.Sqrt(nLp - Hp_S)
+                    se_pul = sd_pul / Math.Sqrt(nLp - Hp_S)
 
                     cv_sys = sd_sys / ave_sys * 100
                     cv_dia = sd_dia / ave_dia * 100
@@ -1421,8 +1421,8 @@ Public Class clsPrintOut
                 grRep.DrawString("Highest DiastolicValue:", Font2, Brushes.Black, 180, 475)
                 grRep.DrawString("Lowest  DiastolicValue:", Font2, Brushes.Black, 180, 490)
 
-                ' When every entry is excluded, dashes replace all figures.
-                If _GraphData.Length - Hp_S = 0 Then
+                ' When every entry in the window is excluded, dashes replace all figures.
+                If nLp - Hp_S = 0 Then
                     grRep.DrawString("---", Font2, Brushes.Black, 360, 280, SF3)
                     grRep.DrawString("---", Font2, Brushes.Black, 410, 280, SF3)
                     grRep.DrawString("---", Font2, Brushes.Black, 460, 280, SF3)
@@ -1499,8 +1499,8 @@ Public Class clsPrintOut
                     grRep.DrawString(Format(_GraphStdVal.HpAIS, "##0") & " / " & Format(_GraphStdVal.HpAID, "##0") & " mmHg", Font2, Brushes.Black, 425, 355)
                     grRep.DrawString(Format(_GraphStdVal.HpSIS, "##0") & " / " & Format(_GraphStdVal.HpSID, "##0") & " mmHg", Font2, Brushes.Black, 425, 370)
 
-                    grRep.DrawString(Format((Ex_cnt / (_GraphData.Length - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 400, SF3)
-                    grRep.DrawString(Format((Hp_D / (_GraphData.Length - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 415, SF3)
+                    grRep.DrawString(Format((Ex_cnt / (nLp - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 400, SF3)
+                    grRep.DrawString(Format((Hp_D / (nLp - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 415, SF3)
 
                     grRep.DrawString(Format(sys_min, "##0"), Font2, Brushes.Black, 375, 445, SF3)
                     grRep.DrawString(ChgDateFormatToString(dateSLSYS, sLang, sArea, True, True, False), Font2, Brushes.Black, 435, 445)

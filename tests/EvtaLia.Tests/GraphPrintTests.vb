@@ -260,6 +260,12 @@ Public Class GraphPrintTests
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
                 Assert.Equal("1 / 2", EvtaLia.modMain.fmPreview.lblPage.Text)
                 EvtaLia.modMain.fmPreview.btnClose.PerformClick()
+                ' whole period cut to 12 h (10:00-22:00): 10:30 excluded, the 22:00 reading (read, outside) at 200, SYS limit 120
+                Dim m As clsMeasMain.tMeasMain = Recording(ids(1)), tS() As clsMeasSub.tMeasSub = Readings(ids(1)), sv = StdVal()
+                m.PeriodAll = 12 : EvtaLia.modMain.objDB.MeasMain.UpdateRecord2(m, CStr(m.ID))
+                tS(1).Exclude = True : tS(24).OPp = 200 - tS(24).ODia
+                For Each i As Integer In {1, 24} : EvtaLia.modMain.objDB.MeasSub.UpdateRecord(tS(i), CStr(tS(i).ID), CStr(ids(1))) : Next
+                sv.HpAIS = 120 : EvtaLia.modMain.objDB.GraphStdVal.UpdateRecord(sv)
                 ' print: the mini report (saved choice), then the full report
                 Dim t As Date = Now
                 Press(f.tlbGraph.Buttons(17))
@@ -272,6 +278,9 @@ Public Class GraphPrintTests
                 AnswerPrintDialog()
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
                 WaitPrinted(t, "ABP Hourly Averages")
+                ' page 1 counts the window's 23 valid readings: MIN MEAN MAX SD SE, and 23 of 23 above the limit
+                Assert.Matches("SYSTOLIC +\(mmHg\) +130 +130 +130 +0\.00 +0\.00", PrintedSince(t))
+                Assert.Matches("Readings > SYS Limit\(s\): +100\.0 %", PrintedSince(t))
                 Assert.Single(Shown)
             End Sub)
     End Sub
