@@ -279,8 +279,9 @@ Public Class GraphPrintTests
                 EvtaLia.modMain.fmSetPrint.btnPrint.PerformClick()
                 WaitPrinted(t, "ABP Hourly Averages")
                 ' page 1 counts the window's 23 valid readings: MIN MEAN MAX SD SE, and 23 of 23 above the limit
-                Assert.Matches("SYSTOLIC +\(mmHg\) +130 +130 +130 +0\.00 +0\.00", PrintedSince(t))
-                Assert.Matches("Readings > SYS Limit\(s\): +100\.0 %", PrintedSince(t))
+                Dim sPrinted As String = PrintedSince(t)
+                Assert.Matches("SYSTOLIC +\(mmHg\) +130 +130 +130 +0\.00 +0\.00", sPrinted)
+                Assert.Matches("Readings > SYS Limit\(s\): +100\.0 %", sPrinted)
                 Assert.Single(Shown)
             End Sub)
     End Sub
