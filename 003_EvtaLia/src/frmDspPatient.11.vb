@@ -960,7 +960,7 @@ Partial Public Class frmDspPatient
                 ' DspPatientMeas has already picked the last selected row, but the index was reset
                 ' to -1 above, so after this loop a row is active only when its date matches.
                 ' Column 7 holds the full date string written by DspPatientMeas and is parsed back
-                ' here for the comparison.
+                ' here; the search list shows no seconds, so the two compare to the minute.
                 For i = 0 To vas.ActiveSheet.RowCount - 1
 
                     '日付を変更
@@ -968,7 +968,7 @@ Partial Public Class frmDspPatient
                                     sLang, sArea)
 
                     ' Rows are sorted newest first, so with equal times the topmost row is taken.
-                    If dt = dtMeasDate Then
+                    If Format(dt, "yyyyMMddHHmm") = Format(dtMeasDate, "yyyyMMddHHmm") Then
                         '該当する日付のデータが見つかりました
                         vas.ActiveSheet.ActiveRowIndex = i
 

@@ -35,6 +35,10 @@ Namespace Global.System.Data.OleDb
             csSqlite("FailIfMissing") = "True"
             Sqlite = New Mono.Data.Sqlite.SqliteConnection(csSqlite.ConnectionString)
             Sqlite.Open()
+            ' The database's folder trigger deletes sub-folders through itself (DrPro3Access2003.sql).
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("PRAGMA recursive_triggers = ON", Sqlite)
+                cmd.ExecuteNonQuery()
+            End Using
         End Sub
 
         Public Sub Close()

@@ -72,10 +72,12 @@ CREATE TABLE Patient (
     UpdateDateTime DATETIME DEFAULT (datetime('now','localtime'))
 );
 
--- Deleting a folder deletes its patients (the patient window deletes only the Folder row).
+-- Deleting a folder deletes its patients and the folders below it (the patient window deletes
+-- only the Folder row); the Jet stand-in turns on recursive_triggers, so this fires at each depth.
 CREATE TRIGGER FolderDeletePatient AFTER DELETE ON Folder
 BEGIN
     DELETE FROM Patient WHERE FolderID = OLD.ID;
+    DELETE FROM Folder WHERE ParentID = OLD.ID;
 END;
 
 CREATE TABLE Hospital (
