@@ -63,6 +63,9 @@ Public Class clsControlDB
       MeasSub = Nothing
       SetLang = Nothing
       DBVersion = Nothing
+      If disposing AndAlso Not sqlCn Is Nothing Then
+         sqlCn.Close()
+      End If
       sqlCn = Nothing
    End Sub
 
