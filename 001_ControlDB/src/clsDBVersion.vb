@@ -170,7 +170,6 @@ Public Class clsDBVersion
 
         sSql = UpdateSQL
 
-        Dim sDBVer As String = tData.DBVer.Trim
         sSql = sSql + "DBVer = ?,"
 
         If Mid(sSql, sSql.Length, 1) = "," Then
@@ -178,6 +177,7 @@ Public Class clsDBVersion
         End If
 
         Try
+            Dim sDBVer As String = tData.DBVer.Trim
             sqlCmd = New OleDbCommand(sSql, sqlConn)
             sqlCmd.Parameters.AddWithValue("@DBVer", sDBVer)
             sqlCmd.ExecuteNonQuery()
