@@ -255,7 +255,8 @@ Public Class clsFolder
         If sMeasMode <> Nothing AndAlso Not IsNumeric(sMeasMode) Then Return False
 
         Try
-            sqlDa = New OleDbDataAdapter("SELECT * FROM Folder WHERE ParentID = " & sParentID.Trim, sqlConn)
+            sqlDa = New OleDbDataAdapter("SELECT * FROM Folder WHERE ID = ? AND ParentID = " & sParentID.Trim, sqlConn)
+            sqlDa.SelectCommand.Parameters.AddWithValue("@ID", sID.Trim)
             sqlDa.Fill(dset, TBL_NAME)
 
             'Create Command Builder to generate Update Command
@@ -267,10 +268,10 @@ Public Class clsFolder
                 rowTbl.BeginEdit()
 
                 '*** Change data
-                rowTbl.Item("Name") = sName.Trim
+                If sName <> Nothing Then rowTbl.Item("Name") = sName.Trim
 
                 '*** Change data
-                rowTbl.Item("MeasMode") = Val(sMeasMode.Trim)
+                If sMeasMode <> Nothing Then rowTbl.Item("MeasMode") = Val(sMeasMode.Trim)
 
                 '*** Change data
                 rowTbl.EndEdit()
@@ -307,6 +308,8 @@ Public Class clsFolder
 
             'Create Command Builder to generate Update Command when parent has changed
             sqlCb = New OleDbCommandBuilder(sqlDa)
+
+            Erase tData
 
             For Each rowTbl In dset.Tables(TBL_NAME).Rows
 
