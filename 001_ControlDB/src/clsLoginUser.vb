@@ -56,13 +56,17 @@ Public Class clsLoginUser
 
     Readonly Property LastLoginDateTime() As Date
         Get
-            LastLoginDateTime = CDate(vbNullString & sqlDr("LastLoginDateTime"))
+            If Not IsDBNull(sqlDr("LastLoginDateTime")) Then
+                LastLoginDateTime = CDate(sqlDr("LastLoginDateTime"))
+            End If
         End Get
     End Property
 
     Readonly Property LastLogoutDateTime() As Date
         Get
-            LastLogoutDateTime = CDate(vbNullString & sqlDr("LastLogoutDateTime"))
+            If Not IsDBNull(sqlDr("LastLogoutDateTime")) Then
+                LastLogoutDateTime = CDate(sqlDr("LastLogoutDateTime"))
+            End If
         End Get
     End Property
 
