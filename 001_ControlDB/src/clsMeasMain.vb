@@ -460,6 +460,7 @@ Public Class clsMeasMain
         If Mid(sSQL, sSQL.Length, 1) = "," Then
             Mid(sSQL, sSQL.Length, 1) = " "
         End If
+        Try
         If sID <> Nothing Then
             If sID.Trim <> Nothing Then
                 sCondition = sCondition & "ID = " & CLng(sID.Trim)
@@ -489,7 +490,6 @@ Public Class clsMeasMain
             Mid(sSQL, sSQL.Length, 1) = " "
         End If
 
-        Try
             sqlCmd.Connection = sqlConn
             sqlCmd.CommandText = sSQL
             sqlCmd.ExecuteNonQuery()
