@@ -357,10 +357,11 @@ Public Class clsMeasModeMain
             cb = New OleDbCommandBuilder(da)
 
             '// 取得データを配列に格納
+            Erase tData
             For Each dr In ds.Tables(TBL_NAME).Rows
 
-                ' The array grows by one element per row. With no rows tData is left unchanged,
-                ' and no count is returned, so earlier contents can remain.
+                ' The array grows by one element per row. With no rows tData is Nothing,
+                ' and no count is returned.
                 ReDim Preserve tData(nCnt)
                 With tData(nCnt)
                     .ID = CType("" & dr("ID"), Long)
