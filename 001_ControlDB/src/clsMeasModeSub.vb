@@ -291,15 +291,16 @@ Public Class clsMeasModeSub
         Dim sSQL As String
 
         sSQL = UpdateSQL & "TimeInterval = " & ChgObjToSqlStr(nTimeInterval) & _
-                          "UpdateTime = " & Now()
+                          "UpdateDateTime = " & ChgObjToSqlStr(Now())
 
         If Mid(sSQL, sSQL.Length, 1) = "," Then Mid(sSQL, sSQL.Length, 1) = " "
         ' The row is found by ID and TimeStart together. TimeStart itself is never changed by this
         ' method.
-        sSQL &= " WHERE ID = " & lnID.ToString() & " AND TimeStart = " & dtTimeStart
+        sSQL &= " WHERE ID = " & lnID.ToString() & " AND TimeStart = ?"
 
         Try
             sqlCmd = New OleDbCommand(sSQL, sqlConn)
+            sqlCmd.Parameters.Add("@TimeStart", OleDbType.Date).Value = dtTimeStart
             sqlCmd.ExecuteNonQuery()
         Catch exp As Exception
             sErr = exp.Message
