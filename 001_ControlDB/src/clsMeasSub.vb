@@ -327,6 +327,7 @@ Public Class clsMeasSub
             Mid(sSql, sSql.Length, 1) = " "
         End If
 
+        Try
         'キー項目の設定
         If sID <> Nothing AndAlso sID.Trim <> Nothing Then
             ' Keys are built as integers the same way as in DeleteRecord. When both keys are given
@@ -342,7 +343,6 @@ Public Class clsMeasSub
         End If
         sSql &= IIf(sWhere = "", "", " WHERE " & sWhere)
 
-        Try
             'レコードの更新
             sqlComm = New OleDbCommand(sSql, sqlConn)
             ' Positional binding applies here too. These must follow the SET list in sSql, with
@@ -534,7 +534,7 @@ Public Class clsMeasSub
                     tData(i).OError = "" & .Item("OError")
                     tData(i).OEcode = "" & .Item("OEcode")
                     tData(i).KODataID = "" & .Item("KODataID")
-                    tData(i).CreateDateTime = "" & .Item("UpdateDateTime")
+                    tData(i).CreateDateTime = "" & .Item("CreateDateTime")
                     tData(i).UpdateDateTime = "" & .Item("UpdateDateTime")
                     i += 1
                 End With
