@@ -49,10 +49,12 @@ Module modCommon
             Return lResult
         End If
 
-        ' TypeName gives the Visual Basic name, so a DateTime arrives as Date. Any type not
-        ' listed, such as Decimal, Short or DBNull, matches no case and the function returns
-        ' Nothing.
+        ' TypeName gives the Visual Basic name, so a DateTime arrives as Date. A DBNull
+        ' becomes NULL, like Nothing. Any type not listed matches no case and the function
+        ' returns Nothing.
         Select Case TypeName(objTmp)
+            Case "DBNull"
+                lResult = "NULL,"
             Case "String"
                 If objTmp = "" Then
                     lResult = "NULL,"
@@ -72,9 +74,11 @@ Module modCommon
                             CDate(objTmp).Day.ToString("00") & "/" & _
                             CDate(objTmp).Year.ToString("0000") & _
                             " " & Format(CDate(objTmp), "HH:mm:ss") & "#,"
-            Case "Integer", "Long", "Single", "Double", "Byte"
+            Case "Integer", "Long", "Single", "Double", "Byte", "Short"
                 dTmp = Val(objTmp)
                 lResult = dTmp.ToString & ","
+            Case "Decimal"
+                lResult = CDec(objTmp).ToString & ","
         End Select
         Return lResult
     End Function
