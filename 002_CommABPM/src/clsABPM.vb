@@ -95,6 +95,22 @@ Public Class clsABPM
 
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            If Not mTM2431 Is Nothing Then
+                mTM2431.Dispose()
+                mTM2431 = Nothing
+            End If
+            If Not mUA767 Is Nothing Then
+                mUA767.Dispose()
+                mUA767 = Nothing
+            End If
+            If Not m511USB Is Nothing Then
+                m511USB.Dispose()
+                m511USB = Nothing
+            End If
+            If _FT_Handle <> 0 Then
+                D2XX_Unit_NET.FT_Close(_FT_Handle)
+                _FT_Handle = 0
+            End If
             If Not (components Is Nothing) Then
                 GC.SuppressFinalize(Me)
                 components.Dispose()
@@ -134,7 +150,7 @@ Public Class clsABPM
         Static nRetryCnt As Integer
         Dim bRet As Boolean
 
-        ' Exceptions from probing are swallowed by the empty Catch; any retry count already added
+        ' Exceptions from probing are logged by the Catch; any retry count already added
         ' by JudgesABPM stays. Finally re-enables the timer on every path, including Exit Sub.
         Try
             ' The timer stays off while the blocking serial exchange runs. After the first tick
@@ -158,6 +174,7 @@ Public Class clsABPM
                 nRetryCnt = 0
             End If
         Catch ex As Exception
+            WriteLogFile("Err tmrWait_Tick:" & ex.Message)
         Finally
             tmrWait.Enabled = True
         End Try
@@ -246,6 +263,7 @@ Public Class clsABPM
                 If ftStatus <> 0 Then
                     WriteLogFile("Err CheckConnectUSB:FT_GetDeviceInfo:" & Format(ftStatus))
                     D2XX_Unit_NET.FT_Close(_FT_Handle)
+                    _FT_Handle = 0
                     Return False
                 End If
 
@@ -600,8 +618,8 @@ Public Class clsABPM
                             ' Each field is two ASCII hex digits: the characters "1" and "7" give
                             ' &H17 = 23, and the highest pair "FF" gives 255, which still fits a
                             ' Byte. A non-hex character throws InvalidCastException. That
-                            ' exception reaches the tick handler's empty Catch and ends the pass
-                            ' silently.
+                            ' exception reaches the tick handler's Catch, which logs it and ends
+                            ' the pass.
                             .nMode = CInt("&H" & Chr(bRcv(19)) & Chr(bRcv(20)))
                             .hour1 = CInt("&H" & Chr(bRcv(23)) & Chr(bRcv(24)))
                             .min1 = CInt("&H" & Chr(bRcv(25)) & Chr(bRcv(26)))
@@ -914,7 +932,7 @@ Public Class clsABPM
         ElseIf UBound(bRcv, 1) < 25 Then
             sErr = "Err GetMachTime:Lenght of Recieved Message is incomplete"
             WriteLogFile(sErr)
-        ElseIf Not (bRcv(6) = 2) Or Not (bRcv(7) = 68) Or (Not ((Not (bRcv(13) = 65)) = bRcv(14))) = 48 Then
+        ElseIf Not (bRcv(6) = 2) Or Not (bRcv(7) = 68) Or Not (bRcv(13) = 65) Or Not (bRcv(14) = 48) Then
             sErr = "Err GetMachTime:Message is not right"
             WriteLogFile(sErr)
         ElseIf Not ChkBcc(bRcv, 6) Then
@@ -969,8 +987,8 @@ Public Class clsABPM
             ci = New System.Globalization.CultureInfo(sCulture, True)
 
             ' Each branch builds the string in the same order as its pattern, so the parsed
-            ' DateTime is the same whatever the culture. For "ru" or any other language dtMachTime
-            ' keeps the value the caller passed in, yet the method still returns True.
+            ' DateTime is the same whatever the culture. "ru" or any other language builds the date
+            ' from the fields directly.
             Select Case sLang
                 Case "ja"
                     dtMachTime = DateTime.ParseExact(sYear & "/" & sMonth & "/" & sDay & " " & sHour & ":" & sMin & ":00", "yyyy/MM/dd HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
@@ -983,7 +1001,8 @@ Public Class clsABPM
                     End Select
                 Case "fr", "es"
                     dtMachTime = DateTime.ParseExact(sDay & "-" & sMonth & "-" & sYear & " " & sHour & ":" & sMin & ":00", "dd-MM-yyyy HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
-                Case "ru"
+                Case Else
+                    dtMachTime = New Date(CInt(sYear), CInt(sMonth), CInt(sDay), CInt(sHour), CInt(sMin), 0)
             End Select
 
             bRet = True
