@@ -217,7 +217,7 @@ Public Class clsTM2431
 
         If Buff(6) <> &H2 Or _
             Buff(7) <> &H44 Or _
-            Buff(13) <> &H41 <> Buff(14) = &H30 Then
+            Buff(13) <> &H41 Or Buff(14) <> &H30 Then
             sErr = "Err GetMachTime:Message is not right"
             WriteLogFile(sErr)
             Exit Function
@@ -285,8 +285,8 @@ Public Class clsTM2431
                                                 "dd-MM-yyyy HH:mm:00", objCultureInfo, _
                                                 Globalization.DateTimeStyles.NoCurrentDateDefault)
 
-            Case "ru"
-
+            Case Else
+                dtMachTime = New Date(CInt(year), CInt(month), CInt(day), CInt(hour), CInt(minute), 0)
         End Select
 
         GetMachTime = True
@@ -787,6 +787,12 @@ Public Class clsTM2431
 
         ' Frame bytes 4-7 (Buff(10)-Buff(13)) hold the byte count of all records as four ASCII hex
         ' digits. For example "0","0","B","0" gives 176, which is 8 records of 22 bytes.
+        If UBound(Buff) < 13 Then
+            sErr = "Err GetMeasData:Lenght of Recieved Message is incomplete"
+            WriteLogFile(sErr)
+            Exit Function
+        End If
+
         nCnt = CInt("&H" & Chr(Buff(10)).ToString & Chr(Buff(11)).ToString _
                                     & Chr(Buff(12)).ToString & Chr(Buff(13)).ToString)
 
