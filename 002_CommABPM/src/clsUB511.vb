@@ -309,7 +309,7 @@ EXIT_FUNC:
             WriteLogFile(sErr)
             Exit Function
         End If
-        If iRetMsg(6) <> &H2S Or iRetMsg(7) <> &H44S Or iRetMsg(13) <> &H41S <> iRetMsg(14) = &H30S Then
+        If iRetMsg(6) <> &H2S Or iRetMsg(7) <> &H44S Or iRetMsg(13) <> &H41S Or iRetMsg(14) <> &H30S Then
             sErr = "Err GetMachTime:Message is not right"
             WriteLogFile(sErr)
             Exit Function
@@ -360,7 +360,8 @@ EXIT_FUNC:
                 End Select
             Case "fr", "es"
                 dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
-            Case "ru"
+            Case Else
+                dtMachTime = New Date(CInt(sYy), CInt(sMo), CInt(sDd), CInt(sHh), CInt(sMm), 0)
         End Select
 
         GetMachTime = True
@@ -390,16 +391,16 @@ EXIT_FUNC:
         sHh = Right("00" + Hex(CInt(Format(dtSet, "HH"))), 2)
         sNn = Right("00" + Hex(CInt(Format(dtSet, "mm"))), 2)
 
-        MsgSetTime2(9) = CInt("&H" + Left(sYy, 1))
-        MsgSetTime2(10) = CInt("&H" + Right(sYy, 1))
-        MsgSetTime2(11) = CInt("&H" + Left(sMm, 1))
-        MsgSetTime2(12) = CInt("&H" + Right(sMm, 1))
-        MsgSetTime2(13) = CInt("&H" + Left(sDd, 1))
-        MsgSetTime2(14) = CInt("&H" + Right(sDd, 1))
-        MsgSetTime2(15) = CInt("&H" + Left(sHh, 1))
-        MsgSetTime2(16) = CInt("&H" + Right(sHh, 1))
-        MsgSetTime2(17) = CInt("&H" + Left(sNn, 1))
-        MsgSetTime2(18) = CInt("&H" + Right(sNn, 1))
+        MsgSetTime2(9) = Asc(Left(sYy, 1))
+        MsgSetTime2(10) = Asc(Right(sYy, 1))
+        MsgSetTime2(11) = Asc(Left(sMm, 1))
+        MsgSetTime2(12) = Asc(Right(sMm, 1))
+        MsgSetTime2(13) = Asc(Left(sDd, 1))
+        MsgSetTime2(14) = Asc(Right(sDd, 1))
+        MsgSetTime2(15) = Asc(Left(sHh, 1))
+        MsgSetTime2(16) = Asc(Right(sHh, 1))
+        MsgSetTime2(17) = Asc(Left(sNn, 1))
+        MsgSetTime2(18) = Asc(Right(sNn, 1))
 
         ' AddBcc runs after the fields are filled so the check byte covers the new values.
         AddBcc(MsgSetTime1)
