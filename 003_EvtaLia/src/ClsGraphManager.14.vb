@@ -262,7 +262,7 @@ Partial Public Class clsGraphManager
                                 Case 1, 10, 20
                                     If dItv20min.Hour = 0 And dItv20min.Minute = 0 And dItv20min.Second = 0 Then _
                                         gr.DrawString(Format(DateAdd(DateInterval.Hour, i, d50End), "M/d"), Font7, System.Drawing.Brushes.Black, iBaseX, _
-                                              iY - Margin_Bottom + 20, strFmt1)
+                                              Margin_Top + H * No + nGrfHeight + 8, strFmt1)
                             End Select
                         Case 4
                             dItv20min = DateAdd(DateInterval.Hour, i, d50End)
@@ -552,6 +552,22 @@ Partial Public Class clsGraphManager
         Catch ex As Exception
             ' Any failure stops drawing here; whatever was already drawn stays on gr.
             MsgBox("clsGraphManager:Init_PrintTrend:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            Font8.Dispose()
+            Font7.Dispose()
+            Font6.Dispose()
+            strFmt1.Dispose()
+            strFmt2.Dispose()
+            strFmt3.Dispose()
+            penRed3.Dispose()
+            Pen1_0.Dispose()
+            Pen0_5.Dispose()
+            PenRed.Dispose()
+            Pen3_0.Dispose()
+            Pen1_5.Dispose()
+            Pen0_5_grey.Dispose()
+            Pen0_1_grey.Dispose()
+            Brush.Dispose()
         End Try
     End Sub
 
