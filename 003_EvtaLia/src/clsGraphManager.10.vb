@@ -48,11 +48,10 @@ Partial Public Class clsGraphManager
             End If
 
             If sStartA = "" Then
-                ' The text from dtMeasDate must match the layout ParseExact expects below.
-                ' Otherwise it throws and the catch reports it.
+                ' The start is the first reading's date and hour, taken directly from dtMeasDate.
                 sStartA = _MeasureResult(0).dtMeasDate
 
-                dtStartTime = DateTime.ParseExact(sStartA, ChgDateFormatNo(sLang, sArea) & " HH:mm:ss", ciJp, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                dtStartTime = _MeasureResult(0).dtMeasDate.Date.AddHours(_MeasureResult(0).dtMeasDate.Hour)
                 dtStartTime = DateAdd(DateInterval.Minute, -dtStartTime.Minute, dtStartTime)
                 dtStartTime = DateAdd(DateInterval.Second, -dtStartTime.Second, dtStartTime)
             Else
@@ -288,6 +287,12 @@ Partial Public Class clsGraphManager
         Catch ex As Exception
             ' Any error stops drawing partway, and the totals are then not drawn.
             MsgBox("clsGraphManager:DataGraph_HBI:" & ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            aTimePen.Dispose()
+            DataPen.Dispose()
+            Font.Dispose()
+            Font2.Dispose()
+            sFormat.Dispose()
         End Try
 
     End Sub
