@@ -122,7 +122,7 @@ Partial Public Class clsGraphManager
                 AreaSize = ((fAB - fAX) * (DateDiff(DateInterval.Second, dtX, dtDivide) / 3600)) / 2
             ElseIf Not bMode And (DataBefore < fAB And DataAfter >= fAC) Then
                 'HBISettingの下部 AB部直線
-                AreaSize = (fAB - DataBefore + (fAC - fAX)) / 2 * (DateDiff(DateInterval.Second, dtBefore, dtDivide) / 3600)
+                AreaSize = (fAB - DataBefore + (fAB - fAX)) / 2 * (DateDiff(DateInterval.Second, dtBefore, dtDivide) / 3600)
             ElseIf Not bMode And (DataBefore < fAB And DataAfter < fAC) Then
                 'HBISettingの下部 AB,BC部直線
                 If DataBefore >= DataAfter Then
@@ -134,7 +134,7 @@ Partial Public Class clsGraphManager
                     'AB,AC
                     dtX = FxY(dtBefore, DataBefore, dtDivide, fAX, fAB)
                     AreaSize = ((fAB - DataBefore) * (DateDiff(DateInterval.Second, dtBefore, dtX) / 3600)) / 2
-                    AreaSize = AreaSize + (fAC - DataAfter + (fAC - fAX)) / 2 * (DateDiff(DateInterval.Second, dtDivide, dtX) / 3600)
+                    AreaSize = AreaSize + (fAC - DataAfter + (fAC - fAX)) / 2 * (DateDiff(DateInterval.Second, dtDivide, dtAfter) / 3600)
                 End If
             End If
         ElseIf fAX < HBISettingLo Then
@@ -148,8 +148,8 @@ Partial Public Class clsGraphManager
                 AreaSize = ((DataAfter - fAC) * (DateDiff(DateInterval.Second, dtX, dtAfter) / 3600)) / 2
             ElseIf Not bMode And (DataBefore >= fAB And DataAfter < fAC) Then
                 dtX = FxY(dtBefore, DataBefore, dtDivide, fAX, fAB)
-                AreaSize = ((fAB - fAX) * (DateDiff(DateInterval.Second, dtBefore, dtX) / 3600)) / 2
-                AreaSize = AreaSize + (fAC - DataAfter) * (DateDiff(DateInterval.Second, dtDivide, dtAfter) / 3600) / 2
+                AreaSize = ((fAB - fAX) * (DateDiff(DateInterval.Second, dtX, dtDivide) / 3600)) / 2
+                AreaSize = AreaSize + (fAC - fAX + (fAC - DataAfter)) / 2 * (DateDiff(DateInterval.Second, dtDivide, dtAfter) / 3600)
             ElseIf Not bMode And (DataBefore < fAB And DataAfter >= fAC) Then
                 AreaSize = (fAB - DataBefore + (fAB - fAX)) / 2 * (DateDiff(DateInterval.Second, dtBefore, dtDivide) / 3600)
                 dtX = FxY(dtDivide, fAX, dtAfter, DataAfter, fAC)
@@ -357,7 +357,7 @@ Partial Public Class clsGraphManager
             ' The 30 px taken off leaves room for the 00:00 label right of the circle.
             iWidth = iWidth - 30
             ' The smaller of width and height sets the diameter, so the circle fits both ways.
-            If iWidth < iHeight Then
+            If iWidth <= iHeight Then
                 radious = iWidth
             ElseIf iHeight < iWidth Then
                 radious = iHeight
@@ -419,6 +419,13 @@ Partial Public Class clsGraphManager
 
         Catch ex As Exception
             MsgBox("clsGraphManager:Init_Circadian:" + ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            pBlack.Dispose()
+            pBlackDot.Dispose()
+            pGray.Dispose()
+            pGrayDot.Dispose()
+            drawFont.Dispose()
+            drawFormat.Dispose()
         End Try
 
 
