@@ -166,10 +166,10 @@ Partial Public Class clsGraphManager
                 nPeriodA = 24
             End If
             ' With no start given, the first measurement's time is cut back to the whole hour, so
-            ' 07:42:15 becomes 07:00:00. The text must match ChgDateFormatNo's format plus "
+            ' 07:42:15 becomes 07:00:00. A given start must match ChgDateFormatNo's format plus "
             ' HH:mm:ss", or ParseExact throws and the Catch reports it.
             If sStartA = "" Then
-                sStartA = CStr(_MeasureResult(0).dtMeasDate)
+                sStartA = _MeasureResult(0).dtMeasDate.ToString(modMain.ChgDateFormatNo(modMain.sLang, modMain.sArea) & " HH:mm:ss", objCultreInfo)
                 dT = System.DateTime.ParseExact(sStartA, modMain.ChgDateFormatNo(modMain.sLang, modMain.sArea) & " HH:mm:ss", objCultreInfo, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
                 dT = DateAdd(DateInterval.Minute, 0 - dT.Minute, dT)
                 dT = DateAdd(DateInterval.Second, 0 - dT.Second, dT)
@@ -410,7 +410,7 @@ Partial Public Class clsGraphManager
             iW = iW - 30
             If iW < iH Then 'horizon
                 bufSY = iW
-            ElseIf iH < iW Then ' vertical
+            Else ' vertical
                 bufSY = iH
             End If
             bufSY = bufSY / 2
@@ -483,8 +483,8 @@ Partial Public Class clsGraphManager
                 AmpUpSY = Math.Sqrt(dMaxVal) - Math.Sqrt(dP1cSY ^ 2 + dP1sSY ^ 2)
                 AmpLoSY = Math.Sqrt(dP1cSY ^ 2 + dP1sSY ^ 2) - Math.Sqrt(dMinVal)
                 dAng = Math.Atan2(dP1sSY, dP1cSY)
-                If dAng > dAngMax Then dAng = dAng - 2 * Math.PI
-                If dAng < dAngMax Then dAng = dAng + 2 * Math.PI
+                If dAng > dAngMax + Math.PI Then dAng = dAng - 2 * Math.PI
+                If dAng < dAngMax - Math.PI Then dAng = dAng + 2 * Math.PI
                 ' 229.18 ≈ 1440/(2π) converts radians into minutes of clock time, so 0.1 rad is
                 ' about 23 minutes.
                 PhaseUpSY = (dAngMax - dAng) * 229.18
@@ -545,8 +545,8 @@ Partial Public Class clsGraphManager
                 AmpUpDI = Math.Sqrt(dMaxVal) - Math.Sqrt(dP1cDI ^ 2 + dP1sDI ^ 2)
                 AmpLoDI = Math.Sqrt(dP1cDI ^ 2 + dP1sDI ^ 2) - Math.Sqrt(dMinVal)
                 dAng = Math.Atan2(dP1sDI, dP1cDI)
-                If dAng > dAngMax Then dAng = dAng - 2 * Math.PI
-                If dAng < dAngMax Then dAng = dAng + 2 * Math.PI
+                If dAng > dAngMax + Math.PI Then dAng = dAng - 2 * Math.PI
+                If dAng < dAngMax - Math.PI Then dAng = dAng + 2 * Math.PI
                 PhaseUpDI = (dAngMax - dAng) * 229.18
                 PhaseLoDI = (dAng - dAngMin) * 229.18
             End If
@@ -603,8 +603,8 @@ Partial Public Class clsGraphManager
                 AmpUpPR = Math.Sqrt(dMaxVal) - Math.Sqrt(dP1cPR ^ 2 + dP1sPR ^ 2)
                 AmpLoPR = Math.Sqrt(dP1cPR ^ 2 + dP1sPR ^ 2) - Math.Sqrt(dMinVal)
                 dAng = Math.Atan2(dP1sPR, dP1cPR)
-                If dAng > dAngMax Then dAng = dAng - 2 * Math.PI
-                If dAng < dAngMax Then dAng = dAng + 2 * Math.PI
+                If dAng > dAngMax + Math.PI Then dAng = dAng - 2 * Math.PI
+                If dAng < dAngMax - Math.PI Then dAng = dAng + 2 * Math.PI
                 PhaseUpPR = (dAngMax - dAng) * 229.18
                 PhaseLoPR = (dAng - dAngMin) * 229.18
             End If
@@ -719,6 +719,10 @@ Partial Public Class clsGraphManager
             MsgBox("clsGraphManager:" & "DataGraph_Circadian" & ":" & ex.Message,
                    MsgBoxStyle.Critical, modMain.rm.GetString("C4"))
 
+        Finally
+            fntGrid.Dispose()
+            penSY.Dispose()
+            StrFmt.Dispose()
         End Try
 
     End Sub
