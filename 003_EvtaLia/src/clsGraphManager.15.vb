@@ -93,6 +93,8 @@ Partial Public Class clsGraphManager
 		Catch excp As Exception
 			' Anything drawn before a failure stays on gr.
 			MsgBox("clsGraphManager:DataGraph_PrintTrend:" & excp.Message, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, rm.GetString("C4"))
+		Finally
+			Color_SYS.Dispose()
 		End Try
 		
 	End Sub
