@@ -210,7 +210,7 @@ Partial Public Class clsGraphManager
 
 			For i = 0 To i2 - 1
 				Y = Margin_Top + (iY - (Margin_Top + Margin_Bottom)) / i2 * i
-				gr.DrawLine(gridpen, Margin_Right, Y, iX - Margin_Left, Y)
+				gr.DrawLine(gridpen, Margin_Left, Y, iX - Margin_Right, Y)
 				' Labels count down from the top: Y1_Low 0 and Y1_Max 200 give 200 at i 0 and
 				' steps of 20; the loop stops before the bottom, which is labelled after it.
 				gr.DrawString(Format(_GraphDrawInfo.Y1_Low + ((_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) / 10) * (i2 - i), "##0"), fFont, Drawing.Brushes.Black, Margin_Left - 3, Y - 5, StringFmt2)
@@ -299,8 +299,8 @@ Partial Public Class clsGraphManager
 			End If
 
 			'目盛りの描画(グラフ外枠部分)
-			gr.DrawLine(axispen, Margin_Right, Margin_Top, Margin_Right, iY - Margin_Bottom)
-			gr.DrawLine(axispen, Margin_Right, iY - Margin_Bottom, iX - Margin_Left, iY - Margin_Bottom)
+			gr.DrawLine(axispen, Margin_Left, Margin_Top, Margin_Left, iY - Margin_Bottom)
+			gr.DrawLine(axispen, Margin_Left, iY - Margin_Bottom, iX - Margin_Right, iY - Margin_Bottom)
 			gr.DrawLine(axispen, iX - Margin_Right, Margin_Top, iX - Margin_Right, iY - Margin_Bottom)
 
 			'完全解析領域
@@ -374,6 +374,20 @@ Partial Public Class clsGraphManager
 		Catch ex As Exception
 			' Any failure shows a critical message; whatever was already drawn stays on gr.
 			MsgBox("clsGraphManager:Init_Trend:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+		Finally
+			fFont.Dispose()
+			fFont1.Dispose()
+			halfpen.Dispose()
+			axispen.Dispose()
+			bppen.Dispose()
+			pulsepen.Dispose()
+			sleeppen.Dispose()
+			fullpen.Dispose()
+			gridpen.Dispose()
+			HatchFormat.Dispose()
+			StringFmt.Dispose()
+			StringFmt2.Dispose()
+			StringFmt3.Dispose()
 		End Try
 	End Sub
 End Class
