@@ -258,6 +258,8 @@ Partial Public Class clsGraphManager
             ' Any failure is shown in a message box and nothing is thrown to the caller. Whatever
             ' was drawn before the failure stays drawn.
             MsgBox("clsGraphManager:DataGraph_Trend:" & excep.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            PentagonPen.Dispose()
         End Try
     End Sub
 #End Region
@@ -616,16 +618,16 @@ Partial Public Class clsGraphManager
                     ' A value counts as hit when it lies within 97.5% to 102.5% of the axis value
                     ' at the clicked height. With Y1_Low 0, Y1_Max 300 and a click 120 of 300 px
                     ' up, SYS from 117 to 123 matches. These limits are Integers; DP's are Single.
-                    iSysHighLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 0.975
-                    iMapHighLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 0.975
-                    iDiaHighLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 0.975
-                    iPrHighLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 0.975
-                    sDpHighLimit = (_GraphDrawInfo.Y2_Max - _GraphDrawInfo.Y2_Low) * (p.Y / iValueY) * 0.975
-                    iSysLowLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 1.025
-                    iMapLowLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 1.025
-                    iDiaLowLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 1.025
-                    iPrLowLimit = (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY) * 1.025
-                    sDpLowLimit = (_GraphDrawInfo.Y2_Max - _GraphDrawInfo.Y2_Low) * (p.Y / iValueY) * 1.025
+                    iSysHighLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 0.975
+                    iMapHighLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 0.975
+                    iDiaHighLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 0.975
+                    iPrHighLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 0.975
+                    sDpHighLimit = (_GraphDrawInfo.Y2_Low + (_GraphDrawInfo.Y2_Max - _GraphDrawInfo.Y2_Low) * (p.Y / iValueY)) * 0.975
+                    iSysLowLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 1.025
+                    iMapLowLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 1.025
+                    iDiaLowLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 1.025
+                    iPrLowLimit = (_GraphDrawInfo.Y1_Low + (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low) * (p.Y / iValueY)) * 1.025
+                    sDpLowLimit = (_GraphDrawInfo.Y2_Low + (_GraphDrawInfo.Y2_Max - _GraphDrawInfo.Y2_Low) * (p.Y / iValueY)) * 1.025
 
                     If (iSysHighLimit <= _MeasureResult(i).iSYS) And (_MeasureResult(i).iSYS <= iSysLowLimit) Then
                         bRet(0) = True
