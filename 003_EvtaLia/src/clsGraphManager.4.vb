@@ -174,7 +174,7 @@ Partial Public Class clsGraphManager
 
             ' 외곽 
             gr.DrawLine(p, Margin_Left, Margin_Top, Margin_Left, iY - Margin_Bottom)                      'y축 선
-            gr.DrawLine(p, Margin_Right, iY - Margin_Bottom, iX - Margin_Left, iY - Margin_Bottom)         'x축 선
+            gr.DrawLine(p, Margin_Left, iY - Margin_Bottom, iX - Margin_Right, iY - Margin_Bottom)         'x축 선
             gr.DrawLine(p, iX - Margin_Right, Margin_Top, iX - Margin_Right, iY - Margin_Bottom) '오른쪽 선
 
             ' Repeats the event matching of the shading pass but draws HBISetting(2) and (3)
@@ -428,6 +428,20 @@ Partial Public Class clsGraphManager
             ' Any exception, including a time string that Hour or Minute cannot parse, stops
             ' drawing where it happened. Whatever was already drawn stays on the surface.
             MsgBox("clsGraphManager:Init_AveTrend:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            fnt.Dispose()
+            sf.Dispose()
+            sf2.Dispose()
+            sf3.Dispose()
+            p.Dispose()
+            p2.Dispose()
+            p3.Dispose()
+            p4.Dispose()
+            p5.Dispose()
+            p6.Dispose()
+            p7.Dispose()
+            p8.Dispose()
+            p9.Dispose()
         End Try
     End Sub
 
