@@ -118,7 +118,7 @@ Partial Public Class clsGraphManager
                             ' Moves the end of the last segment back to X2_pre. With the previous
                             ' point at 100 (x 515) and the current one at 140 (x 565), the segment
                             ' ends at 120 (x 540). This entry gets no marker.
-                            iSYS = CInt((iSYS - iSYS_pre) / (GridX - X1_pre) * (GridX - X2_pre) + iSYS_pre)
+                            iSYS = CInt((iSYS - iSYS_pre) / (GridX - X1_pre) * (X2_pre - X1_pre) + iSYS_pre)
                         End If
 
                         'グラフの描画
@@ -141,7 +141,7 @@ Partial Public Class clsGraphManager
                         'Y座標
                         iDIA = CInt(Ys - Fix(Hei * ((_GraphAveData(i).iDIA) - _GraphDrawInfo.Y1_Low) / (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low)))
                         If i >= _GraphDrawInfo.X1_Max Then
-                            iDIA = CInt((iDIA - iDIA_pre) / (GridX - X1_pre) * (GridX - X2_pre) + iDIA_pre)
+                            iDIA = CInt((iDIA - iDIA_pre) / (GridX - X1_pre) * (X2_pre - X1_pre) + iDIA_pre)
                         End If
                         'グラフの描画
                         If i < _GraphDrawInfo.X1_Max Then
@@ -157,7 +157,7 @@ Partial Public Class clsGraphManager
                         'Y座標
                         iMAP = CInt(Ys - Fix(Hei * ((_GraphAveData(i).iMAP) - _GraphDrawInfo.Y1_Low) / (_GraphDrawInfo.Y1_Max - _GraphDrawInfo.Y1_Low)))
                         If i >= _GraphDrawInfo.X1_Max Then
-                            iMAP = CInt((iMAP - iMAP_pre) / (GridX - X1_pre) * (GridX - X2_pre) + iMAP_pre)
+                            iMAP = CInt((iMAP - iMAP_pre) / (GridX - X1_pre) * (X2_pre - X1_pre) + iMAP_pre)
                         End If
                         'グラフの描画
                         If i < _GraphDrawInfo.X1_Max Then
@@ -194,6 +194,13 @@ Partial Public Class clsGraphManager
             ' Any failure, including the divisions by zero above, stops drawing at that point;
             ' marks already drawn stay on gr.
             MsgBox("clsGraphManager:DataGraph_Trend:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            pen_SYS.Dispose()
+            pen_DIA.Dispose()
+            pen_MAP.Dispose()
+            pen_PR.Dispose()
+            pen_DIA_Small.Dispose()
+            pen_MAP_Small.Dispose()
         End Try
 
     End Sub
@@ -354,6 +361,13 @@ Partial Public Class clsGraphManager
 
         Catch ex As Exception
             MsgBox("clsGraphManager:Init_Correlation:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            font.Dispose()
+            sf.Dispose()
+            pen.Dispose()
+            pen_Bold.Dispose()
+            pen_Light.Dispose()
+            pen_Bold_Light.Dispose()
         End Try
 
     End Sub
