@@ -217,9 +217,9 @@ Partial Public Class clsGraphManager
                 If nAnalyzeMode = 0 Then
                     ' X pixels come from the clipped X1 and X2 on the same scale as the points. Y1
                     ' and Y2 were already converted above.
-                    gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Blue, 1), iW * ((X1 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y1, iW * ((X2 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y2)
+                    gr.DrawLine(System.Drawing.Pens.Blue, iW * ((X1 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y1, iW * ((X2 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y2)
                 Else
-                    gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Red, 1), iW * ((X1 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y1, iW * ((X2 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y2)
+                    gr.DrawLine(System.Drawing.Pens.Red, iW * ((X1 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y1, iW * ((X2 - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low)) + iMargin_Left, Y2)
                 End If
             End If
 
@@ -254,7 +254,10 @@ Partial Public Class clsGraphManager
                 End If
             Next
 
-            ' The second fit overwrites A, B and R from the DIA chart.
+            A = 0
+            B = 0
+            R = 0
+            ' A, B and R are cleared before the second fit, so a failed pulse fit prints zeros.
             If nCnt > 1 AndAlso Calc_Approximation(A, B, R, 1, dtStart, dtEnd) Then
 
                 'X = X1から 近似曲線
@@ -282,9 +285,9 @@ Partial Public Class clsGraphManager
                 End If
 
                 If nAnalyzeMode = 0 Then
-                    gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Blue, 1), iW * ((X1 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y1, iW * ((X2 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y2)
+                    gr.DrawLine(System.Drawing.Pens.Blue, iW * ((X1 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y1, iW * ((X2 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y2)
                 Else
-                    gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.Red, 1), iW * ((X1 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y1, iW * ((X2 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y2)
+                    gr.DrawLine(System.Drawing.Pens.Red, iW * ((X1 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y1, iW * ((X2 - _GraphDrawInfo.X2_Low) / (_GraphDrawInfo.X2_Max - _GraphDrawInfo.X2_Low)) + iMargin_Left + iGraphW, Y2)
                 End If
             End If
 
@@ -299,6 +302,10 @@ Partial Public Class clsGraphManager
             ' Any failure stops drawing part way and is reported in a message box. Whatever was
             ' already drawn stays.
             VB.MsgBox("clsGraphManager:DataGraph_Correlation:" & ex.Message, MsgBoxStyle.OKOnly Or MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            sng_format.Dispose()
+            fntSmallPrint.Dispose()
+            fntSmallPrint2.Dispose()
         End Try
     End Sub
     ''' <summary>
