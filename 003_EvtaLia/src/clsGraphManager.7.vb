@@ -113,9 +113,9 @@ Partial Public Class clsGraphManager
                         gr.DrawLine(penGray05, vStrS, Margin_Top, vStrS, Margin_Top + vScaleY)
                     End If
 
-                    ' Labels are the X span in five equal steps times s1. With X1_Low 0 and X1_Max
-                    ' 50, they read 10 to 50.
-                    gr.DrawString(Format(((_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low) / vMaxScaleX) * (s1), "##0"),
+                    ' Labels step from X1_Low in five equal parts of the X span. With X1_Low 10 and
+                    ' X1_Max 60, they read 20 to 60.
+                    gr.DrawString(Format(_GraphDrawInfo.X1_Low + ((_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low) / vMaxScaleX) * (s1), "##0"),
                                   myFontScale, Brushes.Black, vStrS, Margin_Top + vScaleY + 8, vStrP)
                 Next
 
@@ -193,7 +193,7 @@ Partial Public Class clsGraphManager
                     End If
 
                     ' The bottom row reuses the X1 range for its X labels.
-                    gr.DrawString(Format(((_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low) / vMaxScaleX) * (s1), "##0"),
+                    gr.DrawString(Format(_GraphDrawInfo.X1_Low + ((_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low) / vMaxScaleX) * (s1), "##0"),
                                   myFontScale, Brushes.Black, vStrS, Margin_Top + vMarginY + vScaleY + 8, vStrP)
                 Next
 
@@ -225,6 +225,14 @@ Partial Public Class clsGraphManager
             ' The icon value 16 shows a critical message. Anything drawn before the error stays on
             ' the page.
             MsgBox("clsGraphManager:Init_Histgrams:" & ex.Message, 16, rm.GetString("C4"))
+        Finally
+            myFontTitle.Dispose()
+            myFontScale.Dispose()
+            penBlack.Dispose()
+            penBlack05.Dispose()
+            penGray.Dispose()
+            penGray05.Dispose()
+            vStrP.Dispose()
         End Try
     End Sub
 
