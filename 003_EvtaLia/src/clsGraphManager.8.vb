@@ -62,6 +62,8 @@ Partial Public Class clsGraphManager
         Dim iSumM As Long
         Dim iSumP As Long
         Dim strFormat As New System.Drawing.StringFormat
+        Dim penBar As System.Drawing.Pen = Nothing
+        Dim penHatch As System.Drawing.Pen = Nothing
 
         objbrush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.DarkDownwardDiagonal, Color.Salmon, Color.Transparent)
 
@@ -133,11 +135,13 @@ Partial Public Class clsGraphManager
                     End If
                 Next
                 '標準偏差を求める
-                sSd_B = Math.Sqrt(sSd_B / (reA - 1))
-                sSd_P = Math.Sqrt(sSd_P / (reA - 1))
-                sSd_M = Math.Sqrt(sSd_M / (reA - 1))
-                sSd_S = Math.Sqrt(sSd_S / (reA - 1))
-                sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
+                If reA > 1 Then
+                    sSd_B = Math.Sqrt(sSd_B / (reA - 1))
+                    sSd_P = Math.Sqrt(sSd_P / (reA - 1))
+                    sSd_M = Math.Sqrt(sSd_M / (reA - 1))
+                    sSd_S = Math.Sqrt(sSd_S / (reA - 1))
+                    sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
+                End If
 
 				'グラフに標準偏差を表示する
                 buf = "F:m=" & Format(sAve_B, "###0.0") & " s'=" & Format(sSd_B, "##0.0")
@@ -195,11 +199,13 @@ Partial Public Class clsGraphManager
                         End If
                     Next
                     '標準偏差を求める
-                    sSd_B = Math.Sqrt(sSd_B / (reA - 1))
-                    sSd_P = Math.Sqrt(sSd_P / (reA - 1))
-                    sSd_M = Math.Sqrt(sSd_M / (reA - 1))
-                    sSd_S = Math.Sqrt(sSd_S / (reA - 1))
-                    sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
+                    If reA > 1 Then
+                        sSd_B = Math.Sqrt(sSd_B / (reA - 1))
+                        sSd_P = Math.Sqrt(sSd_P / (reA - 1))
+                        sSd_M = Math.Sqrt(sSd_M / (reA - 1))
+                        sSd_S = Math.Sqrt(sSd_S / (reA - 1))
+                        sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
+                    End If
                     'グラフに標準偏差を表示する
                     buf = "P:m=" & Format(sAve_B, "###0.0") & " s'=" & Format(sSd_B, "##0.0")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 0 + Fix(iLength / 2) + 14, Margin_Top - 15, strFormat)
@@ -302,6 +308,8 @@ Partial Public Class clsGraphManager
             If (iBarSpace <= 0) Then
                 iBarSpace = 1
             End If
+            penBar = New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace)
+            penHatch = New System.Drawing.Pen(objbrush, iBarSpace)
 
             Y2 = Margin_Top + iHeight
             For i = 0 To 2
@@ -318,7 +326,7 @@ Partial Public Class clsGraphManager
                             ' 50 and iLength 200, the bar ends 100 px right of X1. iNs cannot be
                             ' zero here, because this bin's count is positive.
                             x2 = X1 + (iLength * (((iCountS(j) / iNs) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                            gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace), X1, Y1, x2, Y1)
+                            gr.DrawLine(penBar, X1, Y1, x2, Y1)
                         End If
 
                     Next
@@ -330,7 +338,7 @@ Partial Public Class clsGraphManager
                                 ' Period P bars are drawn after period A with a hatch on a
                                 ' transparent background, so the A bar still shows beneath where
                                 ' they overlap.
-                                gr.DrawLine(New System.Drawing.Pen(objbrush, iBarSpace), X1, Y1, x2, Y1)
+                                gr.DrawLine(penHatch, X1, Y1, x2, Y1)
                             End If
                         Next
                     End If
@@ -339,7 +347,7 @@ Partial Public Class clsGraphManager
                         If iCountD(j) > 0 Then
                             Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                             x2 = X1 + (iLength * (((iCountD(j) / iNd) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                            gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace), X1, Y1, x2, Y1)
+                            gr.DrawLine(penBar, X1, Y1, x2, Y1)
                         End If
                     Next
                     If nAnalyzeMode = 1 Then
@@ -347,7 +355,7 @@ Partial Public Class clsGraphManager
                             If iCountD2(j) > 0 Then
                                 Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                                 x2 = X1 + (iLength * (((iCountD2(j) / iNd2) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                                gr.DrawLine(New System.Drawing.Pen(objbrush, iBarSpace), X1, Y1, x2, Y1)
+                                gr.DrawLine(penHatch, X1, Y1, x2, Y1)
                             End If
                         Next
                     End If
@@ -356,7 +364,7 @@ Partial Public Class clsGraphManager
                         If iCountM(j) > 0 Then
                             Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                             x2 = X1 + (iLength * (((iCountM(j) / iNm) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                            gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace), X1, Y1, x2, Y1)
+                            gr.DrawLine(penBar, X1, Y1, x2, Y1)
                         End If
                     Next
                     If nAnalyzeMode = 1 Then
@@ -364,7 +372,7 @@ Partial Public Class clsGraphManager
                             If iCountM2(j) > 0 Then
                                 Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                                 x2 = X1 + (iLength * (((iCountM2(j) / iNm2) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                                gr.DrawLine(New System.Drawing.Pen(objbrush, iBarSpace), X1, Y1, x2, Y1)
+                                gr.DrawLine(penHatch, X1, Y1, x2, Y1)
                             End If
                         Next
                     End If
@@ -382,7 +390,7 @@ Partial Public Class clsGraphManager
                         If iCountP(j) > 0 Then
                             Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                             x2 = X1 + (iLength * (((iCountP(j) / iNp) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                            gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace), X1, Y1, x2, Y1)
+                            gr.DrawLine(penBar, X1, Y1, x2, Y1)
                         End If
 
                     Next
@@ -391,7 +399,7 @@ Partial Public Class clsGraphManager
                             If iCountP2(j) > 0 Then
                                 Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                                 x2 = X1 + (iLength * (((iCountP2(j) / iNp2) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                                gr.DrawLine(New System.Drawing.Pen(objbrush, iBarSpace), X1, Y1, x2, Y1)
+                                gr.DrawLine(penHatch, X1, Y1, x2, Y1)
                             End If
 
                         Next
@@ -403,7 +411,7 @@ Partial Public Class clsGraphManager
                             ' The length of a double product bar also uses the X1 percentage
                             ' scale; only its bins use Y2.
                             x2 = X1 + (iLength * (((iCountDP(j) / iNdp) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                            gr.DrawLine(New System.Drawing.Pen(System.Drawing.Color.DarkBlue, iBarSpace), X1, Y1, x2, Y1)
+                            gr.DrawLine(penBar, X1, Y1, x2, Y1)
                         End If
 
                     Next
@@ -412,7 +420,7 @@ Partial Public Class clsGraphManager
                             If iCountDP2_2(j) > 0 Then
                                 Y1 = Y2 - ((iHeight / 50) * j)                                              '左指標の場合
                                 x2 = X1 + (iLength * (((iCountDP2_2(j) / iNdp2) * 100) - _GraphDrawInfo.X1_Low) / (_GraphDrawInfo.X1_Max - _GraphDrawInfo.X1_Low))
-                                gr.DrawLine(New System.Drawing.Pen(objbrush, iBarSpace), X1, Y1, x2, Y1)
+                                gr.DrawLine(penHatch, X1, Y1, x2, Y1)
                             End If
                         Next
                     End If
@@ -424,6 +432,13 @@ Partial Public Class clsGraphManager
             ' Any failure ends the drawing at that point and is shown in a message box. Labels or
             ' bars already drawn stay on gr.
             MsgBox("clsGraphManager:DataGraph_Histgrams:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            If penBar IsNot Nothing Then penBar.Dispose()
+            If penHatch IsNot Nothing Then penHatch.Dispose()
+            objbrush.Dispose()
+            strFormat.Dispose()
+            FontDef.Dispose()
+            FontDefS.Dispose()
         End Try
 
     End Sub
