@@ -370,6 +370,14 @@ Partial Public Class clsGraphManager
             ' A bad time string or an equal Y1_Low and Y1_Max stops drawing partway. Whatever has
             ' already been drawn stays on gr.
             MsgBox("clsGraphManager:Init_HBI:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            TF.Dispose()
+            TF1.Dispose()
+            SF.Dispose()
+            PenD.Dispose()
+            PenC.Dispose()
+            PenDW.Dispose()
+            PenCW.Dispose()
         End Try
     End Sub
 End Class
