@@ -99,6 +99,11 @@ Partial Public Class clsGraphManager
 		    ' canvas from the previous call, if any, and the margins stay unchanged, but the start
 		    ' date and period above are already stored.
 		    If w = 0 Or h = 0 Then Exit Sub
+		    If gr IsNot Nothing Then gr.Dispose()
+		    If bmpCanvas IsNot Nothing Then
+			    If picObj.Image Is bmpCanvas Then picObj.Image = Nothing
+			    bmpCanvas.Dispose()
+		    End If
 		    bmpCanvas = New Bitmap(w, h)
             ' GraphDraw_Data draws with this Graphics object, so GraphDraw_Init must run first on
             ' the same picture box. Without that, data lands on the old canvas or gr is still
