@@ -157,6 +157,7 @@ Public Class clsPrintInsurance
             tPrMeasMain = Nothing '測定（サマリー）
             tPrMeasSubG = Nothing   '測定（グラフ用）
             tPrMeasSubC = Nothing   '測定（計算用）
+            _GraphData = Nothing
 
             ReDim tPrMeasMain(UBound(tMeasMain))          '測定（サマリー）
             ReDim tPrMeasSubG(UBound(tMeasSubG))        '測定（グラフ用）
@@ -206,6 +207,11 @@ Public Class clsPrintInsurance
                 End Select
             Next
 
+            If _GraphData Is Nothing Then
+                MsgBox(rm.GetString("M1109"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
+                Return False
+            End If
+
             ' CalcData must run before the page count. It fills tCalcData for page 1 and returns
             ' the number of readings inside the analysis window in nCalcCnt.
             If CalcData(nCalcCnt) = False Then
@@ -224,13 +230,13 @@ Public Class clsPrintInsurance
             End If
 
             ' Page 1 lists 100 rows and every later page up to 300, in three columns of 100.
-            ' Example: nCalcCnt = 450 leaves 351 rows after the first page. That is 351 \ 300 = 1
-            ' full page plus 1 page for the remaining 51, so nPageMax = 3.
-            If (1 + nCalcCnt) <= 100 Then
+            ' Example: nCalcCnt = 450 leaves 350 rows after the first page. That is 350 \ 300 = 1
+            ' full page plus 1 page for the remaining 50, so nPageMax = 3.
+            If nCalcCnt <= 100 Then
                 nPageMax = 1
             Else
-                nPageMax = 1 + (1 + nCalcCnt - 100) \ 300
-                nPageMax += CInt(IIf(((1 + nCalcCnt - 100) Mod 300) > 0, 1, 0))
+                nPageMax = 1 + (nCalcCnt - 100) \ 300
+                nPageMax += CInt(IIf(((nCalcCnt - 100) Mod 300) > 0, 1, 0))
             End If
             ' nPrintPage is increased before each page is drawn, so the first page is 1.
             nPrintPage = 0
@@ -788,6 +794,18 @@ Public Class clsPrintInsurance
                     e.HasMorePages = True
                 End If
             End If
+
+            Font3.Dispose()
+            Font4.Dispose()
+            Font5.Dispose()
+            Font6.Dispose()
+            sf1.Dispose()
+            sf2.Dispose()
+            sf3.Dispose()
+            pen1.Dispose()
+            pen2.Dispose()
+            pen3.Dispose()
+            pen4.Dispose()
         Catch ex As Exception
             MsgBox("clsPrintInsurance:PrintInsurance_PrintPage:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
         End Try
@@ -976,6 +994,15 @@ Public Class clsPrintInsurance
             Call gr.DrawString("DBP", Font3, Brushes.Black, nPosX + 90 + 10, nPosY + 10, sf3)
             Call gr.DrawString("SBP", Font3, Brushes.Black, nPosX - 25, nPosY - 105, sf3)
 
+            pen1.Dispose()
+            pen2.Dispose()
+            Font3.Dispose()
+            Font4.Dispose()
+            Font5.Dispose()
+            sf1.Dispose()
+            sf2.Dispose()
+            sf3.Dispose()
+
             Return True
 
         Catch ex As Exception
@@ -1074,6 +1101,7 @@ Public Class clsPrintInsurance
             nNoDat = -1
 
             Static bBefAfterFlg As Boolean = False
+            If nPrintPage = 1 Then bBefAfterFlg = False
 
             sf1.Alignment = StringAlignment.Far
             sf3.Alignment = StringAlignment.Near
@@ -1191,8 +1219,8 @@ Public Class clsPrintInsurance
                     ' mode it counts within the window.
                     Call gr.DrawString((nCnt2 + 1).ToString("###0"), Font2, Brushes.Black, Line + 12, 129 + 9 * (nCnt2 - nStartPos), sf1)
 
-                    ' bBefAfterFlg is Static, so once the S has been drawn it stays set for later
-                    ' pages and calls. Only the first row at or after the window start gets the S.
+                    ' bBefAfterFlg is Static and cleared on page 1, so once the S has been drawn it
+                    ' stays set for later pages. Only the first row at or after the window start gets the S.
                     If bBefAfterFlg = False And sBgnTm <= tPrMeasSub(nCnt2).MeasDateTime Then
                         Call gr.DrawString("S", Font2, Brushes.Black, Line + 20, 129 + 9 * (nCnt2 - nStartPos), sf1)
                         bBefAfterFlg = True
@@ -1240,6 +1268,12 @@ Public Class clsPrintInsurance
                 Next
             Next
 
+            Font1.Dispose()
+            Font2.Dispose()
+            sf1.Dispose()
+            sf2.Dispose()
+            sf3.Dispose()
+
             Return True
 
         Catch ex As Exception
@@ -1282,6 +1316,7 @@ Public Class clsPrintInsurance
 
             '初期化
             tCalcData.Initialize()
+            nCalcCnt = 0
 
 
             ' Seeds chosen so that the first accepted value replaces both.
@@ -1374,10 +1409,11 @@ Public Class clsPrintInsurance
                         nScoreTime = CType(tPrMeasSubC(nIndex).MeasDateTime.ToString("HH:mm:ss"), DateTime)
 
                         ' Without rise and bed times, readings from 05:00 to 08:00 and from 21:00
-                        ' to 24:00 belong to neither band. They are left out of the window counts
-                        ' and the min, max and mean sums.
+                        ' to 24:00 belong to neither band. They are left out of the effective and
+                        ' invalid counts and the min, max and mean sums.
                         If (nDayStartTime <= nScoreTime And nScoreTime < nDayEndTime) = False And _
                            (nNightStartTime <= nScoreTime And nScoreTime < nNightEndTime) = False Then
+                            nCalcCnt += 1
                             Continue For
                         End If
                     End If
@@ -1453,6 +1489,14 @@ Public Class clsPrintInsurance
                 If nStartTime <= tPrMeasSubC(nIndex).MeasDateTime And tPrMeasSubC(nIndex).MeasDateTime < nEndTime Then
                     If tPrMeasSubC(nIndex).Exclude = False Then
                         If _bRjtOneData = False OrElse JudgeVal(tPrMeasSubC(nIndex), bModeOsc) Then
+
+                            If _bAdjustTime = False Then
+                                nScoreTime = CType(tPrMeasSubC(nIndex).MeasDateTime.ToString("HH:mm:ss"), DateTime)
+                                If (nDayStartTime <= nScoreTime And nScoreTime < nDayEndTime) = False And _
+                                   (nNightStartTime <= nScoreTime And nScoreTime < nNightEndTime) = False Then
+                                    Continue For
+                                End If
+                            End If
 
                             '偏差平方和の計算
                             tCalcData.tCalcPart(0).fSD += (IIf(bModeOsc, tPrMeasSubC(nIndex).OSys, tPrMeasSubC(nIndex).KSys) - tCalcData.tCalcPart(0).fAve) ^ 2
@@ -1573,9 +1617,9 @@ Public Class clsPrintInsurance
                 End If
             Next
 
-            ' Counts window readings, both effective and invalid; the caller uses this for the
-            ' page count.
-            nCalcCnt = tCalcData.nQtyEffectiveP + tCalcData.nQtyInvalidP
+            ' Adds the effective and invalid window readings to the ones outside both fixed bands
+            ' counted above, so the caller's page count covers every listed row.
+            nCalcCnt += tCalcData.nQtyEffectiveP + tCalcData.nQtyInvalidP
 
 
             Return True
@@ -1673,7 +1717,7 @@ Public Class clsPrintInsurance
         Dim tCalcPart() As typCalcPart
 
         ''' <summary>
-        ''' Recreates the three tCalcPart entries with zero values and clears the six counters.
+        ''' Recreates the three tCalcPart entries with zero values and clears the counters and sums.
         ''' </summary>
         Sub Initialize()
 
@@ -1685,6 +1729,10 @@ Public Class clsPrintInsurance
             Me.nQtyInvalidP = 0
             Me.nQtyDaytime = 0
             Me.nQtyNight = 0
+            Me.nSumDayTmSys = 0
+            Me.nSumNightSys = 0
+            Me.nSumDayTmDia = 0
+            Me.nSumNightDia = 0
         End Sub
 
     End Structure
