@@ -78,11 +78,13 @@ Public Class frmAppInsurance
 
         Try
             ' --- 対象期間 ---------------------------------------------------------
-            lblDateTimeA.Enabled = False
+            lblDateTimeA.Enabled = rdBtnArea2.Checked
             ' The window controls stay disabled until "set start time" is chosen.
-            lblSectionA.Enabled = False
-            hslBar1A.Enabled = False
-            hslBar2A.Enabled = False
+            lblSectionA.Enabled = rdBtnArea2.Checked
+            hslBar1A.Enabled = rdBtnArea2.Checked
+            hslBar2A.Enabled = rdBtnArea2.Checked
+            hslBar1A.Value = hslBar1A.Minimum
+            _nBeforeVal = hslBar1A.Value
 
             lblDataSta.Text = ""        ' データの最初の測定日時
             lblDataFin.Text = ""        ' データの最後の測定日時
