@@ -82,6 +82,8 @@ Public Class frmChgSelSection
 
         If GetData() Then
             DispData()
+        Else
+            btnSave.Enabled = False
         End If
         bChange = True
 
