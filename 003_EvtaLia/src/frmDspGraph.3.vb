@@ -9,6 +9,8 @@ Imports System.Text
 Partial Public Class frmDspGraph
     Inherits System.Windows.Forms.Form
 
+    Private _CaptionBase As String
+
 #Region " プロパティ "
     Public WriteOnly Property PatientID() As Long
         Set(ByVal Value As Long)
@@ -107,7 +109,7 @@ Partial Public Class frmDspGraph
         If (lnDrawMode <> clsGraphManager.GraphDrawMode.CircadianRhythm) And _
                 (lnDrawMode <> clsGraphManager.GraphDrawMode.HBIAnalysis) And _
                 (lnDrawMode <> clsGraphManager.GraphDrawMode.AveTrend) Then
-            Me.Text &= "  " & rm.GetString("L2081") & ":" & IIf(nAnalyzeMode = 1, rm.GetString("L2080"), rm.GetString("L2069"))
+            Me.Text = _CaptionBase & "  " & rm.GetString("L2081") & ":" & IIf(nAnalyzeMode = 1, rm.GetString("L2080"), rm.GetString("L2069"))
         End If
 
         ' For the analysis graphs, measurements are read in ID order. The remaining modes read
@@ -315,13 +317,9 @@ Partial Public Class frmDspGraph
                     tlbBtnGraph12.Visible = False
             End Select
 
-            ' Measurements handed in through MeasureResult are kept. A database read is built only
-            ' when none were supplied.
-            If _MeasData Is Nothing Then
-                SelectClause = MakeConditionMain(_DataID)
-            ElseIf _MeasData.Length <= 0 Then
-                SelectClause = MakeConditionMain(_DataID)
-            End If
+            ' Measurements handed in through MeasureResult are kept. The main records are always
+            ' read for the selected data IDs.
+            SelectClause = MakeConditionMain(_DataID)
 
             If Not objDB.MeasMain.GetData(SelectClause, _MeasMain, lngResult, strErrorInfo) Then
                 MsgBox(strErrorInfo, MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, rm.GetString("C4"))
@@ -352,6 +350,7 @@ Partial Public Class frmDspGraph
             '16.選択期間（全体）を取得
             nPeriodAll = _MeasMain(0).PeriodAll
 
+            _CaptionBase = Me.Text
             If (lnDrawMode <> clsGraphManager.GraphDrawMode.CircadianRhythm) And _
                 (lnDrawMode <> clsGraphManager.GraphDrawMode.HBIAnalysis) And _
                 (lnDrawMode <> clsGraphManager.GraphDrawMode.AveTrend) Then
@@ -369,7 +368,11 @@ Partial Public Class frmDspGraph
                         SelectClause = MakeConditionForSub(_DataID) & _
                             " ORDER BY MeasDateTime, ID"
                 End Select
-                bResult = objDB.MeasSub.GetData(SelectClause, _MeasData, lngResult, "")
+                bResult = objDB.MeasSub.GetData(SelectClause, _MeasData, lngResult, strErrorInfo)
+                If Not bResult Then
+                    MsgBox(strErrorInfo, MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, rm.GetString("C4"))
+                    GoTo QuitLoad
+                End If
             End If
 
             If lnDrawMode <> clsGraphManager.GraphDrawMode.AveTrend Then
