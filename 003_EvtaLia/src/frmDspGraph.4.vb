@@ -209,9 +209,11 @@ Partial Public Class frmDspGraph
             ' is on screen.
             SetSpanToPatient()
 
-            ChgSprColorWhite(vasMeas2)
-            vasMeas2.SetViewportTopRow(0, 0)
-            iDataNoS = -1
+            If lnDrawMode <> clsGraphManager.GraphDrawMode.AveTrend Then
+                ChgSprColorWhite(vasMeas2)
+                vasMeas2.SetViewportTopRow(0, 0)
+                iDataNoS = -1
+            End If
 
         Catch ex As Exception
             MsgBox("frmDspGraph:chkException_CheckedChanged:" & ex.Message, vbCritical, rm.GetString("C4"))
