@@ -338,8 +338,13 @@ NextnCnt:
 			'----- 描画データセット -----
 			Me._GraphMng.GraphInfo = Me._DrawInfo
 			Me._GraphMng.Patient = Me._PatientData
-			' The last argument is the first stored measurement's time text with ":00:00" added.
-			Me._GraphMng.GraphDraw_Init(Me.picGraph, Me.sStartDate, sStartP, nPeriodA, nPeriodP, sRiseTimebuff, sBedTimebuff, "", False, False, False, "", "", False, "", "", ChgDateFormatToString(Me._MeasData(0).MeasDateTime, sLang, sArea, True, False, False) & ":00:00")
+			' The last argument is the first stored measurement's time text with ":00:00" added,
+			' or empty when no measurement is stored.
+			Dim sFirstMeasTime As String = ""
+			If Not Me._MeasData Is Nothing AndAlso Me._MeasData.Length > 0 Then
+				sFirstMeasTime = ChgDateFormatToString(Me._MeasData(0).MeasDateTime, sLang, sArea, True, False, False) & ":00:00"
+			End If
+			Me._GraphMng.GraphDraw_Init(Me.picGraph, Me.sStartDate, sStartP, nPeriodA, nPeriodP, sRiseTimebuff, sBedTimebuff, "", False, False, False, "", "", False, "", "", sFirstMeasTime)
 
 			'　その日の最初の時間からのように修正
 			'************************************************************************************
