@@ -141,6 +141,7 @@ Partial Public Class frmDspLongTrend
 				'取得失敗
 				MsgBox(sErrMsg, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, rm.GetString("C4"))
 				Me.Close()
+				Exit Sub
 			End If
 
 			'標準グラフ設定情報ファイルを取得
@@ -148,6 +149,7 @@ Partial Public Class frmDspLongTrend
 				'取得失敗
 				MsgBox(sErrMsg, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, rm.GetString("C4"))
 				Me.Close()
+				Exit Sub
 			End If
 
 			'測定メインデータファイル取得
@@ -159,6 +161,7 @@ Partial Public Class frmDspLongTrend
 				'取得失敗
 				MsgBox(sErrMsg, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, rm.GetString("C4"))
                 Me.Close()
+                Exit Sub
 			End If
 
             ' If the selected records do not all share the PeriodAll of the first one, the rest of
@@ -186,6 +189,7 @@ ABPMDATA:
 				'取得失敗
 				MsgBox(sErrMsg, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, rm.GetString("C4"))
 				Me.Close()
+				Exit Sub
 			End If
 
 			'測定開始日を設定
