@@ -33,6 +33,7 @@ Partial Public Class frmDspLongTrend
         ctInfo = New CultureInfo(sLCID, True)
 
         Try
+            Dim bmpOld As Image = bmpCanvas
             bmpCanvas = New Bitmap(picGraph.Size.Width, picGraph.Size.Height)
             grpCanvas = Graphics.FromImage(bmpCanvas)
             With grpCanvas
@@ -176,7 +177,7 @@ Partial Public Class frmDspLongTrend
                     Case 2
                         XSpanMS = 7 * 24
                     Case 3
-                        XSpanMS = 30 * 24
+                        XSpanMS = 35 * 24
                     Case 4
                         XSpanMS = 90 * 24
                     Case 5
@@ -225,6 +226,7 @@ Partial Public Class frmDspLongTrend
             End With
             ' Assigning the image and refreshing shows the frame before Graph_Draw adds the data.
             picGraph.Image = bmpCanvas
+            If bmpOld IsNot Nothing Then bmpOld.Dispose()
             picGraph.Refresh()        'Refresh:再描画
 
         Catch ex As Exception
@@ -232,6 +234,13 @@ Partial Public Class frmDspLongTrend
         Finally
             'Graph Dispose
             grpCanvas.Dispose()
+            fontMain.Dispose()
+            fontSub.Dispose()
+            penSelA.Dispose()
+            penSelP.Dispose()
+            penAxis.Dispose()
+            penPartial.Dispose()
+            HatchBrushX.Dispose()
         End Try
     End Sub
 
@@ -340,10 +349,10 @@ Partial Public Class frmDspLongTrend
                         st_x = Margin
                         ' These are the left edge start points. If the previous month average is
                         ' missing they stay 0, and the first record starts no line.
-                        nMeasSys = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasMAP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasDia = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasDP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
+                        nMeasSys = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasMAP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasDia = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasDP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
                     End If
 
                     For iWK = 0 To tDrawData.Length - 1
@@ -445,10 +454,10 @@ Partial Public Class frmDspLongTrend
                         ' The right edge line starts from the last array record, even if that
                         ' record was skipped above. It is drawn to the right axis at edDate.
                         CalcLEdgePoint(tDrawData(tDrawData.Length - 1), tDrawDataA, edDate, CalcPointEnd)
-                        pLastSys = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastMAP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastDia = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastDP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
+                        pLastSys = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastMAP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastDia = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastDP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
 
                         ' st_x and nMeas* are the last plotted point. The check box test is
                         ' repeated because the edge values themselves are never 0.
@@ -463,24 +472,24 @@ Partial Public Class frmDspLongTrend
                     If (tDrawDataB.iSYS <> 0) And (tDrawDataB.iMAP <> 0) And (tDrawDataB.iDIA <> 0) And _
                        (tDrawDataA.iSYS <> 0) And (tDrawDataA.iMAP <> 0) And (tDrawDataA.iDIA <> 0) Then
                         CalcLEdgePoint(tDrawDataB, tDrawDataA, StartData, CalcPointStart)
-                        nMeasSys = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasMAP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasDia = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        nMeasDP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointStart(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
+                        nMeasSys = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasMAP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasDia = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        nMeasDP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointStart(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
                         CalcLEdgePoint(tDrawDataB, tDrawDataA, edDate, CalcPointEnd)
 
-                        pLastSys = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastMAP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastDia = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
-                        pLastDP = CInt(st_y - (Fix(CanvasTempHeight * CalcPointEnd(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
+                        pLastSys = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(0) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastMAP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(1) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastDia = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(2) - iSelectSpan(2)) / (iSelectSpan(1) - iSelectSpan(2))))    'day
+                        pLastDP = CInt(st_y - Fix(CanvasTempHeight * (CalcPointEnd(3) - iSelectSpan(4)) / (iSelectSpan(3) - iSelectSpan(4))))    'day
                     End If
 
-                    ' In this branch the series check boxes are not consulted. Each line runs from
-                    ' the left axis to the right axis.
-                    If pLastSys <> 0 And nMeasSys <> 0 Then .DrawLine(penBP, Margin, nMeasSys, Margin + CanvasTempWidth, pLastSys)
-                    If pLastMAP <> 0 And nMeasMAP <> 0 Then .DrawLine(penSys, Margin, nMeasMAP, Margin + CanvasTempWidth, pLastMAP)
-                    If pLastDia <> 0 And nMeasDia <> 0 Then .DrawLine(penDia, Margin, nMeasDia, Margin + CanvasTempWidth, pLastDia)
-                    If pLastDP <> 0 And nMeasDP <> 0 Then .DrawLine(penDp, Margin, nMeasDP, Margin + CanvasTempWidth, pLastDP)
+                    ' In this branch the series check boxes are tested here, because the edge values
+                    ' are never 0. Each line runs from the left axis to the right axis.
+                    If pLastSys <> 0 And nMeasSys <> 0 AndAlso chkSYS.Checked Then .DrawLine(penBP, Margin, nMeasSys, Margin + CanvasTempWidth, pLastSys)
+                    If pLastMAP <> 0 And nMeasMAP <> 0 AndAlso chkMAP.Checked Then .DrawLine(penSys, Margin, nMeasMAP, Margin + CanvasTempWidth, pLastMAP)
+                    If pLastDia <> 0 And nMeasDia <> 0 AndAlso chkDIA.Checked Then .DrawLine(penDia, Margin, nMeasDia, Margin + CanvasTempWidth, pLastDia)
+                    If pLastDP <> 0 And nMeasDP <> 0 AndAlso chkDP.Checked Then .DrawLine(penDp, Margin, nMeasDP, Margin + CanvasTempWidth, pLastDP)
                 End If
 
                 ' The bitmap was changed in place, so it is reassigned and refreshed to show the
@@ -494,6 +503,10 @@ Partial Public Class frmDspLongTrend
         Finally
             'Graph Dispose
             grpCanvas.Dispose()
+            penBP.Dispose()
+            penSys.Dispose()
+            penDia.Dispose()
+            penDp.Dispose()
         End Try
     End Sub
 End Class
