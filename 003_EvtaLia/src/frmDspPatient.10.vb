@@ -254,7 +254,7 @@ Partial Public Class frmDspPatient
 
     End Function
     Private Sub tlbPatient_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tlbPatient.ButtonClick
-        If lblPatientID.Text <> "" Then Exit Sub
+        If lblPatientID.Text = "" Then Exit Sub
         If UpdatePatientInfo(False) = False Then Exit Sub
         UpdateMeasMainData(tDataMeasOne(0), False)
     End Sub
