@@ -306,6 +306,9 @@ Partial Public Class frmDspPatient
 
 			With vasHistory
 				sID = .ActiveSheet.GetText(nRow, 6)
+				If sID.Trim = "" Then
+					Exit Sub
+				End If
 			End With
 
 			With vasHistory
