@@ -236,6 +236,10 @@ Partial Public Class frmDspPatient
             End If
 
         Catch excp As Exception
+            If Not vasTempMeas Is Nothing Then
+                vasTempMeas.ResumeLayout()
+                vasTempMeas = Nothing
+            End If
             MsgBox("frmDspPatient:RefreshVasMeas:" & excp.Message, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation, rm.GetString("C4"))
 
         End Try
@@ -614,6 +618,7 @@ Partial Public Class frmDspPatient
         If Not (objDB.Folder.GetData(sWhere, tFolder, sErrMsg)) Then
 
             MsgBox(sErrMsg, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, rm.GetString("C4"))
+            Cursor = Cursors.Default
             Exit Sub
 
         End If
@@ -819,6 +824,10 @@ Partial Public Class frmDspPatient
                 Select Case sWork(0)
 
                     Case "Folder"
+
+                        If Authority < 20 Then
+                            Exit Sub
+                        End If
 
                         scmGroupAdd.Enabled = True
                         scmGroupDel.Enabled = True
