@@ -71,16 +71,16 @@ Partial Public Class frmDspPatient
             bTreeAction = False
             Exit Sub
         End If
-        ' More than 50 characters puts the node back into edit mode instead of cancelling the
-        ' edit.
+        ' More than 50 characters cancels the edit and puts the node back into edit mode.
         If CType(e.Label.ToCharArray, Array).Length > 50 Then
+            e.CancelEdit = True
             MsgBox(rm.GetString("M1018"), MsgBoxStyle.Information, rm.GetString("C2"))
             e.Node.BeginEdit()
             bTreeAction = False
             Exit Sub
         End If
         ' Label editing is switched off once a valid name is accepted.
-        e.Node.EndEdit(True)
+        e.Node.EndEdit(False)
         trvGroup.LabelEdit = False
 
         ' ParentID 0 marks a top-level folder, and the array is rebuilt so index 1 holds "0".
@@ -117,8 +117,8 @@ Partial Public Class frmDspPatient
             End If
 
             ' Single quotes are doubled for the SQL literal. If several folders share this name,
-            ' the ID of the last row read is kept.
-            If Not objDB.Folder.CreateRecordSet("WHERE Name = '" & Replace(e.Label, "'", "''") & "'", sErrMsg) Then
+            ' the highest ID, that of the newest row, is kept.
+            If Not objDB.Folder.CreateRecordSet("WHERE Name = '" & Replace(e.Label, "'", "''") & "' ORDER BY ID", sErrMsg) Then
                 MsgBox(sErrMsg, MsgBoxStyle.Critical, rm.GetString("C4"))
                 bTreeAction = False
                 Exit Sub
@@ -357,6 +357,15 @@ Partial Public Class frmDspPatient
 
             'ドラッグするノードの親ノードを記憶する
             dragTempNode = dragNode.Parent
+
+            'ドロップ先が自身または子孫ならExit
+            Dim tndChk As TreeNode = targetNode
+            Do While tndChk Is Nothing = False
+                If tndChk Is dragNode Then
+                    Exit Sub
+                End If
+                tndChk = tndChk.Parent
+            Loop
 
             '同じTreeView内のノードをドラッグした時だけ移動する
             If targetNode.TreeView Is dragNode.TreeView Then
@@ -679,6 +688,7 @@ Partial Public Class frmDspPatient
                 nCnt = 1
 
                 If Not objDB.MeasMain.GetData("WHERE ID = " & tSel(0).sID, tData, lCnt, sErrMsg) Then
+                    MsgBox(sErrMsg, MsgBoxStyle.Critical, rm.GetString("C4"))
                     Exit Function
                 End If
                 ' Anything but exactly one measurement record disables tab 2 and returns False.
@@ -695,6 +705,7 @@ Partial Public Class frmDspPatient
                 tData(0).DataSelected = True
                 tData(0).UpdateUserName = LoginName
                 If Not objDB.MeasMain.UpdateRecord2(tData(0), tData(0).ID, "", "", sErrMsg) Then
+                    MsgBox(sErrMsg, MsgBoxStyle.Critical, rm.GetString("C4"))
                     Exit Function
                 End If
             End If
