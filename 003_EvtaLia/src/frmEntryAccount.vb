@@ -91,7 +91,7 @@ Public Class frmEntryAccount
 	Private Sub btnInsert_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInsert.Click
 
 		'本文
-		If txtAccunt.Text.ToLower = "administrator" Then
+		If txtAccunt.Text.Trim.ToLower = "administrator" Then
 			MsgBox(rm.GetString("M1087"), MsgBoxStyle.Critical, rm.GetString("C2"))
 			Exit Sub
 		End If
@@ -100,7 +100,7 @@ Public Class frmEntryAccount
 		If Not ChkInput() Then Exit Sub
 
 		' ユーザーの存在チェック
-		If ChkUser(txtAccunt.Text) Then
+		If ChkUser(txtAccunt.Text.Trim) Then
 			MsgBox(rm.GetString("M1011"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
 			Exit Sub
 		End If
@@ -140,7 +140,7 @@ Public Class frmEntryAccount
 		If Not ChkInput() Then Exit Sub
 
 		' ユーザーの存在チェック
-		If Not ChkUser(txtAccunt.Text) Then
+		If Not ChkUser(txtAccunt.Text.Trim) Then
 			MsgBox(rm.GetString("M1054"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
 			Exit Sub
 		End If
@@ -183,7 +183,7 @@ Public Class frmEntryAccount
 		End If
 
 		' ユーザーの存在チェック
-		If Not ChkUser(txtAccunt.Text) Then
+		If Not ChkUser(txtAccunt.Text.Trim) Then
 			MsgBox(rm.GetString("M1054"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
 			Exit Sub
 		End If
