@@ -529,8 +529,8 @@ Partial Public Class frmEntryPatient
 		trvGroup.ExpandAll()
         'カルテＩＤを取得
         If bCancelmode = False Then
-            ' lblID changes only when the insert succeeds; on failure the previous ID stays.
-            If InsertTempNewRecord(lnNextID) Then lblID.Text = CStr(lnNextID)
+            ' lblID takes the new TEMP row's ID; on failure it is cleared so no saved patient is reused.
+            If InsertTempNewRecord(lnNextID) Then lblID.Text = CStr(lnNextID) Else lblID.Text = ""
         End If
 
         dtpBirth.Format = DateTimePickerFormat.Custom
@@ -764,6 +764,7 @@ Partial Public Class frmEntryPatient
 		
 		' The ID in lblID belongs to the TEMP row inserted by InitControls, so saving updates that
 		' row into the real patient instead of inserting a new one.
+		If lblID.Text = "" Then Exit Function
 		stPatient.ID = CLng(lblID.Text)
 		stPatient.FolderID = CLng(lblFolder.Text.Trim)
 		stPatient.KarteNO = txtKarte.Text.Trim
@@ -936,8 +937,8 @@ ChkInputDataEnd:
         bRet = True
 
 
-        ' Nothing means the edit ended without a change, so nothing is saved.
-        If e.Label Is Nothing Then Exit Sub
+        ' Nothing means the edit ended without a change, so a rename saves nothing.
+        If e.Label Is Nothing AndAlso bRenFolder Then Exit Sub
 
 
 
@@ -970,6 +971,7 @@ ChkInputDataEnd:
 		
 		' Names over 50 characters reopen the edit on the same node instead of saving.
 		If e.Label.ToCharArray.Length > 50 Then
+			e.CancelEdit = True
 			MsgBox(rm.GetString("M1018"), MsgBoxStyle.Information, rm.GetString("C2"))
 			
 			trvGroup.SelectedNode = e.Node
@@ -979,7 +981,7 @@ ChkInputDataEnd:
             Exit Sub
         Else
             ' Commits the label before LabelEdit is switched off.
-            e.Node.EndEdit(True)
+            e.Node.EndEdit(False)
             trvGroup.LabelEdit = False
         End If
 		
@@ -1015,9 +1017,9 @@ ChkInputDataEnd:
                     Exit Sub
                 End If
 
-                ' The new folder's ID is read back by name, keeping the last row returned; this
-                ' relies on that row being the one just inserted.
-                If objDB.Folder.CreateRecordSet("WHERE Name = '" & e.Label.Replace("'", "''") & "'", sStatus) = False Then
+                ' The new folder's ID is read back by name, ordered by ID, keeping the last row
+                ' returned; this relies on the newest row having the highest ID.
+                If objDB.Folder.CreateRecordSet("WHERE Name = '" & e.Label.Replace("'", "''") & "' ORDER BY ID", sStatus) = False Then
                     MsgBox(sStatus, MsgBoxStyle.Critical, rm.GetString("C4"))
                     Exit Sub
                 Else
