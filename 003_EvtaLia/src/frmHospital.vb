@@ -99,6 +99,8 @@ Public Class frmHospital
 
         If modMain.objDB.Hospital.GetData(tData, lngCnt, strErr) Then
             blnRtn = True
+        Else
+            MsgBox(strErr, MsgBoxStyle.Critical, modMain.rm.GetString("C4"))
         End If
 
         Return (blnRtn)
