@@ -107,14 +107,17 @@ Partial Public Class frmMenteMeasMode
 				Call InsertData()
 			Else
 				'データ更新
-				Call UpdateData()
+				If UpdateData() = False Then
+					Me.Cursor = System.Windows.Forms.Cursors.Default
+					Exit Sub
+				End If
 			End If
 			If GetDataM(tDataM) = True Then
 				Call DspDataM(tDataM)
 			End If
 			' tDataM is refilled with only the rows matching the name, so tDataM(0) is the saved
 			' mode; sMeasModeID carries the error text here.
-			If objDB.MeasModeMain.GetData("WHERE " & "ModeName" & " = '" & txtName.Text.TrimEnd().Replace("'", "''") & "'", tDataM, sMeasModeID) = False Then
+			If objDB.MeasModeMain.GetData("WHERE " & "ModeName" & " = '" & txtName.Text.Trim().Replace("'", "''") & "'", tDataM, sMeasModeID) = False Then
 				MsgBox(sMeasModeID, MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, RM.GetString("C4"))
 			Else
 				If Not IsNothing(tDataM) Then
@@ -146,7 +149,10 @@ Partial Public Class frmMenteMeasMode
 		objDB.MeasModeMain.CloseReader()
 		
 		' Sub部に既存データが存在する場合、削除
-		If objDB.MeasModeSub.DeleteRecord(sMeasModeID.ToString, sMsg) = False Then Exit Function
+		If objDB.MeasModeSub.DeleteRecord(sMeasModeID.ToString, sMsg) = False Then
+			MsgBox(sMsg, MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, RM.GetString("C4"))
+			Exit Function
+		End If
 		
 		' 明細部登録
 		If InsertDataSub(CLng(sMeasModeID), cmbHH1, cmbMM1, cmbInterval1) = False Then Exit Function
@@ -181,7 +187,7 @@ Partial Public Class frmMenteMeasMode
 		Dim sMsg As String
 		Dim lMeasMode As Long
 		
-		' With no ID loaded, nothing is written and False is returned.
+		' With no ID loaded, nothing is written: the user is asked to select the mode and False is returned.
 		If txtID.Text <> "" Then
 			lMeasMode = CLng(VB.Val(txtID.Text))
 			
@@ -197,6 +203,8 @@ Partial Public Class frmMenteMeasMode
 			If InsertDataSub(lMeasMode, cmbHH5, cmbMM5, cmbInterval5) = False Then Exit Function
 			If InsertDataSub(lMeasMode, cmbHH6, cmbMM6, cmbInterval6) = False Then Exit Function
 			UpdateData = True
+		Else
+			MsgBox(RM.GetString("M1067"), MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, RM.GetString("C2"))
 		End If
 	End Function
 	
