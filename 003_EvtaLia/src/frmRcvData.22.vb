@@ -51,6 +51,7 @@ Partial Public Class frmRcvData
         vNow = Now
 
         '血圧計の設定時刻を取得
+        If mABPM Is Nothing Then Return False
         If mABPM.GetMachTime(vMachTime, sTemp) = False Then
             ' Using the PC time when the monitor clock cannot be read makes the difference zero,
             ' so no clock warning appears.
