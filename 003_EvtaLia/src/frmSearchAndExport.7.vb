@@ -312,6 +312,7 @@ Partial Public Class frmSearchAndExport
 
             '患者テーブルの情報を取得する
             If objDB.Patient.GetData(sSQL & " ORDER BY KarteNo, LastName, FirstName", Pat, lCount, sMessage) = False Then
+                Cursor = System.Windows.Forms.Cursors.Default
                 MsgBox(sMessage, MsgBoxStyle.Critical, rm.GetString("C4"))
                 Return False
             End If
@@ -326,6 +327,7 @@ Partial Public Class frmSearchAndExport
                 ' One query per patient. Rows are grouped in patient order (chart number, then
                 ' name) and newest first within each patient.
                 If objDB.MeasMain.CreateRecordSet("WHERE PatientID = " & Pat(i).ID & " " & sSort & " ORDER BY MeasDateTime DESC", sMessage) = False Then
+                    Cursor = System.Windows.Forms.Cursors.Default
                     MsgBox(sMessage, MsgBoxStyle.Critical, rm.GetString("C4"))
                     Return False
                 End If
@@ -384,6 +386,7 @@ Partial Public Class frmSearchAndExport
 
 
         Catch ex As Exception
+            vasDisp2.ResumeLayout()
             Cursor = System.Windows.Forms.Cursors.Default
             MsgBox("frmSearchAndExport:SearchData:" & ex.Message, MsgBoxStyle.Exclamation, rm.GetString("C4"))
             Return False
@@ -438,9 +441,9 @@ Partial Public Class frmSearchAndExport
             End With
             'Spreadから2個以下のカルテ番号が選択されているか確認する
             If bMulti = False Then
-                ' Single mode needs exactly two selected rows with the same chart number. Both
-                ' measurement IDs then go to a single ExportsFile call.
-                If nCount <> 2 Then
+                ' Single mode allows one or two selected rows. Two rows must share a chart number,
+                ' and both measurement IDs then go to a single ExportsFile call.
+                If nCount > 2 Then
                     MsgBox(rm.GetString("M1090"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
                     Return False
                 End If
