@@ -98,6 +98,10 @@ Public Class frmSelLang
             If (rdbLang6.Checked = True) Then       '' 中国語
                 wLang = "zh" : wRgn = "CN"
             End If
+            If (wLang Is Nothing) Then               '' 言語未選択の場合、登録しない
+                Me.Close()
+                Exit Sub
+            End If
             ' The old row is deleted before the new one is inserted, so only one row is kept; if
             ' the insert then fails, no row remains until it is saved again.
             If Not (objDB.SetLang.DeleteRecord(WSQL)) Then        ''登録処理
