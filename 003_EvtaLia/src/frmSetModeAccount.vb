@@ -88,7 +88,7 @@ Public Class frmSetModeAccount
                 MsgBox(rm.GetString("M1009"), MsgBoxStyle.Information, rm.GetString("C2"))
                 Exit Sub
             Else
-                EntryMode()
+                If Not EntryMode() Then Exit Sub
                 If Me.rdBtnSingle.Checked Then Me.btnExit.Enabled = True
                 Me.picCheck1.Image = icoCheck.ToBitmap()
             End If
@@ -172,6 +172,7 @@ Public Class frmSetModeAccount
         If blnExitUser Then
             If Not objDB.LoginUser.InsertRecord(Me.txtAccunt.Text.Trim, Me.txtPassword1.Text, CInt(strInput), "") Then
                 MsgBox(strSql, MsgBoxStyle.Critical, rm.GetString("C3"))
+                Exit Function
             End If
         Else
             If MsgBox(rm.GetString("M1011") & vbCrLf & rm.GetString("M1012"), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, rm.GetString("C1")) = MsgBoxResult.Yes Then
@@ -179,7 +180,7 @@ Public Class frmSetModeAccount
             End If
         End If
 
-        ' Only a failed lookup returns False, which keeps the typed entries on screen.
+        ' Only a failed lookup or insert returns False, which keeps the typed entries on screen.
         EntryAccount = True
     End Function
 
