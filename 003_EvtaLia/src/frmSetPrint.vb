@@ -413,6 +413,7 @@ Public Class frmSetPrint
 
         Catch ex As Exception
             MsgBox("frmSetPrint:GetGraphStdVal:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+            Return False
         End Try
 
         Return True
