@@ -224,7 +224,7 @@ Cont:   '行を設定
 
                     ' Each removed blank row is replaced by one at the bottom, so the row count
                     ' stays the same and filled rows keep their order.
-                    For i = 0 To .ActiveSheet.RowCount - 1
+                    For i = .ActiveSheet.RowCount - 1 To 0 Step -1
                         If .ActiveSheet.GetText(i, 0) = "" And .ActiveSheet.GetText(i, 1) = "" Then
                             .ActiveSheet.RemoveRows(i, 1)
                             .ActiveSheet.AddRows(.ActiveSheet.RowCount, 1)
@@ -233,7 +233,7 @@ Cont:   '行を設定
 
                 Case "UB-511USB", "UA-767PC"
 
-                    ReDim si(2)
+                    ReDim si(1)
                     si(0) = New FarPoint.Win.Spread.SortInfo(0, True, System.Collections.Comparer.Default)
                     si(1) = New FarPoint.Win.Spread.SortInfo(1, True, System.Collections.Comparer.Default)
 
