@@ -113,7 +113,7 @@ Partial Public Class frmSummary
                     tCalcData.fMinPrsRate += 1
                 End If
 
-            ElseIf ((dtRiseTime <= dtTime) And (dtTime < dtBedTime)) Then
+            ElseIf (dtRiseTime < dtBedTime And (dtRiseTime <= dtTime) And (dtTime < dtBedTime)) Or (dtRiseTime > dtBedTime And ((dtRiseTime <= dtTime) Or (dtTime < dtBedTime))) Then
                 If (IIf(bModeOsc = True, tData(I).OSys, tData(I).KSys) > tDataG.HpAIS) Then
                     tCalcData.fMaxPrsRate += 1
                 End If
