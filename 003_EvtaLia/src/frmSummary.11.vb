@@ -63,7 +63,11 @@ Partial Public Class frmSummary
             vasCalcData.ActiveSheet.SetText(5, 2, tCalcData.nQtyInvalid)
             ' This is the share of invalid days among all days, to one decimal. For example, 1
             ' invalid and 3 valid gives 1 / 4 * 100 = 25.0.
-            vasCalcData.ActiveSheet.SetText(5, 3, Format(tCalcData.nQtyInvalid / (tCalcData.nQtyEffective + tCalcData.nQtyInvalid) * 100, "##0.0"))
+            If tCalcData.nQtyEffective + tCalcData.nQtyInvalid = 0 Then
+                vasCalcData.ActiveSheet.SetText(5, 3, "---")
+            Else
+                vasCalcData.ActiveSheet.SetText(5, 3, Format(tCalcData.nQtyInvalid / (tCalcData.nQtyEffective + tCalcData.nQtyInvalid) * 100, "##0.0"))
+            End If
 
             ' With no valid data, every cell that the Else branch fills gets "---" instead. Keep
             ' both branches writing the same set of cells.
@@ -208,7 +212,7 @@ Partial Public Class frmSummary
             ' The caption text comes from resource key "C4".
             MsgBox("frmSummary:DispDataPart:" & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.DefaultButton1, rm.GetString("C4"))
         End Try
-        Return True
+        Return False
     End Function
 
 #End Region
