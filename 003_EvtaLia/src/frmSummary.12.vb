@@ -362,6 +362,15 @@ Partial Public Class frmSummary
             ' An exception skips the HasMorePages assignment, which is False by default on each
             ' page, so the job ends after the failing page.
             MsgBox("frmSummary:PrintSummary_PrintPage:" & ex.Message, MsgBoxStyle.Critical, rm.GetString("C4"))
+        Finally
+            If Not ppMyPen Is Nothing Then ppMyPen.Dispose()
+            If Not ppMyPen1 Is Nothing Then ppMyPen1.Dispose()
+            If Not fonPT1 Is Nothing Then fonPT1.Dispose()
+            If Not fonPT2 Is Nothing Then fonPT2.Dispose()
+            If Not fonPT3 Is Nothing Then fonPT3.Dispose()
+            sfcStr1.Dispose()
+            sfcStr2.Dispose()
+            sfcStr3.Dispose()
         End Try
 
     End Sub
