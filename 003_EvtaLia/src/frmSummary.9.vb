@@ -225,8 +225,6 @@ Public Function ActionGo() As Object
             Me.TabPageManager.ChangeTabPageVisible(eTabName.上下, False)
         End If
 
-        tabMain.SuspendLayout()
-
         SetTabVisible = True
     End Function
 
@@ -350,7 +348,7 @@ Public Function ActionGo() As Object
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
         '全体のデータを検索
-        If objDB.MeasSub.GetData(sSQL & " ORDER BY ID", tDataSA, n, ErrMSG) = False Then
+        If objDB.MeasSub.GetData(sSQL & sSQLA & " ORDER BY ID", tDataSA, n, ErrMSG) = False Then
             MsgBox(ErrMSG, MsgBoxStyle.Critical, rm.GetString("C4"))
             Exit Function
         End If
