@@ -20,6 +20,14 @@ Public Class frmVersion
 
     End Sub
 
+    Private Sub frmVersion_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+
+        Dim img As System.Drawing.Image = Me.picImage.Image
+        Me.picImage.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+
+    End Sub
+
     ''' <summary>
     ''' Drawing waits for a tick after Load so the picture is shown first; CreateGraphics output is
     ''' lost on repaint, and each tick draws it again.
