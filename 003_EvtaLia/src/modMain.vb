@@ -328,7 +328,7 @@ Module modMain
 
         'データベースのファイル名をセット
         If objDB.SetMDBFile(_LocalDBPath & DBNAME) = False Then
-            fmSplash.Close()
+            If fmSplash IsNot Nothing Then fmSplash.Close()
 
             MsgBox(rm.GetString("M1070"), WM_CLOSE, rm.GetString("C3"))
             End
@@ -336,7 +336,7 @@ Module modMain
 
         'データベースOPEN
         If objDB.OpenDB(gsPassword, sErrMsg) = False Then
-            fmSplash.Close()
+            If fmSplash IsNot Nothing Then fmSplash.Close()
 
             MsgBox(rm.GetString("M1071") + vbCrLf + sErrMsg, WM_CLOSE, rm.GetString("C3"))
             End
@@ -797,7 +797,10 @@ Module modMain
                     Exit For
                 End If
             Else
-                Call SearchTreeNodeAndSelected(trvTmp, node, PatientID)
+                If SearchTreeNodeAndSelected(trvTmp, node, PatientID) Then
+                    bRtn = True
+                    Exit For
+                End If
             End If
         Next node
 
@@ -1046,7 +1049,7 @@ Module modMain
         Dim fs As System.IO.FileStream
         Dim sw As System.IO.StreamWriter
 
-        fs = System.IO.File.OpenWrite(System.Windows.Forms.Application.StartupPath + "\log\" & "EvtaLia_" & Format(Now(), "yyyyMMdd") & ".log")
+        fs = System.IO.File.OpenWrite(_LocalLogPath & "\" & "EvtaLia_" & Format(Now(), "yyyyMMdd") & ".log")
         sw = New System.IO.StreamWriter(fs, System.Text.Encoding.GetEncoding(932))
 
         sw.BaseStream.Seek(0, IO.SeekOrigin.End)
@@ -1069,6 +1072,7 @@ Module modMain
                     rowTmp.BackColor = Color.White
                 Next
             End With
+            Return True
         Catch ex As Exception
             MsgBox("modMain:ChgSprColorWhite:" & ex.Message, WM_CLOSE, rm.GetString("C4"))
         End Try
@@ -1147,10 +1151,10 @@ Module modMain
                     For j = 0 To MeasData.Length - 1
                         If DateAdd(DateInterval.Hour, i, dtStart) <= MeasData(j).MeasDateTime And MeasData(j).MeasDateTime < DateAdd(DateInterval.Hour, i + 1, dtStart) Then
                             If MeasData(j).Exclude = False Or ExceptionFlag Then
-                                nCount = nCount + 1
                                 Select Case GraphStdVal.ModeKorO
                                     Case 1
                                         If MeasData(j).KorO = 2 Or MeasData(j).KorO = 3 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).OSys
                                             nDia = nDia + MeasData(j).ODia
                                             nMap = nMap + MeasData(j).OMap
@@ -1158,6 +1162,7 @@ Module modMain
                                         End If
                                     Case 3
                                         If MeasData(j).KorO = 1 Or MeasData(j).KorO = 3 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).KSys
                                             nDia = nDia + MeasData(j).KDia
                                             nMap = nMap + MeasData(j).KMap
@@ -1165,11 +1170,13 @@ Module modMain
                                         End If
                                     Case 2
                                         If MeasData(j).KorO = 2 Or MeasData(j).KorO = 3 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).OSys
                                             nDia = nDia + MeasData(j).ODia
                                             nMap = nMap + MeasData(j).OMap
                                             nPulse = nPulse + MeasData(j).OPul
                                         ElseIf MeasData(j).KorO = 1 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).KSys
                                             nDia = nDia + MeasData(j).KDia
                                             nMap = nMap + MeasData(j).KMap
@@ -1177,11 +1184,13 @@ Module modMain
                                         End If
                                     Case 4
                                         If MeasData(j).KorO = 1 Or MeasData(j).KorO = 3 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).KSys
                                             nDia = nDia + MeasData(j).KDia
                                             nMap = nMap + MeasData(j).KMap
                                             nPulse = nPulse + MeasData(j).KPul
                                         ElseIf MeasData(j).KorO = 2 Then
+                                            nCount = nCount + 1
                                             nSys = nSys + MeasData(j).OSys
                                             nDia = nDia + MeasData(j).ODia
                                             nMap = nMap + MeasData(j).OMap
