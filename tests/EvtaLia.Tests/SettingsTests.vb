@@ -118,6 +118,12 @@ Public Class SettingsTests
                 f.btnDelete.PerformClick()
                 Assert.Equal({Msg("M1087"), Msg("M1011"), Msg("M1054"), Msg("M1054"), Msg("M1003")}, Shown)
                 Assert.Equal({"admin:30"}, Accounts())
+                ' Names are compared as they are stored, trimmed.
+                For Each s In {" Administrator", "admin "}
+                    f.txtAccunt.Text = s : f.btnInsert.PerformClick()
+                Next
+                Assert.Equal({Msg("M1087"), Msg("M1011")}, Shown.Skip(5))
+                Assert.Equal({"admin:30"}, Accounts())
             End Sub, LoggedIn("admin"))
     End Sub
 
@@ -210,6 +216,20 @@ Public Class SettingsTests
                 Assert.Equal({"Standard 07:00/30 22:00/60"}, Modes())
                 Assert.Equal("", f.vasMain.ActiveSheet.GetText(1, 0))
                 Assert.Equal({Msg("M1048"), Msg("M1048"), Msg("M1036")}, Shown)
+            End Sub)
+    End Sub
+
+    ' The name is stored trimmed; the saved mode is shown again, so the next save changes it and not the mode shown before.
+    <Fact> Public Sub ModeNamedWithALeadingSpaceIsShownAndChangedAsSaved()
+        SingleUserInstall()
+        Run(Sub()
+                fmMain.mnuItem35.PerformClick()
+                Dim f = fmMenteMeasMode
+                f.txtName.Text = " Late"
+                f.btnEntry.PerformClick()
+                f.cmbInterval2.SelectedIndex = f.cmbInterval2.FindStringExact("120 min")
+                f.btnEntry.PerformClick()
+                Assert.Equal({"Standard 07:00/30 22:00/60", "Late 07:00/30 22:00/120"}, Modes())
             End Sub)
     End Sub
 
