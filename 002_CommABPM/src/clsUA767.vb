@@ -305,7 +305,7 @@ EXIT_FUNC:
             WriteLogFile(sErr)
             Exit Function
         End If
-        If iRetMsg(6) <> &H2S Or iRetMsg(7) <> &H44S Or iRetMsg(13) <> &H41S <> iRetMsg(14) = &H30S Then
+        If iRetMsg(6) <> &H2S Or iRetMsg(7) <> &H44S Or iRetMsg(13) <> &H41S Or iRetMsg(14) <> &H30S Then
             sErr = "Err GetMachTime:Message is not right"
             WriteLogFile(sErr)
             Exit Function
@@ -356,7 +356,8 @@ EXIT_FUNC:
                 End Select
             Case "fr", "es"
                 dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
-            Case "ru"
+            Case Else
+                dtMachTime = New Date(CInt(sYy), CInt(sMo), CInt(sDd), CInt(sHh), CInt(sMm), 0)
         End Select
 
         GetMachTime = True
