@@ -304,7 +304,7 @@ Public Module D2XX_Unit_NET
         For i = 9 To byFrame.Length - 2
             Select Case byFrame(i)
                 Case 0 To 15
-                    ' The UB-511USB sends the clock digits as plain values 0-15, not as characters.
+                    ' The UB-511USB sends bytes 41-42 of a schedule as 0x00, not as characters.
                     sData &= Hex(byFrame(i))
                 Case &H21 To &H7E
                     sData &= ChrW(byFrame(i))
@@ -314,7 +314,8 @@ Public Module D2XX_Unit_NET
         Next
         Select Case sCmd
             Case "31"
-                If sData.Length < 10 Then Return False
+                ' The clock digits are ASCII hex characters; a plain value 0-15 is refused.
+                If sData.Length < 10 OrElse Array.FindIndex(byFrame, 9, 10, Function(b) b <= 15) >= 0 Then Return False
                 Dim dtSet As New Date(1900 + HexValue(Text.Encoding.ASCII.GetBytes(sData.Substring(0, 2))), _
                                       HexValue(Text.Encoding.ASCII.GetBytes(sData.Substring(2, 2))), _
                                       HexValue(Text.Encoding.ASCII.GetBytes(sData.Substring(4, 2))), _
