@@ -132,6 +132,30 @@ Public Class MonitorJobTests
             End Sub)
     End Sub
 
+    ' Sending a TM-2431 free schedule with two blank rows between its hours sends the hours as adjacent slots.
+    <Fact> Public Sub SendClosesUpTwoBlankRowsOfATM2431Schedule()
+        Plug("TM-2431", 0, "alarm=0101021E 070F 0000 0000 0000 0000 0000 00")
+        Run(Sub()
+                EvtaLia.modMain.fmMain.mnuItem24.PerformClick()
+                Snd.btnNext.PerformClick()
+                WaitFor(Function() Snd.btnNext.Enabled)
+                Snd.btnNext.PerformClick()
+                Snd.btnNext.PerformClick()
+                Snd.rdBtnMode3.Checked = True
+                With Snd.vasTimeSet1.ActiveSheet
+                    .ClearRange(0, 0, .RowCount, .ColumnCount, True)
+                    .SetText(0, 0, "07") : .SetText(0, 1, "30")
+                    .SetText(3, 0, "12") : .SetText(3, 1, "60")
+                End With
+                Snd.btnNext.PerformClick()
+                Snd.btnSave.PerformClick()
+                Snd.btnNext.PerformClick()
+                WaitFor(Function() Snd.btnNext.Enabled)
+                Assert.Equal("071E 0C3C 0700 0000 0000 0000", Memory("alarm")(0).Substring(9, 29))
+                Snd.btnClose.PerformClick()
+            End Sub)
+    End Sub
+
     ' Job 3: a recording received from a UB-511USB (saved on the second try) shows in the patient data window.
     <Fact> Public Sub ReceivedRecordingShowsInThePatientWindow()
         Plug("UB-511USB", 0, "reading=2024-03-07 08:00 118 76 66 0 0", "reading=2024-03-07 08:30 121 79 64 0 0")
