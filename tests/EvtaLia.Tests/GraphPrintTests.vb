@@ -328,6 +328,26 @@ Public Class GraphPrintTests
             End Sub)
     End Sub
 
+    ' Resting the mouse on the 20:00 reading's SYS point (130) of the trend graph, on the standard 50-200 axis, shows
+    ' its value (the lookup adds the axis minimum to the height).
+    <Fact> Public Sub TrendGraphShowsTheValueUnderTheMouse()
+        Dim ids() As Long = Install()
+        Run(Sub()
+                Dim f As EvtaLia.frmDspPatient = OpenPatient(ids(0))
+                ClickCell(f.vasHistory, 2, 4)
+                Press(f.tlbGraph.Buttons(4))
+                Dim g As EvtaLia.frmDspGraph = Open(Of EvtaLia.frmDspGraph)()
+                Dim w As Integer = g.picGraph.Width - 80, h As Integer = g.picGraph.Height - 80
+                For x As Integer = 40 + 596 * w \ 1440 To 41 + 600 * w \ 1440
+                    Cursor.Position = g.picGraph.PointToScreen(New Point(x, 40 + h - 80 * h \ 150))
+                    GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g.picGraph, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0)})
+                    Wait(700)
+                    If g.lblGraphVal.Visible Then Exit For
+                Next
+                Assert.Equal("SYS:130", g.lblGraphVal.Text)
+            End Sub)
+    End Sub
+
     Friend Shared Function StdVal() As clsGraphStdVal.tGraphStdVal
         Dim t As clsGraphStdVal.tGraphStdVal, n As Long
         EvtaLia.modMain.objDB.GraphStdVal.GetData(t, n)
