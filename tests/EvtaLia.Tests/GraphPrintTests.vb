@@ -227,6 +227,7 @@ Public Class GraphPrintTests
                 Assert.Equal({1L, 12L, 4L}, {m.AnalyzeMode, m.PeriodAll, m.PeriodPart})
                 Assert.Equal({#2026-12-01 12:00:00#, #2026-12-01 14:00:00#}, {m.StartAll, m.StartPart})
                 Assert.EndsWith(Msg("L2081") & ":" & Msg("L2080"), g.Text)
+                Assert.Equal(g.Text.IndexOf(Msg("L2081")), g.Text.LastIndexOf(Msg("L2081")))
                 ' from the patient window the saved section comes back
                 c.btnClose.PerformClick()
                 Press(f.tlbGraph.Buttons(1))
