@@ -355,4 +355,46 @@ Public Class GraphPrintTests
         Return t
     End Function
 
+    ' Circadian graph on a box whose inset width (half width less margins and 30 px) equals its inset height, 200 px:
+    ' the polar panel's axis and the amplitude ellipses keep their 100-px radius around (420, 140).
+    <Fact> Public Sub CircadianPolarPanelKeepsItsSizeWhenInsetIsSquare()
+        SingleUserInstall()
+        Run(Sub()
+                Dim gm As New EvtaLia.clsGraphManager, pic As New PictureBox With {.Width = 560, .Height = 400}
+                Dim d(47) As EvtaLia.clsGraphManager.GraphDrawData
+                For i As Integer = 0 To 47
+                    d(i).dtMeasDate = #2026-12-01 10:00:00#.AddMinutes(30 * i)
+                    d(i).iSYS = If(d(i).dtMeasDate.Hour >= 7 AndAlso d(i).dtMeasDate.Hour < 23, 130, 110) + i Mod 3 : d(i).iDIA = 75 : d(i).iPR = 65
+                Next
+                gm.GraphInfo = New EvtaLia.clsGraphManager.GraphDrawInfo With {.DrawMode = EvtaLia.clsGraphManager.GraphDrawMode.CircadianRhythm, .X1_Low = 10, .X1_Max = 24, .Y1_Low = 50, .Y1_Max = 200}
+                gm.GraphDraw_Init(pic)
+                gm.GraphDraw_Data(pic, d, 0, "12-01-2026 10:00:00", "", 24)
+                Dim bmp As Bitmap = CType(pic.Image, Bitmap)
+                Assert.True(bmp.GetPixel(420, 200).R < 100)
+                Dim nRed As Integer = 0
+                For x As Integer = 330 To 559 : For y As Integer = 45 To 239
+                        Dim c As Color = bmp.GetPixel(x, y)
+                        If c.R > 200 AndAlso c.G < 100 Then nRed += 1
+                    Next : Next
+                Assert.True(nRed > 0)
+                Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    ' HBI area (mmHg.h) under the limits across a wake/bed time at 01:00 between readings at 00:00 and 02:00, with the
+    ' limits 135 awake and 120 asleep: a crossing into or out of the limit is a triangle, a part wholly under it a trapezoid.
+    <Fact> Public Sub HbiAreaUnderLimitsAcrossWakeOrBedTime()
+        Dim m As MethodInfo = GetType(EvtaLia.clsGraphManager).GetMethod("CalcAreaSize2", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim area = Function(bRiseB As Boolean, dBefore As Single, dAfter As Single)
+                       Return Math.Round(CSng(m.Invoke(New EvtaLia.clsGraphManager, {False, #2026-12-01 01:00:00#, bRiseB, Not bRiseB, 135.0F, 120.0F,
+                                                       dBefore, dAfter, #2026-12-01 00:00:00#, #2026-12-01 02:00:00#})), 2)
+                   End Function
+        ' bed: 130 -> 122 is under 135 until 01:00 (126), then above 120
+        Assert.Equal(7.0, area(True, 130, 122))
+        ' rise: 110 -> 134 crosses 120 at 00:50 (triangle), then stays under 135 (122 -> 134)
+        Assert.Equal(11.17, area(False, 110, 134))
+        ' rise: 130 -> 100 falls under 120 at 00:40 (triangle to 115), then stays under 135
+        Assert.Equal(28.33, area(False, 130, 100))
+    End Sub
+
 End Class
