@@ -1317,9 +1317,12 @@ Public Class clsPrintOut
                                 If _GraphData(scol).iDIA > _GraphStdVal.HpAID Then Hp_D = Hp_D + 1
                             Else
                                 ' Only the hour parts are compared, so the minutes of the rise and
-                                ' bed times do not affect the split.
-                                If (RiseTime.Hour <= _GraphData(scol).dtMeasDate.Hour) And _
-                                   (_GraphData(scol).dtMeasDate.Hour < BedTime.Hour) Then
+                                ' bed times do not affect the split. A bed time after midnight makes
+                                ' the awake hours run from rise time across midnight to bed time.
+                                If ((RiseTime.Hour <= _GraphData(scol).dtMeasDate.Hour) And _
+                                   (_GraphData(scol).dtMeasDate.Hour < BedTime.Hour)) Or _
+                                   (RiseTime.Hour > BedTime.Hour And ((RiseTime.Hour <= _GraphData(scol).dtMeasDate.Hour) Or _
+                                   (_GraphData(scol).dtMeasDate.Hour < BedTime.Hour))) Then
                                     If _GraphData(scol).iSYS > _GraphStdVal.HpAIS Then Ex_cnt = Ex_cnt + 1
                                     If _GraphData(scol).iDIA > _GraphStdVal.HpAID Then Hp_D = Hp_D + 1
                                 Else
