@@ -44,6 +44,10 @@ Public Class PatientTests
                 fmMain.mnuItem21.PerformClick()
                 Dim f = fmEntryPatient
                 Assert.Single(Patients("WHERE KarteNo = 'TEMP'"))
+                ClickNode(f.trvGroup.Nodes(0))
+                f.MenuItem1.PerformClick()
+                Node(f.trvGroup.Nodes, "Folder", -1).EndEdit(False)
+                Assert.Null(Node(f.trvGroup.Nodes, "Folder", -1))
                 ClickNode(f.trvGroup.Nodes(0).Nodes(0))
                 f.txtKarte.Text = "K100"
                 f.txtName2.Text = "Smith"
@@ -109,6 +113,7 @@ Public Class PatientTests
                 ClickCell(f.vasHistory, 1, 0)
                 Assert.Equal({True, False}, {Recording(nA).LastSelected, Recording(nB).LastSelected})
                 Assert.Equal(2, f.vasMeas.ActiveSheet.RowCount)
+                Assert.Equal({"80", Msg("L2008")}, {f.vasMeas.ActiveSheet.GetText(0, 2), f.vasMeas.ActiveSheet.GetText(0, 7)})
                 ClickCell(f.vasHistory, 0, 4)
                 WaitFor(Function() Not Recording(nB).DataSelected)
                 Assert.Equal({False, True}, {Recording(nA).LastSelected, Recording(nB).LastSelected})
@@ -188,6 +193,10 @@ Public Class PatientTests
                 Press(f.tlbBtnTree3)
                 TypeLabel(f.trvGroup, "Ward B")
                 Assert.Equal("Ward B", Folders("WHERE ID = " & nF)(0).Name)
+                Press(f.tlbBtnTree3)
+                TypeLabel(f.trvGroup, New String("x"c, 51))
+                Assert.Equal("Ward B", fn.Text)
+                fn.EndEdit(True)
                 DragNode(Node(f.trvGroup.Nodes, "Person", nP), fn)
                 Assert.Equal(nF, Patients("WHERE ID = " & nP)(0).FolderID)
                 DragNode(fn, f.trvGroup.Nodes(0).Nodes(0))
@@ -196,6 +205,8 @@ Public Class PatientTests
                 Press(f.tlbBtnTree1)
                 TypeLabel(f.trvGroup, "Bed 1")
                 Dim nInner As Long = AddPatient("K501", Folders("WHERE Name = 'Bed 1' AND ParentID = " & nF)(0).ID)
+                DragNode(Node(f.trvGroup.Nodes, "Folder", nF), Node(f.trvGroup.Nodes, "Folder", Folders("WHERE Name = 'Bed 1'")(0).ID))
+                Assert.Equal(2L, Folders("WHERE ID = " & nF)(0).ParentID)
                 ClickNode(Node(f.trvGroup.Nodes, "Folder", nF))
                 Answer("OK")
                 Press(f.tlbBtnTree2)
@@ -340,6 +351,20 @@ Public Class PatientTests
                 Assert.Empty(Shown)
                 Assert.Equal(1, s.vasDisp2.ActiveSheet.RowCount)
             End Sub)
+    End Sub
+
+    <Fact> Public Sub AViewerGetsNoFolderMenuOnTheTree()
+        SingleUserInstall()
+        Authority = 10      ' as frmLogin sets it for a Viewer
+        Try
+            Run(Sub()
+                    fmMain.mnuItem22.PerformClick()
+                    AddHandler fmDspPatient.cntMnuTree.Popup, Sub() Throw New InvalidOperationException("folder menu shown")
+                    ClickNode(fmDspPatient.trvGroup.Nodes(0), MouseButtons.Right)
+                End Sub)
+        Finally
+            Authority = PropertyAuthority.Administrator
+        End Try
     End Sub
 
 End Class
