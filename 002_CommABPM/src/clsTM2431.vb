@@ -372,7 +372,8 @@ Public Class clsTM2431
 
         Loop While RcvCmplt = True
 
-        ' Bytes 1 and 2 of the reply must match those in MsgAck and the other control messages.
+        ' Bytes 1 and 2 of the reply hold the model code "30", which MsgAck and the other control
+        ' messages carry in bytes 3 and 4.
         ' This identity check runs before the NAK check.
         If Buff(1) <> &H33 Or Buff(2) <> &H30 Then
             sErr = "Err SetMachTime:Not TM-2431"
