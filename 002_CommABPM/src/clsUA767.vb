@@ -152,7 +152,7 @@ Public Class clsUA767
 
             ' The loop repeats while WaitAndRcvtLoop sets bRetry. A False return leaves sErr
             ' unchanged here, yet OpenStatus is still raised with False.
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 GoTo EXIT_FUNC
             End If
             Sleep(SLEEP_INTVAL)
@@ -199,7 +199,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 GoTo EXIT_FUNC
             End If
             Sleep(SLEEP_INTVAL)
@@ -246,7 +246,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -286,7 +286,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -413,7 +413,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -436,7 +436,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -475,7 +475,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -566,7 +566,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -588,7 +588,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -627,7 +627,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 50, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 50, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -724,7 +724,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -746,7 +746,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -788,7 +788,7 @@ EXIT_FUNC:
 
             ' Uses the longer timeout. The full reply length is then taken from the header rather
             ' than from the 6 passed here.
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT2, 3, SLEEP_INTVAL, True, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT2, MAX_RETRY, SLEEP_INTVAL, True, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -878,7 +878,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)

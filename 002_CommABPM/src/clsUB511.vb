@@ -156,7 +156,7 @@ Public Class clsUB511
 
             ' The loop repeats while WaitAndRcvtLoop sets bRetry. A False return leaves sErr
             ' unchanged here, yet OpenStatus is still raised with False.
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 GoTo EXIT_FUNC
             End If
             Sleep(SLEEP_INTVAL)
@@ -203,7 +203,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 GoTo EXIT_FUNC
             End If
             Sleep(SLEEP_INTVAL)
@@ -250,7 +250,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -290,7 +290,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -417,7 +417,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -440,7 +440,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -479,7 +479,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 26, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -570,7 +570,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -592,7 +592,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -631,7 +631,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 50, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 50, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -726,7 +726,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -748,7 +748,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -798,7 +798,7 @@ EXIT_FUNC:
 
             ' Uses the longer timeout. The full reply length is then taken from the header rather
             ' than from the 6 passed here.
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT2, 3, SLEEP_INTVAL, True, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT2, MAX_RETRY, SLEEP_INTVAL, True, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
@@ -883,7 +883,7 @@ EXIT_FUNC:
             End If
             Sleep(SLEEP_INTVAL)
 
-            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 3, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
+            If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, lBytesReturned, bRetry, iRetMsg, 6, False) = False Then
                 Exit Function
             End If
             Sleep(SLEEP_INTVAL)
