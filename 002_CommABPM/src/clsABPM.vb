@@ -503,7 +503,7 @@ Public Class clsABPM
 
         ' If the time request gets a reply, the device is taken to be a TM-2431. Otherwise the
         ' open-port message is sent twice, and its short reply tells the other two models apart.
-        If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 1, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 26, True) Then
+        If WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 26, True) Then
             ftStatus = D2XX_Unit_NET.FT_Write_Bytes(_FT_Handle, MsgAck2430(0), MsgAck2430.Length, nWritten)
             If ftStatus <> 0 Then
                 sErr = "Err JudgesABPM:FT_Write_Bytes:" & Format(ftStatus)
@@ -540,7 +540,7 @@ Public Class clsABPM
                 Return False
             End If
             D2XX_Unit_NET.Sleep(SLEEP_INTVAL)
-            If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 1, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 6, True) Then
+            If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 6, True) Then
                 ' Setting the count to 999 makes the tick handler's "> 3" test fire on this same
                 ' pass. A device that answers neither probe therefore raises RetryOver at once
                 ' instead of after four attempts.
@@ -572,7 +572,7 @@ Public Class clsABPM
                     Return False
                 End If
                 D2XX_Unit_NET.Sleep(SLEEP_INTVAL)
-                If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 1, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 50, False) Then
+                If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 50, False) Then
                     Return False
                 End If
                 D2XX_Unit_NET.Sleep(SLEEP_INTVAL)
@@ -918,7 +918,7 @@ Public Class clsABPM
                 Return False
             End If
             D2XX_Unit_NET.Sleep(SLEEP_INTVAL)
-            If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, 1, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 26, False) Then
+            If Not WaitAndRcvtLoop(_FT_Handle, MAX_TMOUT, MAX_RETRY, SLEEP_INTVAL, False, nRcvLen, bCont, bRcv, 26, False) Then
                 Return False
             End If
             D2XX_Unit_NET.Sleep(SLEEP_INTVAL)
