@@ -634,7 +634,7 @@ Public Class clsTM2431
         ' not sent. Bytes 41-42 get hour1 only when none of the six pairs is 00:00. A single 00:00
         ' pair leaves them as "00".
         isDataZero = 0
-        'First, Test if all alarms has 0 time
+        'Count the alarm pairs that are 00:00
         If TimeSet.hour1 = 0 And TimeSet.min1 = 0 Then
             isDataZero = isDataZero + 1
         End If
