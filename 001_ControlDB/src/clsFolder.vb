@@ -210,7 +210,7 @@ Public Class clsFolder
             sSql = sSql + "Name = ?,"
         End If
         If sMeasMode <> Nothing Then
-            sSql = sSql + "MeasMode = " + sMeasMode.ToString + ","
+            sSql = sSql + "MeasMode = " + sMeasMode + ","
         End If
         If Mid(sSql, sSql.Length, 1) = "," Then
             Mid(sSql, sSql.Length, 1) = " "

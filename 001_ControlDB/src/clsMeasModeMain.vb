@@ -295,7 +295,7 @@ Public Class clsMeasModeMain
         ' The name goes through a parameter, while the ID is embedded as text.
         sSQL = UpdateSQL & "ModeName = ?"
 
-        sSQL &= " WHERE ID = " & sID.ToString()
+        sSQL &= " WHERE ID = " & sID
 
         Try
             sqlCmd = New OleDbCommand(sSQL, sqlConn)

@@ -495,16 +495,16 @@ Public Class clsPatient
             Dim sCondition As String
             Dim bKarteNoParam As Boolean = True
             If sID.Trim <> "" And sKarteNo.Trim = "" Then
-                sCondition = " WHERE ID = " + sID.ToString
+                sCondition = " WHERE ID = " + sID
                 bKarteNoParam = False
             ElseIf sID.Trim = "" And sKarteNo.Trim <> "" Then
                 sCondition = " WHERE KarteNo = ?"
             Else
-                sCondition = " WHERE ID = " + sID.ToString & " AND KarteNo = ?"
+                sCondition = " WHERE ID = " + sID & " AND KarteNo = ?"
             End If
             Dim adapter As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(SelectSQL + sCondition, sqlConn)
             If bKarteNoParam Then
-                adapter.SelectCommand.Parameters.Add(New OleDb.OleDbParameter("?", sKarteNo.ToString))
+                adapter.SelectCommand.Parameters.Add(New OleDb.OleDbParameter("?", sKarteNo))
             End If
             adapter.Fill(ds, TBL_NAME)
             Dim commandBuilder As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(adapter)
