@@ -160,8 +160,8 @@ Public Class clsLoginUser
             sSQL = "INSERT INTO LoginUser (UserName, UserPassword, Authority) VALUES (?, ?, " & _
                                          nAuthority.ToString & ");"
             sqlComm = New OleDb.OleDbCommand(sSQL, sqlConn)
-            sqlComm.Parameters.AddWithValue("@UserName", sUserName.Trim().ToString)
-            sqlComm.Parameters.AddWithValue("@UserPassword", sUserPassword.Trim().ToString)
+            sqlComm.Parameters.AddWithValue("@UserName", sUserName.Trim())
+            sqlComm.Parameters.AddWithValue("@UserPassword", sUserPassword.Trim())
             sqlComm.ExecuteNonQuery()
         Catch Exc As Exception
             sErr = Exc.Message
