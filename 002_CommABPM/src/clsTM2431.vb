@@ -254,9 +254,9 @@ Public Class clsTM2431
         Dim objCultureInfo As System.Globalization.CultureInfo
         ' The culture name is built from sLang and sArea, for example "en-US", or just sLang when
         ' sArea is empty. The CultureInfo constructor throws for a name it does not know.
-        Dim sMsg As String = sLang & IIf(sArea <> "", "-" & sArea, "")
+        Dim sCulture As String = sLang & IIf(sArea <> "", "-" & sArea, "")
 
-        objCultureInfo = New System.Globalization.CultureInfo(sMsg, True)
+        objCultureInfo = New System.Globalization.CultureInfo(sCulture, True)
 
         ' Each branch builds the string in the same field order as its ParseExact pattern.
         ' ParseExact throws on an impossible value such as month 00, and nothing here catches it.
