@@ -331,7 +331,7 @@ EXIT_FUNC:
         'convert returned machine time
         Dim sHh, sMm, sDd, sMo, sYy As String
         Dim sYyTmp As Integer
-        Dim ci_Enus As System.Globalization.CultureInfo
+        Dim ci As System.Globalization.CultureInfo
         Dim sCulture As String
 
         ' Reply fields are two ASCII hex characters each, and the year is counted from 1900. For
@@ -345,21 +345,21 @@ EXIT_FUNC:
         sMm = Format(CInt("&H" + Chr(iRetMsg(23)).ToString + Chr(iRetMsg(24)).ToString), "00")
 
         sCulture = sLang + IIf(sArea <> "", "-" + sArea, "")
-        ci_Enus = New System.Globalization.CultureInfo(sCulture, True)
+        ci = New System.Globalization.CultureInfo(sCulture, True)
         ' Every branch builds the string in the same order as its own format string. The branch
         ' changes only the text layout, not the parsed date.
         Select Case sLang
             Case "ja"
-                dtMachTime = Date.ParseExact(sYy + "/" + sMo + "/" + sDd + " " + sHh + ":" + sMm + ":00", "yyyy/MM/dd HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                dtMachTime = Date.ParseExact(sYy + "/" + sMo + "/" + sDd + " " + sHh + ":" + sMm + ":00", "yyyy/MM/dd HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
             Case "en"
                 Select Case sArea
                     Case "US"
-                        dtMachTime = Date.ParseExact(sMo + "-" + sDd + "-" + sYy + " " + sHh + ":" + sMm + ":00", "MM-dd-yyyy HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                        dtMachTime = Date.ParseExact(sMo + "-" + sDd + "-" + sYy + " " + sHh + ":" + sMm + ":00", "MM-dd-yyyy HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
                     Case Else
-                        dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                        dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
                 End Select
             Case "fr", "es"
-                dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci_Enus, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                dtMachTime = Date.ParseExact(sDd + "-" + sMo + "-" + sYy + " " + sHh + ":" + sMm + ":00", "dd-MM-yyyy HH:mm:00", ci, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
             Case Else
                 dtMachTime = New Date(CInt(sYy), CInt(sMo), CInt(sDd), CInt(sHh), CInt(sMm), 0)
         End Select
