@@ -138,7 +138,7 @@ Public Class clsDBVersion
         Return True     'success
     End Function
     '****************************************************
-    ' Delete a record
+    ' Delete every record
     '****************************************************
     Public Function DeleteRecord(Optional ByRef sErr As String = "") As Boolean
         Dim sqlCmd As OleDbCommand
@@ -162,7 +162,7 @@ Public Class clsDBVersion
         Return True
     End Function
     '****************************************************
-    ' Update a record
+    ' Update every record
     '****************************************************
     Public Function UpdateRecord(ByVal tData As tDBVersion, Optional ByRef sErr As String = "") As Boolean
         Dim sqlCmd As OleDbCommand
@@ -193,7 +193,7 @@ Public Class clsDBVersion
         Return True
     End Function
     '****************************************************
-    ' Update a record using DataSet
+    ' Update every record using DataSet
     '****************************************************
     Public Function UpdateRecord2(ByVal tData As tDBVersion, Optional ByRef sErr As String = "") As Boolean
         Dim dset As New DataSet
