@@ -249,7 +249,7 @@ Public Class clsDBVersion
             sqlDa = New OleDbDataAdapter(SelectSQL, sqlConn)
             sqlDa.Fill(dset, TBL_NAME)
 
-            'Create Command Builder to generate Update Command when parent has changed
+            'This command builder is never used: GetData only reads
             sqlCb = New OleDbCommandBuilder(sqlDa)
 
             For Each rowTbl In dset.Tables(TBL_NAME).Rows

@@ -306,7 +306,7 @@ Public Class clsFolder
             sqlDa = New OleDbDataAdapter("SELECT * FROM Folder " & sCondition, sqlConn)
             sqlDa.Fill(dset, TBL_NAME)
 
-            'Create Command Builder to generate Update Command when parent has changed
+            'This command builder is never used: GetData only reads
             sqlCb = New OleDbCommandBuilder(sqlDa)
 
             Erase tData
