@@ -827,7 +827,7 @@ Public Class clsTM2431
         'clear buffer
         iRet = FT_Purge(_FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
 
-        'Send Req
+        'Send ACK
         iRet = FT_Write_Bytes(_FT_Handle, MsgAck(0), UBound(MsgAck) + 1, BuffCnt)
         If iRet <> 0 Then
             'Error
