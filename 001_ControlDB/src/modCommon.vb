@@ -45,8 +45,7 @@ Module modCommon
         Dim dTmp As Double
 
         If objTmp Is Nothing Then
-            lResult = "NULL,"
-            Return lResult
+            Return "NULL,"
         End If
 
         ' TypeName gives the Visual Basic name, so a DateTime arrives as Date. A DBNull
