@@ -40,7 +40,7 @@ Module modCommon
     ' RET   :String  変換後の文字列
     Friend Function ChgObjToSqlStr(ByVal objTmp As Object) As String
 
-        Dim lResult As String
+        Dim sResult As String
         Dim sTmp As String
         Dim dTmp As Double
 
@@ -53,32 +53,32 @@ Module modCommon
         ' returns Nothing.
         Select Case TypeName(objTmp)
             Case "DBNull"
-                lResult = "NULL,"
+                sResult = "NULL,"
             Case "String"
                 If objTmp = "" Then
-                    lResult = "NULL,"
+                    sResult = "NULL,"
                 Else
                     sTmp = CType(objTmp, String)
                     ' Single quotes are doubled, so it's becomes 'it''s',.
                     sTmp = Replace(sTmp, "'", "''")
-                    lResult = "'" & sTmp & "',"
+                    sResult = "'" & sTmp & "',"
                 End If
             Case "Boolean"
                 Dim bTmp As Boolean = CBool(objTmp)
-                lResult = bTmp.ToString & ","
+                sResult = bTmp.ToString & ","
             Case "Date", "DateTime"
                 '' "#07/20/2006 16:27:33#"
-                lResult = "#" & _
+                sResult = "#" & _
                             CDate(objTmp).Month.ToString("00") & "/" & _
                             CDate(objTmp).Day.ToString("00") & "/" & _
                             CDate(objTmp).Year.ToString("0000") & _
                             " " & Format(CDate(objTmp), "HH:mm:ss") & "#,"
             Case "Integer", "Long", "Single", "Double", "Byte", "Short"
                 dTmp = Val(objTmp)
-                lResult = dTmp.ToString & ","
+                sResult = dTmp.ToString & ","
             Case "Decimal"
-                lResult = CDec(objTmp).ToString & ","
+                sResult = CDec(objTmp).ToString & ","
         End Select
-        Return lResult
+        Return sResult
     End Function
 End Module
