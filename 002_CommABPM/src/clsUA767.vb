@@ -326,15 +326,15 @@ EXIT_FUNC:
 
         'convert returned machine time
         Dim sHh, sMm, sDd, sMo, sYy As String
-        Dim sYyTmp As Integer
+        Dim nYyTmp As Integer
         Dim ci As System.Globalization.CultureInfo
         Dim sCulture As String
 
         ' Reply fields are two ASCII hex characters each, and the year is counted from 1900. For
         ' example, the characters "1","7" give &H17 = 23. The data frame starts at offset 6, so
         ' offset 15 here matches offset 9 in MsgSetTime2.
-        sYyTmp = CInt("&H" + Chr(iRetMsg(15)).ToString + Chr(iRetMsg(16)).ToString)
-        sYy = Format(sYyTmp + 1900, "0000")
+        nYyTmp = CInt("&H" + Chr(iRetMsg(15)).ToString + Chr(iRetMsg(16)).ToString)
+        sYy = Format(nYyTmp + 1900, "0000")
         sMo = Format(CInt("&H" + Chr(iRetMsg(17)).ToString + Chr(iRetMsg(18)).ToString), "00")
         sDd = Format(CInt("&H" + Chr(iRetMsg(19)).ToString + Chr(iRetMsg(20)).ToString), "00")
         sHh = Format(CInt("&H" + Chr(iRetMsg(21)).ToString + Chr(iRetMsg(22)).ToString), "00")
