@@ -493,7 +493,7 @@ Public Class clsPrintInsurance
                                           ChgDateFormatToString(sEndTm2, sLang, sArea, True, True, True),
                                           "")
 
-                Call mGraph.GraphDraw_Data(GraphImage, _GraphData, 0, ChgDateFormatToString(sBeginTm2, sLang, sArea, True, True, True), "", CType(DateDiff(DateInterval.Hour, sBeginTm2, sEndTm2).ToString, String), 0, _sRise, _sBed, False)
+                Call mGraph.GraphDraw_Data(GraphImage, _GraphData, 0, ChgDateFormatToString(sBeginTm2, sLang, sArea, True, True, True), "", DateDiff(DateInterval.Hour, sBeginTm2, sEndTm2).ToString, 0, _sRise, _sBed, False)
 
                 Call gr.DrawImage(GraphImage.Image, 5, 630)
 
