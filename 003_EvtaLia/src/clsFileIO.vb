@@ -158,8 +158,8 @@ Public Class clsFileIO
     '*          : bDAT : Input : DATファイルかどうか
     '**********************************************************************
     Private Function CSVImportsFile(ByVal sFileName As String, ByVal sPatientID As String, ByRef sPtName As String, Optional ByVal bDAT As Boolean = False) As Boolean
-        ' bErr holds True on success, as returned by the chosen import.
-        Dim bErr As Boolean
+        ' bImported is what the chosen import returns: True on success.
+        Dim bImported As Boolean
         ' 戻り値の設定例
         Dim bRetVal As Boolean
 
@@ -189,16 +189,16 @@ Public Class clsFileIO
                 FileClose(fs)
 
                 If bIsEvtaLia = False Then
-                    bErr = ImportFileCsvV2(sFileName, sPatientID, sPtName)
+                    bImported = ImportFileCsvV2(sFileName, sPatientID, sPtName)
                 ElseIf bIsEvtaLia = True Then
-                    bErr = ImportFileCsvV3(sFileName, sPatientID, sPtName)
+                    bImported = ImportFileCsvV3(sFileName, sPatientID, sPtName)
                 End If
 
             ElseIf bDAT = True Then
-                bErr = ImportFileDatV2(sFileName, sPatientID, sPtName)
+                bImported = ImportFileDatV2(sFileName, sPatientID, sPtName)
             End If
 
-            Return bErr
+            Return bImported
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, rm.GetString("C4"))
             Return False
