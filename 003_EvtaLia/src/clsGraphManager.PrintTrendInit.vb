@@ -38,7 +38,7 @@ Partial Public Class clsGraphManager
         Dim No As Integer, Inter As Integer, Day As Integer
         Dim R As Integer, L As Integer, W As Integer, H As Integer
         Dim iSpcNum As Integer
-        Dim strSpc1 As Integer, strSpc2 As Integer
+        Dim iHour As Integer, iHourUnwrapped As Integer
         Dim X As Single, Y As Single, X_end As Single, Y_end As Single
         Dim nGrfHeight As Integer, iGrfHeightSpc As Integer, iBaseX As Integer, iBaseY As Integer
         Dim Rect As Rectangle
@@ -230,27 +230,27 @@ Partial Public Class clsGraphManager
                     If i < Day Then
                         gr.DrawLine(Pen0_1_grey, iBaseX, Margin_Top + H * No, iBaseX, Margin_Top + H * No + nGrfHeight)
                     End If
-                    ' strSpc1 is the clock hour at line i, wrapped for printing; strSpc2 keeps the
-                    ' unwrapped count for the midnight test. Example: X1_Low 13 and i 12 give 25,
+                    ' iHour is the clock hour at line i, wrapped for printing; iHourUnwrapped keeps
+                    ' the unwrapped count for the midnight test. Example: X1_Low 13 and i 12 give 25,
                     ' printed as 1.
-                    strSpc1 = CInt(_GraphDrawInfo.X1_Low + i)      '2 Oct.24.2003
-                    strSpc2 = strSpc1
+                    iHour = CInt(_GraphDrawInfo.X1_Low + i)      '2 Oct.24.2003
+                    iHourUnwrapped = iHour
                     If sStartDate <> "" And sAnalizeSta <> "" Then
                         If iPostEdit = -1 And DateDiff(DateInterval.Hour, d50Start, Date.ParseExact(sAnalizeSta, modMain.ChgDateFormatNo(modMain.sLang, _
-                          modMain.sArea) & " HH:mm:ss", cultureInfo, Globalization.DateTimeStyles.NoCurrentDateDefault)) = i - 1 Then iPostEdit = strSpc1 - 1
+                          modMain.sArea) & " HH:mm:ss", cultureInfo, Globalization.DateTimeStyles.NoCurrentDateDefault)) = i - 1 Then iPostEdit = iHour - 1
                     End If
                     '表示５０’ Oct.24.2003
-                    If strSpc1 > 24 Then strSpc1 = strSpc1 - (24 * (strSpc1 \ 24))
+                    If iHour > 24 Then iHour = iHour - (24 * (iHour \ 24))
 
                     '挿入 03/20/2004
                     Select Case Inter
                         Case 1
-                            gr.DrawString(CStr(strSpc1), Font7, System.Drawing.Brushes.Black, iBaseX, _
+                            gr.DrawString(CStr(iHour), Font7, System.Drawing.Brushes.Black, iBaseX, _
                             Margin_Top + H * No + nGrfHeight + 8, strFmt1)
                         Case 2 '"PRODUCT PRESSURE" X Axis Dec.14.2003
                             ' The date is d50End plus i hours, so the label shows the day that
                             ' begins at this line.
-                            If strSpc2 Mod 24 = 0 Then
+                            If iHourUnwrapped Mod 24 = 0 Then
                                 gr.DrawString(Format(DateAdd(DateInterval.Hour, i, d50End), "M/d"), Font7, System.Drawing.Brushes.Black, iBaseX, _
                                                 Margin_Top + H * No + nGrfHeight + 8, strFmt1)
                             End If
