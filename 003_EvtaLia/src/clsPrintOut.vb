@@ -1209,17 +1209,17 @@ Public Class clsPrintOut
 
             If iPrintPage = 1 Then
                 'Log Of Mesure Data
-                Dim sys_max As Integer = 999
-                Dim sys_min As Integer = 0
+                Dim sys_min As Integer = 999
+                Dim sys_max As Integer = 0
 
-                Dim dia_max As Integer = 999
-                Dim dia_min As Integer = 0
+                Dim dia_min As Integer = 999
+                Dim dia_max As Integer = 0
 
-                Dim map_max As Integer = 999
-                Dim map_min As Integer = 0
+                Dim map_min As Integer = 999
+                Dim map_max As Integer = 0
 
-                Dim pul_max As Integer = 999
-                Dim pul_min As Integer = 0
+                Dim pul_min As Integer = 999
+                Dim pul_max As Integer = 0
 
                 Dim Total_SYS As Integer
                 Dim Total_DIA As Integer
@@ -1258,43 +1258,41 @@ Public Class clsPrintOut
                     If Not (StartDate > _GraphData(nCnt).dtMeasDate Or _GraphData(nCnt).dtMeasDate >= EndDate) Then
                         scol = nCnt
                         If _GraphData(scol).bExclude = False Then
-                            ' sys_min starts at 0 and only rises, so it ends as the highest
-                            ' systolic value. sys_max starts at 999 and only falls, so it ends as
-                            ' the lowest. The table below prints sys_max under MIN and sys_min
-                            ' under MAX to match, and the same holds for DIA, MAP and PUL.
-                            If _GraphData(scol).iSYS > sys_min Then
-                                sys_min = _GraphData(scol).iSYS
+                            ' sys_max starts at 0 and sys_min at 999, so the first valid entry replaces
+                            ' both. The same holds for DIA, MAP and PUL.
+                            If _GraphData(scol).iSYS > sys_max Then
+                                sys_max = _GraphData(scol).iSYS
                                 dateSLSYS = _GraphData(scol).dtMeasDate
                             End If
 
-                            If _GraphData(scol).iSYS < sys_max Then
-                                sys_max = _GraphData(scol).iSYS
+                            If _GraphData(scol).iSYS < sys_min Then
+                                sys_min = _GraphData(scol).iSYS
                                 dateAWSYS = _GraphData(scol).dtMeasDate
                             End If
 
                             Total_SYS = Total_SYS + _GraphData(scol).iSYS
 
-                            If _GraphData(scol).iDIA > dia_min Then
-                                dia_min = _GraphData(scol).iDIA
+                            If _GraphData(scol).iDIA > dia_max Then
+                                dia_max = _GraphData(scol).iDIA
                                 dateSLDIA = _GraphData(scol).dtMeasDate
                             End If
 
-                            If _GraphData(scol).iDIA < dia_max Then
-                                dia_max = _GraphData(scol).iDIA
+                            If _GraphData(scol).iDIA < dia_min Then
+                                dia_min = _GraphData(scol).iDIA
                                 dateAWDIA = _GraphData(scol).dtMeasDate
                             End If
 
                             Total_DIA = Total_DIA + _GraphData(scol).iDIA
 
-                            If _GraphData(scol).iMAP > map_min Then map_min = _GraphData(scol).iMAP
+                            If _GraphData(scol).iMAP > map_max Then map_max = _GraphData(scol).iMAP
 
-                            If _GraphData(scol).iMAP < map_max Then map_max = _GraphData(scol).iMAP
+                            If _GraphData(scol).iMAP < map_min Then map_min = _GraphData(scol).iMAP
 
                             Total_MAP = Total_MAP + _GraphData(scol).iMAP
 
-                            If _GraphData(scol).iPR > pul_min Then pul_min = _GraphData(scol).iPR
+                            If _GraphData(scol).iPR > pul_max Then pul_max = _GraphData(scol).iPR
 
-                            If _GraphData(scol).iPR < pul_max Then pul_max = _GraphData(scol).iPR
+                            If _GraphData(scol).iPR < pul_min Then pul_min = _GraphData(scol).iPR
 
                             Total_PUL = Total_PUL + _GraphData(scol).iPR
 
@@ -1471,30 +1469,30 @@ Public Class clsPrintOut
                     grRep.DrawString("---", Font2, Brushes.Black, 375, 490, SF3)
                     grRep.DrawString("---", Font2, Brushes.Black, 435, 490)
                 Else
-                    grRep.DrawString(Format(sys_max, "##0"), Font2, Brushes.Black, 360, 280, SF3)
+                    grRep.DrawString(Format(sys_min, "##0"), Font2, Brushes.Black, 360, 280, SF3)
                     grRep.DrawString(Format(ave_sys, "##0"), Font2, Brushes.Black, 410, 280, SF3)
-                    grRep.DrawString(Format(sys_min, "##0"), Font2, Brushes.Black, 460, 280, SF3)
+                    grRep.DrawString(Format(sys_max, "##0"), Font2, Brushes.Black, 460, 280, SF3)
                     grRep.DrawString(Format(sd_sys, "##0.00"), Font2, Brushes.Black, 510, 280, SF3)
                     grRep.DrawString(Format(se_sys, "##0.00"), Font2, Brushes.Black, 560, 280, SF3)
                     grRep.DrawString(Format(cv_sys, "##0.00"), Font2, Brushes.Black, 610, 280, SF3)
 
-                    grRep.DrawString(Format(dia_max, "##0"), Font2, Brushes.Black, 360, 295, SF3)
+                    grRep.DrawString(Format(dia_min, "##0"), Font2, Brushes.Black, 360, 295, SF3)
                     grRep.DrawString(Format(ave_dia, "##0"), Font2, Brushes.Black, 410, 295, SF3)
-                    grRep.DrawString(Format(dia_min, "##0"), Font2, Brushes.Black, 460, 295, SF3)
+                    grRep.DrawString(Format(dia_max, "##0"), Font2, Brushes.Black, 460, 295, SF3)
                     grRep.DrawString(Format(sd_dia, "##0.00"), Font2, Brushes.Black, 510, 295, SF3)
                     grRep.DrawString(Format(se_dia, "##0.00"), Font2, Brushes.Black, 560, 295, SF3)
                     grRep.DrawString(Format(cv_dia, "##0.00"), Font2, Brushes.Black, 610, 295, SF3)
 
-                    grRep.DrawString(Format(map_max, "##0"), Font2, Brushes.Black, 360, 310, SF3)
+                    grRep.DrawString(Format(map_min, "##0"), Font2, Brushes.Black, 360, 310, SF3)
                     grRep.DrawString(Format(ave_map, "##0"), Font2, Brushes.Black, 410, 310, SF3)
-                    grRep.DrawString(Format(map_min, "##0"), Font2, Brushes.Black, 460, 310, SF3)
+                    grRep.DrawString(Format(map_max, "##0"), Font2, Brushes.Black, 460, 310, SF3)
                     grRep.DrawString(Format(sd_map, "##0.00"), Font2, Brushes.Black, 510, 310, SF3)
                     grRep.DrawString(Format(se_map, "##0.00"), Font2, Brushes.Black, 560, 310, SF3)
                     grRep.DrawString(Format(cv_map, "##0.00"), Font2, Brushes.Black, 610, 310, SF3)
 
-                    grRep.DrawString(Format(pul_max, "##0"), Font2, Brushes.Black, 360, 325, SF3)
+                    grRep.DrawString(Format(pul_min, "##0"), Font2, Brushes.Black, 360, 325, SF3)
                     grRep.DrawString(Format(ave_pul, "##0"), Font2, Brushes.Black, 410, 325, SF3)
-                    grRep.DrawString(Format(pul_min, "##0"), Font2, Brushes.Black, 460, 325, SF3)
+                    grRep.DrawString(Format(pul_max, "##0"), Font2, Brushes.Black, 460, 325, SF3)
                     grRep.DrawString(Format(sd_pul, "##0.00"), Font2, Brushes.Black, 510, 325, SF3)
                     grRep.DrawString(Format(se_pul, "##0.00"), Font2, Brushes.Black, 560, 325, SF3)
                     grRep.DrawString(Format(cv_pul, "##0.00"), Font2, Brushes.Black, 610, 325, SF3)
@@ -1505,16 +1503,16 @@ Public Class clsPrintOut
                     grRep.DrawString(Format((Ex_cnt / (nLp - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 400, SF3)
                     grRep.DrawString(Format((Hp_D / (nLp - Hp_S) * 100), "##0.0") & " %", Font2, Brushes.Black, 520, 415, SF3)
 
-                    grRep.DrawString(Format(sys_min, "##0"), Font2, Brushes.Black, 375, 445, SF3)
+                    grRep.DrawString(Format(sys_max, "##0"), Font2, Brushes.Black, 375, 445, SF3)
                     grRep.DrawString(ChgDateFormatToString(dateSLSYS, sLang, sArea, True, True, False), Font2, Brushes.Black, 435, 445)
 
-                    grRep.DrawString(Format(sys_max, "##0"), Font2, Brushes.Black, 375, 460, SF3)
+                    grRep.DrawString(Format(sys_min, "##0"), Font2, Brushes.Black, 375, 460, SF3)
                     grRep.DrawString(ChgDateFormatToString(dateAWSYS, sLang, sArea, True, True, False), Font2, Brushes.Black, 435, 460)
 
-                    grRep.DrawString(Format(dia_min, "##0"), Font2, Brushes.Black, 375, 475, SF3)
+                    grRep.DrawString(Format(dia_max, "##0"), Font2, Brushes.Black, 375, 475, SF3)
                     grRep.DrawString(ChgDateFormatToString(dateSLDIA, sLang, sArea, True, True, False), Font2, Brushes.Black, 435, 475)
 
-                    grRep.DrawString(Format(dia_max, "##0"), Font2, Brushes.Black, 375, 490, SF3)
+                    grRep.DrawString(Format(dia_min, "##0"), Font2, Brushes.Black, 375, 490, SF3)
                     grRep.DrawString(ChgDateFormatToString(dateAWDIA, sLang, sArea, True, True, False), Font2, Brushes.Black, 435, 490)
                 End If
 
