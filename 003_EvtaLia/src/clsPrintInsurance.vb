@@ -585,7 +585,7 @@ Public Class clsPrintInsurance
                 Dim nSumNightDia As Integer
                 Dim nDayTmSys As Integer
                 Dim nHH_D2 As Integer
-                Dim nHH_N2 As Integer
+                Dim nDayTmDia As Integer
 
                 '（起床時刻、就寝時刻）に合わせる
                 If _bAdjustTime Then
@@ -638,21 +638,21 @@ Public Class clsPrintInsurance
                 If _bAdjustTime Then
                     If (tCalcData.nQtyDaytime <> 0) Then
                         ' Multiplying and dividing by the hour count cancels out, so this is the
-                        ' plain daytime mean. nDayTmSys holds the daytime systolic mean and nHH_N2
+                        ' plain daytime mean. nDayTmSys holds the daytime systolic mean and nDayTmDia
                         ' the daytime diastolic mean; both feed chart ②.
                         nDayTmSys = CInt(((tCalcData.nSumDayTmSys / tCalcData.nQtyDaytime * nHH_D2) / nHH_D2))
-                        nHH_N2 = CInt(((tCalcData.nSumDayTmDia / tCalcData.nQtyDaytime * nHH_D2) / nHH_D2))
+                        nDayTmDia = CInt(((tCalcData.nSumDayTmDia / tCalcData.nQtyDaytime * nHH_D2) / nHH_D2))
                     End If
                 Else
                     If (tCalcData.nQtyDaytime <> 0) Then
                         nDayTmSys = CInt(((tCalcData.nSumDayTmSys / tCalcData.nQtyDaytime * 13) / 13))
-                        nHH_N2 = CInt(((tCalcData.nSumDayTmDia / tCalcData.nQtyDaytime * 13) / 13))
+                        nDayTmDia = CInt(((tCalcData.nSumDayTmDia / tCalcData.nQtyDaytime * 13) / 13))
                     End If
                 End If
 
                 Call gr.DrawString(IIf(tCalcData.nQtyDaytime <> 0, nDayTmSys.ToString("##0"), "---"), Font5, Brushes.Black, 260, 355, sf3)
                 Call gr.DrawString("/", Font5, Brushes.Black, 256, 355, sf2)
-                Call gr.DrawString(IIf(tCalcData.nQtyDaytime <> 0, nHH_N2.ToString("##0"), "---"), Font5, Brushes.Black, 286, 355, sf3)
+                Call gr.DrawString(IIf(tCalcData.nQtyDaytime <> 0, nDayTmDia.ToString("##0"), "---"), Font5, Brushes.Black, 286, 355, sf3)
 
                 If _bAdjustTime Then
                     If (tCalcData.nQtyNight <> 0) Then
@@ -690,7 +690,7 @@ Public Class clsPrintInsurance
 
                 ' One value above 200 switches both charts to a 300 scale so every point stays on
                 ' the 90-unit axes. Values for an empty band stay 0.
-                If nSumDayTmDia > 200 Or nSumDayTmSys > 200 Or nHH_N2 > 200 Or nDayTmSys > 200 Or nSumNightDia > 200 Or nSumNightSys > 200 Then
+                If nSumDayTmDia > 200 Or nSumDayTmSys > 200 Or nDayTmDia > 200 Or nDayTmSys > 200 Or nSumNightDia > 200 Or nSumNightSys > 200 Then
                     bMaxScale = True
                 End If
                 'Graph PrintOut
@@ -698,7 +698,7 @@ Public Class clsPrintInsurance
                 ' The charts take diastolic as X and systolic as Y. Chart ① plots the 24-hour
                 ' average against 130/80. Chart ② plots the day mean against 135/85 and the night
                 ' mean against 120/75.
-                Call MakeGraph(gr, tCalcData.nQtyDaytime, tCalcData.nQtyNight, bMaxScale, 260, 610, "②", nHH_N2, nDayTmSys, "○", nSumNightDia, nSumNightSys, "●")
+                Call MakeGraph(gr, tCalcData.nQtyDaytime, tCalcData.nQtyNight, bMaxScale, 260, 610, "②", nDayTmDia, nDayTmSys, "○", nSumNightDia, nSumNightSys, "●")
 
                 Call gr.DrawString("所見", Font5, Brushes.Black, 20, 810, sf2)
 
