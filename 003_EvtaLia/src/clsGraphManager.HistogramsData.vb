@@ -18,8 +18,8 @@ Partial Public Class clsGraphManager
         Dim reA As Integer
 		Dim FontDef As New System.Drawing.Font("Microsoft Sans Serif", 9)
 		Dim FontDefS As New System.Drawing.Font("Microsoft Sans Serif", 7)
-		Dim sAve_B, sAve_M, sAve_S, sAve_P As Single
-		Dim sSd_B, sSd_M, sSd_S, sSd_P As Single
+		Dim sAve_SYS, sAve_MAP, sAve_PR, sAve_DIA As Single
+		Dim sSd_SYS, sSd_MAP, sSd_PR, sSd_DIA As Single
         Dim reDP As Single
         Dim sSd_DP As Single
 		Dim sdmDP As Single
@@ -114,46 +114,43 @@ Partial Public Class clsGraphManager
 			Next 
             'μを求める
 			If reA <> 0 Then
-				' sAve_B holds the systolic mean, sAve_P the diastolic, sAve_M mean pressure and
-				' sAve_S pulse rate. The suffix letters do not follow the readings, and the sSd_
-				' names pair up the same way.
-				sAve_B = iSumS / reA
-                sAve_P = iSumD / reA
-                sAve_M = iSumM / reA
-                sAve_S = iSumP / reA
+				sAve_SYS = iSumS / reA
+                sAve_DIA = iSumD / reA
+                sAve_MAP = iSumM / reA
+                sAve_PR = iSumP / reA
                 sdmDP = reDP / reA
                 For i = LBound(_MeasureResult) To UBound(_MeasureResult)
                     If _MeasureResult(i).bExclude = False Then
                         If dtFromA <= _MeasureResult(i).dtMeasDate And _MeasureResult(i).dtMeasDate < dtToA Then
                             'σを求める
-                            sSd_B = sSd_B + ((_MeasureResult(i).iSYS - sAve_B) ^ 2)
-                            sSd_P = sSd_P + ((_MeasureResult(i).iDIA - sAve_P) ^ 2)
-                            sSd_M = sSd_M + ((_MeasureResult(i).iMAP - sAve_M) ^ 2)
-                            sSd_S = sSd_S + ((_MeasureResult(i).iPR - sAve_S) ^ 2)
+                            sSd_SYS = sSd_SYS + ((_MeasureResult(i).iSYS - sAve_SYS) ^ 2)
+                            sSd_DIA = sSd_DIA + ((_MeasureResult(i).iDIA - sAve_DIA) ^ 2)
+                            sSd_MAP = sSd_MAP + ((_MeasureResult(i).iMAP - sAve_MAP) ^ 2)
+                            sSd_PR = sSd_PR + ((_MeasureResult(i).iPR - sAve_PR) ^ 2)
                             sSd_DP = sSd_DP + ((_MeasureResult(i).sDP - sdmDP) ^ 2)
                         End If
                     End If
                 Next
                 '標準偏差を求める
                 If reA > 1 Then
-                    sSd_B = Math.Sqrt(sSd_B / (reA - 1))
-                    sSd_P = Math.Sqrt(sSd_P / (reA - 1))
-                    sSd_M = Math.Sqrt(sSd_M / (reA - 1))
-                    sSd_S = Math.Sqrt(sSd_S / (reA - 1))
+                    sSd_SYS = Math.Sqrt(sSd_SYS / (reA - 1))
+                    sSd_DIA = Math.Sqrt(sSd_DIA / (reA - 1))
+                    sSd_MAP = Math.Sqrt(sSd_MAP / (reA - 1))
+                    sSd_PR = Math.Sqrt(sSd_PR / (reA - 1))
                     sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
                 End If
 
 				'グラフに標準偏差を表示する
-                buf = "F:m=" & Format(sAve_B, "###0.0") & " s'=" & Format(sSd_B, "##0.0")
+                buf = "F:m=" & Format(sAve_SYS, "###0.0") & " s'=" & Format(sSd_SYS, "##0.0")
                 ' The period A label, in dark blue, starts 90 px left of the cell's plot centre
                 ' and 15 px above its top margin. The P label starts 14 px right of the centre, so
                 ' the two sit side by side.
                 gr.DrawString(buf, FontDefS, Brushes.DarkBlue, Margin_Left + xs * 0 + Fix(iLength / 2) - 90, Margin_Top - 15, strFormat)
-                buf = "F:m=" & Format(sAve_P, "###0.0") & " s'=" & Format(sSd_P, "##0.0")
+                buf = "F:m=" & Format(sAve_DIA, "###0.0") & " s'=" & Format(sSd_DIA, "##0.0")
                 gr.DrawString(buf, FontDefS, Brushes.DarkBlue, Margin_Left + xs * 1 + Fix(iLength / 2) - 90, Margin_Top - 15, strFormat)
-                buf = "F:m=" & Format(sAve_M, "###0.0") & " s'=" & Format(sSd_M, "##0.0")
+                buf = "F:m=" & Format(sAve_MAP, "###0.0") & " s'=" & Format(sSd_MAP, "##0.0")
                 gr.DrawString(buf, FontDefS, Brushes.DarkBlue, Margin_Left + xs * 2 + Fix(iLength / 2) - 90, Margin_Top - 15, strFormat)
-                buf = "F:m=" & Format(sAve_S, "###0.0") & " s'=" & Format(sSd_S, "##0.0")
+                buf = "F:m=" & Format(sAve_PR, "###0.0") & " s'=" & Format(sSd_PR, "##0.0")
                 gr.DrawString(buf, FontDefS, Brushes.DarkBlue, Margin_Left + xs * 0 + Fix(iLength / 2) - 90, Margin_Top + ys - 15, strFormat)
                 buf = "F:m=" & Format(sdmDP, "###0.00") & " s'=" & Format(sSd_DP, "##0.00")
                 gr.DrawString(buf, FontDefS, Brushes.DarkBlue, Margin_Left + xs * 1 + Fix(iLength / 2) - 90, Margin_Top + ys - 15, strFormat)
@@ -163,9 +160,9 @@ Partial Public Class clsGraphManager
                 ' so when period A has no readings the P labels are not drawn either.
                 reA = 0 : iSumS = 0 : iSumD = 0 : iSumM = 0 : iSumP = 0
                 reDP = 0
-                sAve_B = 0 : sAve_P = 0 : sAve_M = 0 : sAve_S = 0
+                sAve_SYS = 0 : sAve_DIA = 0 : sAve_MAP = 0 : sAve_PR = 0
                 sdmDP = 0
-                sSd_B = 0 : sSd_P = 0 : sSd_M = 0 : sSd_S = 0
+                sSd_SYS = 0 : sSd_DIA = 0 : sSd_MAP = 0 : sSd_PR = 0
                 sSd_DP = 0
                 For i = LBound(_MeasureResult) To UBound(_MeasureResult)
                     If dtFromP <= _MeasureResult(i).dtMeasDate And _MeasureResult(i).dtMeasDate < dtToP Then
@@ -181,39 +178,39 @@ Partial Public Class clsGraphManager
                 Next
                 'μを求める
                 If reA <> 0 Then
-                    sAve_B = iSumS / reA
-                    sAve_P = iSumD / reA
-                    sAve_M = iSumM / reA
-                    sAve_S = iSumP / reA
+                    sAve_SYS = iSumS / reA
+                    sAve_DIA = iSumD / reA
+                    sAve_MAP = iSumM / reA
+                    sAve_PR = iSumP / reA
                     sdmDP = reDP / reA
                     For i = LBound(_MeasureResult) To UBound(_MeasureResult)
                         If dtFromP <= _MeasureResult(i).dtMeasDate And _MeasureResult(i).dtMeasDate < dtToP Then
                             If _MeasureResult(i).bExclude = False Then
                                 'σを求める
-                                sSd_B = sSd_B + ((_MeasureResult(i).iSYS - sAve_B) ^ 2)
-                                sSd_P = sSd_P + ((_MeasureResult(i).iDIA - sAve_P) ^ 2)
-                                sSd_M = sSd_M + ((_MeasureResult(i).iMAP - sAve_M) ^ 2)
-                                sSd_S = sSd_S + ((_MeasureResult(i).iPR - sAve_S) ^ 2)
+                                sSd_SYS = sSd_SYS + ((_MeasureResult(i).iSYS - sAve_SYS) ^ 2)
+                                sSd_DIA = sSd_DIA + ((_MeasureResult(i).iDIA - sAve_DIA) ^ 2)
+                                sSd_MAP = sSd_MAP + ((_MeasureResult(i).iMAP - sAve_MAP) ^ 2)
+                                sSd_PR = sSd_PR + ((_MeasureResult(i).iPR - sAve_PR) ^ 2)
                                 sSd_DP = sSd_DP + ((_MeasureResult(i).sDP - sdmDP) ^ 2)
                             End If
                         End If
                     Next
                     '標準偏差を求める
                     If reA > 1 Then
-                        sSd_B = Math.Sqrt(sSd_B / (reA - 1))
-                        sSd_P = Math.Sqrt(sSd_P / (reA - 1))
-                        sSd_M = Math.Sqrt(sSd_M / (reA - 1))
-                        sSd_S = Math.Sqrt(sSd_S / (reA - 1))
+                        sSd_SYS = Math.Sqrt(sSd_SYS / (reA - 1))
+                        sSd_DIA = Math.Sqrt(sSd_DIA / (reA - 1))
+                        sSd_MAP = Math.Sqrt(sSd_MAP / (reA - 1))
+                        sSd_PR = Math.Sqrt(sSd_PR / (reA - 1))
                         sSd_DP = Math.Sqrt(sSd_DP / (reA - 1))
                     End If
                     'グラフに標準偏差を表示する
-                    buf = "P:m=" & Format(sAve_B, "###0.0") & " s'=" & Format(sSd_B, "##0.0")
+                    buf = "P:m=" & Format(sAve_SYS, "###0.0") & " s'=" & Format(sSd_SYS, "##0.0")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 0 + Fix(iLength / 2) + 14, Margin_Top - 15, strFormat)
-                    buf = "P:m=" & Format(sAve_P, "###0.0") & " s'=" & Format(sSd_P, "##0.0")
+                    buf = "P:m=" & Format(sAve_DIA, "###0.0") & " s'=" & Format(sSd_DIA, "##0.0")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 1 + Fix(iLength / 2) + 14, Margin_Top - 15, strFormat)
-                    buf = "P:m=" & Format(sAve_M, "###0.0") & " s'=" & Format(sSd_M, "##0.0")
+                    buf = "P:m=" & Format(sAve_MAP, "###0.0") & " s'=" & Format(sSd_MAP, "##0.0")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 2 + Fix(iLength / 2) + 14, Margin_Top - 15, strFormat)
-                    buf = "P:m=" & Format(sAve_S, "###0.0") & " s'=" & Format(sSd_S, "##0.0")
+                    buf = "P:m=" & Format(sAve_PR, "###0.0") & " s'=" & Format(sSd_PR, "##0.0")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 0 + Fix(iLength / 2) + 14, Margin_Top + ys - 15, strFormat)
                     buf = "P:m=" & Format(sdmDP, "###0.00") & " s'=" & Format(sSd_DP, "##0.00")
                     gr.DrawString(buf, FontDefS, Brushes.DarkRed, Margin_Left + xs * 1 + Fix(iLength / 2) + 14, Margin_Top + ys - 15, strFormat)
