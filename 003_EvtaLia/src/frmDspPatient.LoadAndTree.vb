@@ -125,7 +125,7 @@ Partial Public Class frmDspPatient
             End If
 
             '　測定フォルダレコード取得－－ID使用     
-            If Not (objDB.MeasMain.GetData("WHERE ID = " & sTempID & " AND PatientID = " & CStr(lblPatientID.Text), tMeasMain, RecordCount, sErrMsg)) Then
+            If Not (objDB.MeasMain.GetData("WHERE ID = " & sTempID & " AND PatientID = " & lblPatientID.Text, tMeasMain, RecordCount, sErrMsg)) Then
 
                 MsgBox(sErrMsg, vbCritical + vbOKOnly, rm.GetString("C4"))
                 Exit Sub
@@ -179,7 +179,7 @@ Partial Public Class frmDspPatient
 
                     Case 1
 
-                        If Not (CBool(tMeasSub(i).KorO = 2) Or CBool(tMeasSub(i).KorO = 3)) Then
+                        If Not ((tMeasSub(i).KorO = 2) Or (tMeasSub(i).KorO = 3)) Then
 
                             Continue For
 
@@ -189,7 +189,7 @@ Partial Public Class frmDspPatient
 
                     Case 3
 
-                        If Not (CBool(tMeasSub(i).KorO = 1) Or CBool(tMeasSub(i).KorO = 3)) Then
+                        If Not ((tMeasSub(i).KorO = 1) Or (tMeasSub(i).KorO = 3)) Then
 
                             Continue For
 
@@ -199,11 +199,11 @@ Partial Public Class frmDspPatient
 
                     Case 2
 
-                        If CBool(tMeasSub(i).KorO = 2) Or CBool(tMeasSub(i).KorO = 3) Then
+                        If (tMeasSub(i).KorO = 2) Or (tMeasSub(i).KorO = 3) Then
 
                             DispSprRowData(True, vasMeas, tMeasSub, i, iRowIdx, tMeasMain(0).MeasMach)
 
-                        ElseIf CBool(tMeasSub(i).KorO = 1) Then
+                        ElseIf (tMeasSub(i).KorO = 1) Then
 
                             DispSprRowData(False, vasMeas, tMeasSub, i, iRowIdx, tMeasMain(0).MeasMach)
 

@@ -72,7 +72,7 @@ Partial Public Class frmDspPatient
             Exit Sub
         End If
         ' More than 50 characters cancels the edit and puts the node back into edit mode.
-        If CType(e.Label.ToCharArray, Array).Length > 50 Then
+        If e.Label.ToCharArray.Length > 50 Then
             e.CancelEdit = True
             MsgBox(rm.GetString("M1018"), MsgBoxStyle.Information, rm.GetString("C2"))
             e.Node.BeginEdit()
@@ -234,7 +234,7 @@ Partial Public Class frmDspPatient
                 Call DspInfoPatient(tDataP)
 
                 '測定日リストの表示
-                Call DspPatientMeas(CStr(TagNameArray(1)), False)
+                Call DspPatientMeas(TagNameArray(1), False)
 
                 ' 選択されている測定日を取得
                 With vasHistory.ActiveSheet
