@@ -864,13 +864,13 @@ Partial Public Class frmEntryPatient
                     End If
 
                     '有効桁数をチェックする
-                    If (txtHeight.Text.Trim <> "" And CDbl(Val(txtHeight.Text)) >= CDbl(1000)) Then
+                    If (txtHeight.Text.Trim <> "" And Val(txtHeight.Text) >= CDbl(1000)) Then
                         obj = txtHeight
                         lnPageNo = 1
                         ChgTabPage(lnPageNo)
                         GoTo ChkInputDatavalueNG
                     End If
-                    If (txtWeight.Text.Trim <> "" And CDbl(Val(txtWeight.Text)) >= CDbl(1000)) Then
+                    If (txtWeight.Text.Trim <> "" And Val(txtWeight.Text) >= CDbl(1000)) Then
                         obj = txtWeight
                         lnPageNo = 1
                         ChgTabPage(lnPageNo)
