@@ -911,16 +911,16 @@ Partial Public Class frmDspPatient
         Dim bReturn As Boolean = False          'DB処理結果
         Dim tData() As tPatient                 'DB検索結果
         Dim lngRows As Long                     'DB検索結果
-        Dim bTrue As Boolean                    '処理結果
+        Dim bFound As Boolean                   '処理結果
         Dim dt As DateTime                      '読み込み日付
 
         '指定IDでトレードノードを検索
         For Each tndNode In trvGroup.Nodes
-            bTrue = SearchNode(tndNode, sID, tndopPatientInfo)
+            bFound = SearchNode(tndNode, sID, tndopPatientInfo)
         Next
 
         ' The tree selection and the cache are left untouched when the patient is not found.
-        If Not bTrue Then Return False
+        If Not bFound Then Return False
 
         'キャッシュに現在の情報をセット
         tndTemp = tndopPatientInfo
