@@ -1644,7 +1644,7 @@ Module modMain
 
     '**********************************************************************
     ' 処理概要：特殊フォルダパスを取得する
-    '   　引数：なし （Public）
+    '   　引数：nfolder 特殊フォルダの種類 （Public）
     ' 　戻り値：特殊フォルダパス
     '**********************************************************************
     Public Function GetSpecialPath(ByVal nfolder As Integer) As String
@@ -1653,7 +1653,7 @@ Module modMain
         Dim sPath As New System.Text.StringBuilder(255)
         Dim copts As Object = Nothing  'HWnd
 
-        '★クラス変数の初期化
+        '★ローカル変数 copts を IntPtr.Zero で初期化
         If copts Is Nothing Then
             copts = Activator.CreateInstance(GetType(IntPtr))
         End If
