@@ -131,8 +131,8 @@ Public Class frmChgSelSection
         End If
 
         '開始日時の変更
-        dtReDt = DateAdd(DateInterval.Hour, (hslBar1A.Value - nBeforeVal(0)), CDate(DateTime.ParseExact(lblDateTimeA.Text, _
-            ChgDateFormatNo(sLang, sArea) & " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault)))
+        dtReDt = DateAdd(DateInterval.Hour, (hslBar1A.Value - nBeforeVal(0)), DateTime.ParseExact(lblDateTimeA.Text, _
+            ChgDateFormatNo(sLang, sArea) & " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault))
         ' Minutes and seconds are cut to the full hour, so 10:37:12 plus 2 hours gives 12:00:00.
         dtReDt = DateAdd(DateInterval.Minute, (0 - dtReDt.Minute), dtReDt)
         dtReDt = DateAdd(DateInterval.Second, (0 - dtReDt.Second), dtReDt)
@@ -173,8 +173,8 @@ Public Class frmChgSelSection
         End If
 
         '開始日時の変更
-        dtReDt = DateAdd(DateInterval.Hour, (hslBar1P.Value - nBeforeVal(1)), CDate(DateTime.ParseExact(lblDateTimeP.Text, _
-            ChgDateFormatNo(sLang, sArea) & " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault)))
+        dtReDt = DateAdd(DateInterval.Hour, (hslBar1P.Value - nBeforeVal(1)), DateTime.ParseExact(lblDateTimeP.Text, _
+            ChgDateFormatNo(sLang, sArea) & " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault))
         dtReDt = DateAdd(DateInterval.Minute, (0 - dtReDt.Minute), dtReDt)
         dtReDt = DateAdd(DateInterval.Second, (0 - dtReDt.Second), dtReDt)
         lblDateTimeP.Text = ChgDateFormatToString(dtReDt, sLang, sArea, True, True, False)
@@ -424,11 +424,11 @@ GetDat_Err:
             End If
             ' The label text is parsed with the same date format plus " HH:mm" that
             ' ChgDateFormatToString wrote, so only the date, hour and minute are kept.
-            tDataM(CInt(i)).StartAll = CDate(DateTime.ParseExact(lblDateTimeA.Text, ChgDateFormatNo(sLang, sArea) & _
-                " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault))
+            tDataM(CInt(i)).StartAll = DateTime.ParseExact(lblDateTimeA.Text, ChgDateFormatNo(sLang, sArea) & _
+                " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault)
             tDataM(CInt(i)).PeriodAll = CLng(Val(lblSectionA.Text))
-            tDataM(CInt(i)).StartPart = CDate(DateTime.ParseExact(lblDateTimeP.Text, ChgDateFormatNo(sLang, sArea) & _
-                " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault))
+            tDataM(CInt(i)).StartPart = DateTime.ParseExact(lblDateTimeP.Text, ChgDateFormatNo(sLang, sArea) & _
+                " HH:mm", strLang.DateTimeFormat, Globalization.DateTimeStyles.NoCurrentDateDefault)
             tDataM(CInt(i)).PeriodPart = CLng(Val(lblSectionP.Text))
             tDataM(CInt(i)).H1Amin = hslBar1A.Minimum
             tDataM(CInt(i)).H1Amax = hslBar1A.Maximum
