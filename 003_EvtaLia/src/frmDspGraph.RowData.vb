@@ -190,7 +190,7 @@ Partial Public Class frmDspGraph
 					.SetText(nSum, 0, ChgDateFormatToString(tDataS(nCnt).MeasDateTime, sLang, sArea, True, True, False))
 					' A nonzero error code replaces the value columns with "---". Val of
 					' non-numeric text is 0, so such text counts as no error.
-					If CDbl(Val(tDataS(nCnt).KError)) = 0 Then
+					If Val(tDataS(nCnt).KError) = 0 Then
 						.SetText(nSum, 1, CStr(tDataS(nCnt).KSys))
 						.SetText(nSum, 2, CStr(tDataS(nCnt).KDia))
 						.SetText(nSum, 3, CStr(tDataS(nCnt).KMap))
@@ -224,7 +224,7 @@ Partial Public Class frmDspGraph
 						.SetRowHeight(nSum, 17)
 						.SetRowSizeable(nSum, False)
 						.SetText(nSum, 0, ChgDateFormatToString(tDataS(nCnt).MeasDateTime, sLang, sArea, True, True, False))
-						If CDbl(Val(tDataS(nCnt).OError)) = 0 Then
+						If Val(tDataS(nCnt).OError) = 0 Then
 							.SetText(nSum, 1, CStr(tDataS(nCnt).OSys))
 							.SetText(nSum, 2, CStr(tDataS(nCnt).ODia))
 							.SetText(nSum, 3, CStr(tDataS(nCnt).OMap))
