@@ -542,15 +542,15 @@ PROC_EXIT:
                     ' A nonzero errcode shows "---" in the numeric columns, while column 8 still
                     ' shows the code. Column 1 is SysDia plus dia. Example: SysDia 40 and dia 80
                     ' show 120.
-                    .ActiveSheet.SetText(i, 1, IIf(tData(i).errcode = 0, CStr(Format((tData(i).SysDia + tData(i).dia), "###0")), "---"))
-                    .ActiveSheet.SetText(i, 2, IIf(tData(i).errcode = 0, CStr(Format(tData(i).dia, "###0")), "---"))
+                    .ActiveSheet.SetText(i, 1, IIf(tData(i).errcode = 0, Format((tData(i).SysDia + tData(i).dia), "###0"), "---"))
+                    .ActiveSheet.SetText(i, 2, IIf(tData(i).errcode = 0, Format(tData(i).dia, "###0"), "---"))
                     ' Column 3 is dia plus a third of SysDia, rounded by the format. Example: 80 +
                     ' 40 / 3 = 93.3, shown as 93.
-                    .ActiveSheet.SetText(i, 3, IIf(tData(i).errcode = 0, CStr(Format(tData(i).dia + tData(i).SysDia / 3, "###0")), "---"))
-                    .ActiveSheet.SetText(i, 4, IIf(tData(i).errcode = 0, CStr(Format(tData(i).pul, "###0")), "---"))
+                    .ActiveSheet.SetText(i, 3, IIf(tData(i).errcode = 0, Format(tData(i).dia + tData(i).SysDia / 3, "###0"), "---"))
+                    .ActiveSheet.SetText(i, 4, IIf(tData(i).errcode = 0, Format(tData(i).pul, "###0"), "---"))
                     ' Column 5 is (SysDia + dia) times pul over 1000, with one decimal. Example:
                     ' 120 * 70 / 1000 shows 8.4.
-                    .ActiveSheet.SetText(i, 5, IIf(tData(i).errcode = 0, CStr(Format((tData(i).SysDia + tData(i).dia) * tData(i).pul / 1000, "##0.0")), "---"))
+                    .ActiveSheet.SetText(i, 5, IIf(tData(i).errcode = 0, Format((tData(i).SysDia + tData(i).dia) * tData(i).pul / 1000, "##0.0"), "---"))
                     '[BPM word]
                     .ActiveSheet.SetText(i, 6, GetEventContent(sAutoMach, tData(i).eventcode))
 
