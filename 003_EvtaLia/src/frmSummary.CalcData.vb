@@ -177,7 +177,7 @@ L0:
 
         DispDataPart(0, tCalcData(0), tDataSA, vspSummary1)
         ' The second grid is filled only when AnalyzeMode is 1.
-        If tDataM(0).AnalyzeMode = 1 Then DispDataPart(1, tCalcData(1), tDataSP, vspSummary2)
+        If tDataM(0).AnalyzeMode = eMode.モードA Then DispDataPart(1, tCalcData(1), tDataSP, vspSummary2)
 
         ' The raw strings are compared here, not the parsed times.
         If _RiseTime <> _BedTime Then

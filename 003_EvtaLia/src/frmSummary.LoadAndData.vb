@@ -330,7 +330,7 @@ Public Function ActionGo() As Object
 
 
         '部分期間の使用はモードAのみ-----------------------------------------------
-        If tDataM(0).AnalyzeMode = 1 Then
+        If tDataM(0).AnalyzeMode = eMode.モードA Then
 
             '部分期間の最大を確定
             Dim StartP As Date
@@ -354,7 +354,7 @@ Public Function ActionGo() As Object
         End If
 
         '部分期間の使用はモードAのみ-----------------------------------------------
-        If tDataM(0).AnalyzeMode = 1 Then
+        If tDataM(0).AnalyzeMode = eMode.モードA Then
             '部分期間内のデータを検索
             If objDB.MeasSub.GetData(sSQL & sSQLP & " ORDER BY ID", tDataSP, n, ErrMSG) = False Then
                 MsgBox(ErrMSG, MsgBoxStyle.Critical, rm.GetString("C4"))
@@ -491,7 +491,7 @@ GetDataFromMeas_Err:
 
         'モードＡのときのみ「部分」を実施
         If Me.tDataM(0).AnalyzeMode = eMode.モードA Then
-            ' This mode test and the literal 1 used when loading tDataSP have to agree, or tDataSP
+            ' This mode test and the one used when loading tDataSP have to agree, or tDataSP
             ' arrives here unloaded.
             Call CalcDataPart(bKorO, Me.tCalcData(1), Me.tDataSP, Me.tDataM(0).StartPart, Me.tDataM(0).PeriodPart)
         End If
