@@ -12,7 +12,7 @@ Partial Public Class frmDspGraph
 	'   説　明： ボタンイベントからのデータにより、ポインタ等に渡して表示する
 	'
 	'   備　考：
-	'       nAnalyzeMode:0-2があり,使われるのは患者ボタンイベントでの1
+	'       nAnalyzeMode:MeasMain.AnalyzeMode（0:全体のみ 1:部分区間あり）
 	'
 	'==========================================================================================
 	Private Sub DispDrawGraph(Optional ByVal nAnalyzeMode As Integer = 0, Optional ByVal sStartA As String = "", Optional ByVal sStartP As String = "", Optional ByVal nPeriodA As Integer = 0, Optional ByVal nPeriodP As Integer = 0, Optional ByVal sRiseTimebuff As String = "", Optional ByVal sBedTimebuff As String = "")

@@ -63,7 +63,7 @@ Partial Public Class frmDspGraph
     ' 測定時間取得用ポイント変数
     Private pBefore As Point
     Private pAfter As Point
-	' 分析モード（１：期間指定、２：期間指定以外）
+	' 分析モード（MeasMain.AnalyzeMode　０：全体のみ、１：部分区間あり）
 	Private nAnalyzeMode As Integer
     Private sStartDate, sStartPart As String
     Private nPeriodPart, nPeriodAll As Integer
