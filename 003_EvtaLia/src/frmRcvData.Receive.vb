@@ -379,32 +379,32 @@ PROC_EXIT:
 
             Select Case lnIndex
                 Case 0
-                    Me.picCheck1.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCurrent.ToBitmap
                 Case 1
-                    Me.picCheck1.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck2.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCheck.ToBitmap
+                    Me.picCheck2.Image = icoCurrent.ToBitmap
                 Case 2
-                    Me.picCheck1.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck2.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck3.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCheck.ToBitmap
+                    Me.picCheck2.Image = icoCheck.ToBitmap
+                    Me.picCheck3.Image = icoCurrent.ToBitmap
                 Case 3
-                    Me.picCheck1.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck2.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck3.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck4.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCheck.ToBitmap
+                    Me.picCheck2.Image = icoCheck.ToBitmap
+                    Me.picCheck3.Image = icoCheck.ToBitmap
+                    Me.picCheck4.Image = icoCurrent.ToBitmap
                 ' Page 4 shows the same progress marks as page 3, because there are five marks for
                 ' six pages.
                 Case 4
-                    Me.picCheck1.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck2.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck3.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck4.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCheck.ToBitmap
+                    Me.picCheck2.Image = icoCheck.ToBitmap
+                    Me.picCheck3.Image = icoCheck.ToBitmap
+                    Me.picCheck4.Image = icoCurrent.ToBitmap
                 Case 5
-                    Me.picCheck1.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck2.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck3.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck4.Image = CType(icoCheck.ToBitmap, Image)
-                    Me.picCheck5.Image = CType(icoCurrent.ToBitmap, Image)
+                    Me.picCheck1.Image = icoCheck.ToBitmap
+                    Me.picCheck2.Image = icoCheck.ToBitmap
+                    Me.picCheck3.Image = icoCheck.ToBitmap
+                    Me.picCheck4.Image = icoCheck.ToBitmap
+                    Me.picCheck5.Image = icoCurrent.ToBitmap
             End Select
 
             Select Case lnIndex
