@@ -169,8 +169,7 @@ Partial Public Class clsGraphManager
             ' 07:42:15 becomes 07:00:00. A given start must match ChgDateFormatNo's format plus "
             ' HH:mm:ss", or ParseExact throws and the Catch reports it.
             If sStartA = "" Then
-                sStartA = _MeasureResult(0).dtMeasDate.ToString(modMain.ChgDateFormatNo(modMain.sLang, modMain.sArea) & " HH:mm:ss", objCultreInfo)
-                dT = System.DateTime.ParseExact(sStartA, modMain.ChgDateFormatNo(modMain.sLang, modMain.sArea) & " HH:mm:ss", objCultreInfo, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+                dT = _MeasureResult(0).dtMeasDate
                 dT = DateAdd(DateInterval.Minute, 0 - dT.Minute, dT)
                 dT = DateAdd(DateInterval.Second, 0 - dT.Second, dT)
             Else

@@ -48,10 +48,8 @@ Partial Public Class clsGraphManager
             End If
 
             If sStartA = "" Then
-                ' The start is the first reading's date and hour, taken directly from dtMeasDate.
-                sStartA = _MeasureResult(0).dtMeasDate
-
-                dtStartTime = _MeasureResult(0).dtMeasDate.Date.AddHours(_MeasureResult(0).dtMeasDate.Hour)
+                ' The start is the first reading's time cut back to the whole hour.
+                dtStartTime = _MeasureResult(0).dtMeasDate
                 dtStartTime = DateAdd(DateInterval.Minute, -dtStartTime.Minute, dtStartTime)
                 dtStartTime = DateAdd(DateInterval.Second, -dtStartTime.Second, dtStartTime)
             Else
