@@ -295,7 +295,7 @@ Public Class frmEntryAccount
 
 			For lCnt = 0 To UBound(tData)
 				.ActiveSheet.SetText(lCnt, 0, tData(lCnt).UserName)
-				.ActiveSheet.SetText(lCnt, 1, tData(lCnt).UserPassword)
+				.ActiveSheet.SetText(lCnt, 1, "**********")		'パスワードは伏字で表示
 				lAuth = tData(lCnt).Authority
 				If lAuth >= 30 Then
 					.ActiveSheet.SetText(lCnt, 2, rm.GetString("L2031"))
@@ -362,8 +362,9 @@ Public Class frmEntryAccount
 			End If
 
 			txtAccunt.Text = .ActiveSheet.GetText(e.Row, 0)
-			txtPassword1.Text = .ActiveSheet.GetText(e.Row, 1)
-			txtPassword2.Text = .ActiveSheet.GetText(e.Row, 1)
+			' パスワードはグリッドに伏字で表示しているので、取得したレコードから取る
+			txtPassword1.Text = tData(e.Row).UserPassword
+			txtPassword2.Text = tData(e.Row).UserPassword
 			strFlg = .ActiveSheet.GetText(e.Row, 3)
 			lData = Val(strFlg)
 			If lData >= 30 Then

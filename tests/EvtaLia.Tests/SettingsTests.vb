@@ -91,9 +91,16 @@ Public Class SettingsTests
                 Assert.Equal({"admin:30", "nurse:20"}, Accounts())
                 Assert.Equal("nurse", f.vasAccount.ActiveSheet.GetText(1, 0))
                 Assert.Equal(f.rdBtn1.Text, f.vasAccount.ActiveSheet.GetText(1, 2))
+                ' The grid masks the password; clicking the row still fills in the stored one for the update.
+                Assert.Equal("**********", f.vasAccount.ActiveSheet.GetText(1, 1))
+                f.txtPassword1.Text = "" : f.txtPassword2.Text = ""
+                ClickCell(f.vasAccount, 1, 0)
                 f.rdBtn2.Checked = True
                 f.btnUpdate.PerformClick()
                 Assert.Equal({"admin:30", "nurse:10"}, Accounts())
+                Dim t() As ControlDB.clsLoginUser.tLoginUser = Nothing
+                objDB.LoginUser.GetData("WHERE UserName = 'nurse'", t, 0, "")
+                Assert.Equal("np", t(0).UserPassword)
                 Assert.Equal(f.rdBtn2.Text, f.vasAccount.ActiveSheet.GetText(1, 2))
                 f.btnDelete.PerformClick()
                 Assert.Equal({"admin:30"}, Accounts())
