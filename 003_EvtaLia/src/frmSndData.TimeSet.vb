@@ -505,13 +505,15 @@ Partial Public Class frmSndData
             End If
         End If
 
-' Every path, success or failure, ends here. The recorder object is disposed and the field
-' cleared, so another send needs a new mABPM instance.
+' Every path, success or failure, ends here, also the Nothing checks above. The recorder object,
+' if still set, is disposed and the field cleared, so another send needs a new mABPM instance.
 EndRoutine:
 
         btnPrev.Enabled = True
-        mABPM.Dispose()
-        mABPM = Nothing
+        If Not mABPM Is Nothing Then
+            mABPM.Dispose()
+            mABPM = Nothing
+        End If
 
         Return bRet
 
