@@ -1808,7 +1808,7 @@ Public Class clsFileIO
                             Right("00" & Hex(aryMeasSub(j).OPp), 2) & _
                             Right("00" & Hex(aryMeasSub(j).ODia), 2) & _
                             Right("00" & Hex(aryMeasSub(j).OPul), 2) & _
-                            Right("00" & Hex(aryMeasSub(j).OError), 2) & _
+                            Right("00" & Hex(Val(aryMeasSub(j).OError)), 2) & _
                             Right("00" & Hex(aryMeasSub(j).OEcode), 2) & _
                             Right("00" & Hex(nErr), 2)
 
