@@ -1008,7 +1008,7 @@ Public Class clsFileIO
                         Select Case sSex
                             Case "M"
                                 recPtInfo(j).Sex = 1
-                            Case "F"
+                            Case "F", "W"
                                 recPtInfo(j).Sex = 2
                             Case Else
                                 recPtInfo(j).Sex = 0
