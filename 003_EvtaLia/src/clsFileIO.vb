@@ -730,7 +730,7 @@ Public Class clsFileIO
                         Select Case sData(1)
                             Case "M"
                                 recPtInfo(j).Sex = 1
-                            Case "F"
+                            Case "F", "W"
                                 recPtInfo(j).Sex = 2
                             Case Else
                                 recPtInfo(j).Sex = 0
