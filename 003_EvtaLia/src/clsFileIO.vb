@@ -18,7 +18,7 @@ Public Class clsFileIO
     ''' use.
     ''' </summary>
     Private Structure PT_INFO_RECORD
-        Dim IsLoded As Integer              '2-0(2)
+        Dim IsLoded As Short                '2-0(2)
         Dim PtDayMode As Byte               '2-2(1)
         Dim PtRecorderType As Byte          '2-3(1)
         <VBFixedString(21)> Public PtDate As String             '2-4(21)
