@@ -1023,9 +1023,10 @@ Public Class clsFileIO
                     Case 4 ' 測定タイプデータのセット
                         sData = Split(strLine, ",")
 
-                        ' The Lang field must contain sLang & "-" & sArea, e.g. "en-US". Otherwise
-                        ' the file is rejected before anything is written to the database.
-                        nLang = InStr(sData(1), sLang & "-" & sArea)
+                        ' The Lang field must contain the language as the export writes it: sLang,
+                        ' with "-" and sArea when sArea is set, e.g. "en-US". Otherwise the file is
+                        ' rejected before anything is written to the database.
+                        nLang = InStr(sData(1), sLang & IIf(sArea <> "", "-" & sArea, ""))
                         If nLang = 0 Then
                             Dim sBaseText As String
                             Dim sBaseCaption As String
