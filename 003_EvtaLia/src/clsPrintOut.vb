@@ -3053,7 +3053,10 @@ CalcData_Err:
                         If IIf(bModeOsc, tData(nLoop).ODia, tData(nLoop).KDia) > _GraphStdVal.HpAID Then
                             tCalcData.fMinPrsRate = tCalcData.fMinPrsRate + 1
                         End If
-                    ElseIf dtAwake <= dtMeas And dtMeas < dtSleep Then
+                    ElseIf (dtAwake <= dtMeas And dtMeas < dtSleep) Or _
+                           (dtAwake > dtSleep And (dtAwake <= dtMeas Or dtMeas < dtSleep)) Then
+                        ' A rise time later than the bed time makes the awake span run from rise
+                        ' time across midnight to bed time.
                         If IIf(bModeOsc, tData(nLoop).OSys, tData(nLoop).KSys) > _GraphStdVal.HpAIS Then
                             tCalcData.fMaxPrsRate = tCalcData.fMaxPrsRate + 1
                         End If

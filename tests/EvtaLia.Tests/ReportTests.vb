@@ -1,4 +1,6 @@
 ' The insurance report and the analysis section window, through the forms' own handlers.
+Imports System.Drawing.Printing
+Imports System.Reflection
 Imports ControlDB
 
 Public Class ReportTests
@@ -34,6 +36,25 @@ Public Class ReportTests
                 Press(f.tlbGraph.Buttons(1))
                 EvtaLia.modMain.fmChgSelSection.btnSave.PerformClick()
                 Assert.Empty(Shown)
+            End Sub)
+    End Sub
+
+    ' A private field of the print component, or of a structure it holds.
+    Private Shared Function Field(o As Object, sName As String) As Object
+        Return o.GetType().GetField(sName, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
+    End Function
+
+    ' Recording 1 (12-01 10:00, 24 h, readings every 30 min, SYS 130 from 07:00 to 23:00, 110 otherwise) with rise
+    ' 20:00 and bed 08:00, limits 135 awake and 120 asleep: only the 24 readings of 08:00-19:59 are over, 50 %.
+    <Fact> Public Sub MiniReportTestsAnAwakeSpanAcrossMidnightAgainstTheAwakeLimit()
+        Dim ids() As Long = GraphPrintTests.Install()
+        Run(Sub()
+                Dim sv As clsGraphStdVal.tGraphStdVal = GraphPrintTests.StdVal()
+                sv.HpAIS = 135 : sv.HpSIS = 120 : EvtaLia.modMain.objDB.GraphStdVal.UpdateRecord(sv)
+                Dim pr As New EvtaLia.clsPrintOut, n As Integer
+                Assert.NotNull(pr.MiniReport_PreView(n, CStr(ids(0)), "20:00", "08:00", {CStr(ids(1))}, "1", "2", "1", "2", "2",
+                    "12-01-2026 10:00:00", "12-01-2026 10:00:00", 4, 24))
+                Assert.Equal(50.0F, CSng(Field(CType(Field(pr, "tCalcData"), Array).GetValue(0), "fMaxPrsRate")))
             End Sub)
     End Sub
 
