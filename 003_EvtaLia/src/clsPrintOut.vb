@@ -423,6 +423,8 @@ Public Class clsPrintOut
             End If
 
             '   Assign data for Tred Graph
+            ' CopyRowMeasToGraph appends, so an earlier run's entries are dropped first.
+            _GraphData = Nothing
             For iLoop = 0 To tblMeasSub.Length - 1
                 ' ModeKorO picks which value set each row contributes; True in CopyRowMeasToGraph
                 ' means the O fields. Mode 1 takes O only (rows with KorO 2 or 3). Mode 3 takes K
@@ -633,6 +635,8 @@ Public Class clsPrintOut
             '-----------------------------------
             '   MeasDataの抜き出し（期間外のデータは除く）
             Dim iLoop As Integer
+            ' CopyRowMeasToGraph appends, so an earlier run's entries are dropped first.
+            _GraphData = Nothing
             For iLoop = 0 To tblMeasSub.Length - 1
                 Select Case _GraphStdVal.ModeKorO
 
@@ -1003,6 +1007,8 @@ Public Class clsPrintOut
             '--------------------------------------------------
             '   MeasDataの抜き出し（期間外のデータは除く）
             Dim iLoop As Integer
+            ' CopyRowMeasToGraph appends, so an earlier run's entries are dropped first.
+            _GraphData = Nothing
             For iLoop = 0 To tblMeasSub.Length - 1
                 Select Case _GraphStdVal.ModeKorO
 
@@ -2184,6 +2190,8 @@ Public Class clsPrintOut
             End If
 
             '   Assign data for Tred Graph
+            ' CopyRowMeasToGraph appends, so an earlier run's entries are dropped first.
+            _GraphData = Nothing
             For iLoop = 0 To tblMeasSub.Length - 1
                 Select Case _GraphStdVal.ModeKorO
 
@@ -2869,8 +2877,10 @@ Public Class clsPrintOut
 
 
         For iPeriod = LBound(tCalcData) To UBound(tCalcData)
+            ' The period starts empty, so counts and rates of an earlier run are dropped, and
             ' Initialize rebuilds tCalcPart, dropping earlier sums. nMin starts at 99999 so the
             ' first valid reading replaces it.
+            tCalcData(iPeriod) = New typCalcData
             tCalcData(iPeriod).Initialize()
             For i = LBound(tCalcData(iPeriod).tCalcPart) To UBound(tCalcData(iPeriod).tCalcPart)
                 tCalcData(iPeriod).tCalcPart(i).nMax = 0

@@ -58,4 +58,24 @@ Public Class ReportTests
             End Sub)
     End Sub
 
+    ' A second preview on the same print component (recording 1, 48 readings, SYS 130 awake 07:00-23:00, 110 asleep,
+    ' limit 120 awake and asleep) holds the 48 readings once: 48 valid, 32 (66.7 %) over the limit, as the first.
+    <Fact> Public Sub SecondPreviewOnTheSameComponentCountsEachReadingOnce()
+        Dim ids() As Long = GraphPrintTests.Install()
+        Run(Sub()
+                Dim sv As clsGraphStdVal.tGraphStdVal = GraphPrintTests.StdVal()
+                sv.HpAIS = 120 : sv.HpSIS = 120 : EvtaLia.modMain.objDB.GraphStdVal.UpdateRecord(sv)
+                Dim pr As New EvtaLia.clsPrintOut, n As Integer
+                For i As Integer = 1 To 2
+                    Assert.NotNull(pr.MiniReport_PreView(n, CStr(ids(0)), "07:00", "23:00", {CStr(ids(1))}, "1", "2", "1", "2", "2",
+                        "12-01-2026 10:00:00", "12-01-2026 10:00:00", 4, 24))
+                    Dim c As Object = CType(Field(pr, "tCalcData"), Array).GetValue(0)
+                    Assert.Equal({48.0, 0, 66.67}, {CDbl(Field(c, "nQtyEffective")), CDbl(Field(c, "nQtyInvalid")), Math.Round(CDbl(Field(c, "fMaxPrsRate")), 2)})
+                    Assert.Equal(48, CType(Field(pr, "_GraphData"), Array).Length)
+                Next
+                Assert.NotNull(pr.Report_PreView(n, CStr(ids(0)), "07:00", "23:00", {CStr(ids(1))}, "12-01-2026 10:00:00", "", 0, 24))
+                Assert.Equal(48, CType(Field(pr, "_GraphData"), Array).Length)
+            End Sub)
+    End Sub
+
 End Class
