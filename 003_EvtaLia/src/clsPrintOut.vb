@@ -1135,6 +1135,8 @@ Public Class clsPrintOut
             If bCancel Then
                 e.HasMorePages = False
                 If Not fmPreview Is Nothing Then fmPreview.SetMaxPage(iPrintPage)
+                ' The cancelled run ends here; the next run of this component prints again.
+                bCancel = False
                 Exit Sub
             End If
 
@@ -2330,6 +2332,8 @@ Public Class clsPrintOut
             If bCancel Then
                 e.HasMorePages = False
                 If Not fmPreview Is Nothing Then fmPreview.SetMaxPage(iPrintPage)
+                ' The cancelled run ends here; the next run of this component prints again.
+                bCancel = False
                 Exit Sub
             End If
 

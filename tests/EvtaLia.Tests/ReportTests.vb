@@ -78,4 +78,27 @@ Public Class ReportTests
             End Sub)
     End Sub
 
+    ' Cancel in the print status window ends that run only (.NET then hands the page handler e.Cancel set; Mono's print
+    ' loop skips the handler, so it is handed so here): the next preview on the same component draws all its pages.
+    <Fact> Public Sub ReportPrintsAgainAfterACancelledRun()
+        Dim ids() As Long = GraphPrintTests.Install()
+        Run(Sub()
+                Dim pr As New EvtaLia.clsPrintOut, n As Integer
+                Dim preview = Function(bMini As Boolean) If(bMini,
+                    pr.MiniReport_PreView(n, CStr(ids(0)), "07:00", "23:00", {CStr(ids(1))}, "1", "2", "1", "2", "2", "12-01-2026 10:00:00", "12-01-2026 10:00:00", 4, 24),
+                    pr.Report_PreView(n, CStr(ids(0)), "07:00", "23:00", {CStr(ids(1))}, "12-01-2026 10:00:00", "", 0, 24))
+                For Each bMini As Boolean In {True, False}
+                    Dim doc As PrintDocument = preview(bMini), r As New Drawing.Rectangle(0, 0, 850, 1100)
+                    Dim e As New PrintPageEventArgs(Drawing.Graphics.FromImage(New Drawing.Bitmap(850, 1100)), r, r, doc.DefaultPageSettings) With {.Cancel = True}
+                    GetType(EvtaLia.clsPrintOut).GetMethod(If(bMini, "PrintMiniReport_PrintPage", "PrintReport_PrintPage"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pr, {doc, e})
+                    e.Graphics.Dispose()
+                    doc = preview(bMini)
+                    Dim pc As New PreviewPrintController
+                    doc.PrintController = pc
+                    doc.Print()
+                    Assert.Equal({If(bMini, 2, 7), n}, {n, pc.GetPreviewPageInfo().Length})
+                Next
+            End Sub)
+    End Sub
+
 End Class
