@@ -2502,11 +2502,12 @@ Public Class clsPrintOut
 
                 dtEndDate = DateAdd(DateInterval.Hour, nPeriodAll, dtStartDate)
 
-                ' nLstCnt counts only entries inside [start, end). It sets where the list ends.
+                ' nLstCnt is one past the last entry inside [start, end). It sets where the list
+                ' ends; entries outside the window are skipped below.
                 For iLoop = 0 To _GraphData.Length - 1
                     If dtStartDate <= _GraphData(iLoop).dtMeasDate And _
                        _GraphData(iLoop).dtMeasDate < dtEndDate Then
-                        nLstCnt = nLstCnt + 1
+                        nLstCnt = iLoop + 1
                     End If
                 Next
 

@@ -101,4 +101,23 @@ Public Class ReportTests
             End Sub)
     End Sub
 
+    ' Mini report preview of recording 1 (readings every 30 min from 12-01 10:00) cut to 12:00-24:00: page 2 lists the
+    ' window's 24 readings, 12:00 (No. 5) to 23:30 (No. 28), one 11-unit row each from y = 200; the 4 before it are left out.
+    <Fact> Public Sub MiniReportListsTheWholeWindowWhenReadingsPrecedeIt()
+        Dim ids() As Long = GraphPrintTests.Install()
+        Run(Sub()
+                Dim m As clsMeasMain.tMeasMain = Recording(ids(1))
+                m.StartAll = #2026-12-01 12:00:00# : m.PeriodAll = 12 : EvtaLia.modMain.objDB.MeasMain.UpdateRecord2(m, CStr(m.ID))
+                Dim sStart As String = EvtaLia.modMain.ChgDateFormatToString(m.StartAll, EvtaLia.modMain.sLang, EvtaLia.modMain.sArea, True, True, True)
+                Dim pr As New EvtaLia.clsPrintOut, n As Integer, pc As New PreviewPrintController
+                Dim doc As PrintDocument = pr.MiniReport_PreView(n, CStr(ids(0)), "07:00", "23:00", {CStr(ids(1))}, "1", "2", "1", "2", "2", sStart, sStart, 4, 12)
+                doc.PrintController = pc
+                doc.Print()
+                ' ink in the left column's rows 1, 24 and 25 of page 2, as the preview window shows it
+                Dim p2 As Drawing.Bitmap = CType(pc.GetPreviewPageInfo()(1).Image, Drawing.Bitmap)
+                Dim row = Function(k As Integer) Enumerable.Range(30, 270).Any(Function(x) Enumerable.Range(203 + 11 * k, 5).Any(Function(y) p2.GetPixel(x, y).R < 128))
+                Assert.Equal({True, True, False}, {row(0), row(23), row(24)})
+            End Sub)
+    End Sub
+
 End Class
