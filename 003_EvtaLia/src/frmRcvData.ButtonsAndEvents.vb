@@ -417,10 +417,15 @@ Partial Public Class frmRcvData
     Private Sub trvGroup_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trvGroup.MouseDown
         ' Remembers the node under the mouse. The collapse and expand handlers change this node's
         ' icon (0 closed, 1 open), not the one in the event arguments.
+        Dim vstrTag() As String
+
         tndTemp = trvGroup.GetNodeAt(e.X, e.Y)
 
-        If tndTemp Is Nothing = False Then
-            sKeepFolder = tndTemp.Text
+        ' A click that leaves the selection as it is (on the node already selected, or on an expand
+        ' box) keeps the selected folder's ID, as trvGroup_AfterSelect keeps it.
+        If tndTemp Is Nothing = False AndAlso trvGroup.SelectedNode Is Nothing = False Then
+            vstrTag = Split(trvGroup.SelectedNode.Tag, ":")
+            sKeepFolder = IIf(vstrTag(0) = "Folder", vstrTag(1), "")
         End If
     End Sub
 
@@ -538,6 +543,16 @@ Partial Public Class frmRcvData
 
             '意味:元となるノードの親ノード
             Dim oldParentNode As System.Windows.Forms.TreeNode = sourceNode.Parent
+
+            'ドロップ先が自身または子孫ならExit
+            Dim tndChk As System.Windows.Forms.TreeNode = targetNode
+            Do While tndChk Is Nothing = False
+                If tndChk Is sourceNode Then
+                    Exit Sub
+                End If
+                tndChk = tndChk.Parent
+            Loop
+
             '意味:移動先が同じツリービューか調べる
             If targetNode.TreeView Is sourceNode.TreeView Then
 

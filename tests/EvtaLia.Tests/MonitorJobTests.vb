@@ -49,9 +49,10 @@ Public Class MonitorJobTests
 
     ''' <summary>From the readings page: registers a new patient on the patient page and goes on to the save page
     ''' (a page not shown is out of the tab control). The buttons in a page take the focus as a click gives it.</summary>
-    Private Sub ToNewPatient(ByVal sKarte As String)
+    Private Sub ToNewPatient(ByVal sKarte As String, Optional ByVal onTree As Action = Nothing)
         Rcv.btnNext.PerformClick()
         Assert.NotNull(Rcv.TabPage4.Parent)
+        If onTree IsNot Nothing Then onTree()
         Rcv.btnNewEntryPhase.Select()
         Rcv.btnNewEntryPhase.PerformClick()
         Rcv.txtKarte.Text = sKarte
@@ -259,6 +260,35 @@ Public Class MonitorJobTests
                 Rcv.btnRcvRetry.PerformClick()
                 WaitFor(Function() Rcv.btnNext.Enabled)
                 Assert.Equal("128", Rcv.vasRcvData.ActiveSheet.GetText(0, 1))
+                Rcv.btnClose.PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>Drops a dragged tree node onto another node of the same tree (as PatientTests does).</summary>
+    Private Shared Sub DragNode(n As TreeNode, onto As TreeNode)
+        Dim p As Point = onto.TreeView.PointToScreen(New Point(onto.Bounds.X + 2, onto.Bounds.Y + 2))
+        Dim a As New DragEventArgs(New DataObject(n), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(n.TreeView, New Object() {a})
+    End Sub
+
+    ' The receive window's tree: a folder dropped onto itself or into its own sub-folder stays where it was; a click on the
+    ' folder already selected keeps its ID for the new patient.
+    <Fact> Public Sub ReceiveTreeKeepsFolders()
+        Plug("UA-767PC", 0, "reading=2024-03-05 07:00 128 82 71 0 0")
+        Run(Sub()
+                Receive()
+                Rcv.btnNext.PerformClick()
+                ToNewPatient("K4", Sub()
+                                       Dim tv As TreeView = Rcv.trvGroup, tF() As ControlDB.clsFolder.tFolder = Nothing
+                                       DragNode(Node(tv.Nodes, "Folder", 2), Node(tv.Nodes, "Folder", 2))
+                                       DragNode(tv.Nodes(0), Node(tv.Nodes, "Folder", 2))
+                                       EvtaLia.modMain.objDB.Folder.GetData("WHERE ID = 2", tF)
+                                       Assert.Equal(1L, tF(0).ParentID)
+                                       Assert.Same(tv.Nodes(0), Node(tv.Nodes, "Folder", 2).Parent)
+                                       tv.SelectedNode = Node(tv.Nodes, "Folder", 2)
+                                       ClickNode(tv.SelectedNode)
+                                   End Sub)
+                Assert.Equal("2", Rcv.lblFolder.Text)
                 Rcv.btnClose.PerformClick()
             End Sub)
     End Sub
