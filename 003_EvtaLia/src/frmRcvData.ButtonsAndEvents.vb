@@ -686,6 +686,16 @@ Partial Public Class frmRcvData
         Else
             lblStatus.Text = rm.GetString("L2177")
             Me.Cursor = Cursors.Default
+            ' Erasing or setting the time after a save: each asked step is reported as failed, and
+            ' Close and next receive come back as when the steps have run.
+            If bEraseMode = True Or bTmsetMode = True Then
+                If bEraseMode = True Then MsgBox(rm.GetString("L2049"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
+                If bTmsetMode = True Then MsgBox(rm.GetString("L2038"), MsgBoxStyle.Exclamation, rm.GetString("C2"))
+                bEraseMode = False
+                bTmsetMode = False
+                btnClose.Enabled = True
+                btnNextRcv.Enabled = True
+            End If
             Exit Sub
         End If
 

@@ -271,12 +271,13 @@ Public Class MonitorJobTests
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(n.TreeView, New Object() {a})
     End Sub
 
-    ' The receive window's tree: a folder dropped onto itself or into its own sub-folder stays where it was; a click on the
-    ' folder already selected keeps its ID for the new patient.
-    <Fact> Public Sub ReceiveTreeKeepsFolders()
+    ' The receive window's tree and what follows the save: a folder dropped onto itself or into its own sub-folder stays
+    ' where it was; a click on the folder already selected keeps its ID for the new patient; an erase whose port does not
+    ' open says so (L2049, L2038) and gives Close and Receive Another back.
+    <Fact> Public Sub ReceiveTreeKeepsFoldersAndAFailedEraseGivesTheButtonsBack()
         Plug("UA-767PC", 0, "reading=2024-03-05 07:00 128 82 71 0 0")
         Run(Sub()
-                Receive()
+                Receive(1, 1)
                 Rcv.btnNext.PerformClick()
                 ToNewPatient("K4", Sub()
                                        Dim tv As TreeView = Rcv.trvGroup, tF() As ControlDB.clsFolder.tFolder = Nothing
@@ -289,6 +290,13 @@ Public Class MonitorJobTests
                                        ClickNode(tv.SelectedNode)
                                    End Sub)
                 Assert.Equal("2", Rcv.lblFolder.Text)
+                Plug("UA-767PC", 0, "reading=2024-03-05 07:00 128 82 71 0 0", "fault=05 bcc 2", "fault=05 nak 2")
+                Answer("OK", "Yes", "Yes")
+                Rcv.btnDataSave.PerformClick()
+                WaitFor(Function() Rcv.btnClose.Enabled AndAlso Rcv.btnNextRcv.Enabled)
+                Assert.Equal(Msg("L2177"), Rcv.lblStatus.Text)
+                Assert.Equal({Msg("L2049"), Msg("L2038")}, Shown.Skip(Shown.Count - 2))
+                Assert.Single(Memory("reading"))
                 Rcv.btnClose.PerformClick()
             End Sub)
     End Sub
