@@ -306,6 +306,12 @@ Partial Public Class frmRcvData
         If SaveMeasData() = True Then
             Me.Cursor = Cursors.Default
             lblMsg.Text = rm.GetString("L2087")
+        Else
+            ' Not saved: as on a cancel, the full received set is put back and the save button stays
+            ' on for another try.
+            Me.Cursor = Cursors.Default
+            If tBk IsNot Nothing Then tMeasData = tBk
+            Exit Sub
         End If
 
         ' From here on the readings count as handled, so closing no longer asks for confirmation.
